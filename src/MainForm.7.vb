@@ -1,0 +1,570 @@
+Imports System.Drawing.Printing
+Imports System.IO
+Imports App.Text
+
+Partial Public Class MainForm
+    Inherits Form
+
+    ''' <summary>บันทึกทุกอย่างในหน้านี้</summary>
+    Private Function SaveFile(ByVal forceDialog As Boolean) As Boolean
+        ' Commit any pending cell edit first so the file holds what the grid shows. Return Nothing
+        ' in a Boolean function gives False.
+        If Not TryCommitEdit() Then Return Nothing
+
+        ' A blank stored name makes the dialog appear even when forceDialog is False.
+        Dim fileName As String = RegistrySettings.DefaultTextValue
+
+        ' ถ้าจะบังคับถาม หรือ ยังไม่ตั้งชื่อ
+        If forceDialog OrElse String.IsNullOrWhiteSpace(fileName) Then
+            Using dialog = New SaveFileDialog()
+                dialog.Filter = Translation.Translate(StringTable.FileFilterKey())
+                dialog.FilterIndex = 1
+                dialog.DefaultExt = StringTable.GetCachedString4227()
+                If dialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Return Nothing
+                fileName = dialog.FileName
+            End Using
+        End If
+
+        Try
+            ' File layout: a header line, then order number, name and colour, then two lines per
+            ' input row. Reading the file back depends on this order.
+            Dim lines As New List(Of String) From {
+                StringTable.GetCachedString4225(),
+                TxtOrderNumber.Text,
+                TxtName.Text,
+                TxtColor.Text
+            }
+
+            For Each row As DataGridViewRow In GridInput.Rows
+                ' The grid's empty new-entry row is never written.
+                If row.IsNewRow Then Continue For
+                lines.Add(Convert.ToString(row.Cells(StringTable.ColumnNamePrefix()).Value))
+                lines.Add(Convert.ToString(row.Cells(StringTable.GetCachedString4196()).Value))
+            Next
+
+            File.WriteAllLines(fileName, lines, DetectEncoding(lines))
+            RegistrySettings.DefaultTextValue = fileName
+            Text = StringTable.CachedString1952() & fileName
+
+            SetTextProvider(Function() "Writing: " & fileName)
+            ' The dirty flag is cleared only after the write succeeds. On an exception it stays
+            ' set and False is returned.
+            _isDirty = False
+            RemoveRecentFile(fileName)
+            Return True
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Translation.Translate(StringTable.SaveErrorTitleKey()), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return Nothing
+        End Try
+    End Function
+
+    Private Sub OpenSettings()
+        If _isBusy Then Return
+
+        ' Keep the old values so the dialog's changes can be detected after it closes.
+        Dim previousCapacity As Integer = RegistrySettings.TotalCapacity
+        Dim previousGap As Integer = RegistrySettings.MinimumGap
+        Dim previousSlots As Integer = RegistrySettings.ExtraSlots
+
+        Using dialog As New OptionsForm()
+            If dialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Return
+            RegistrySettings.SaveSettings()
+            RefreshCaptions()
+            ' ResetIfEmpty runs only when capacity, gap or extra slots changed. Caption-only
+            ' changes just refresh the text.
+            If previousCapacity <> RegistrySettings.TotalCapacity OrElse previousGap <> RegistrySettings.MinimumGap OrElse previousSlots <> RegistrySettings.ExtraSlots Then
+                ResetIfEmpty()
+            End If
+        End Using
+    End Sub
+
+    Private Sub FitTitleFonts()
+        ' Labels with zero width would fail every fit test and drop straight to the floor size, so
+        ' fitting is skipped until layout gives them a size.
+        If GetBarLengthLabel() Is Nothing OrElse GetKerfLabel() Is Nothing Then Exit Sub
+        If GetBarLengthLabel().ClientSize.Width <= 0 OrElse GetKerfLabel().ClientSize.Width <= 0 Then Exit Sub
+
+        ' Start at 11 pt and step down by 0.5 pt until both captions fit. 11, 10.5, … 7 is at most
+        ' nine tries.
+        Dim fontSize As Single = 11
+        Do
+            Dim candidate As New Font(StringTable.FontFamilyName(), fontSize, FontStyle.Bold)
+
+            Dim fits = True
+            For Each caption As Label In {GetBarLengthLabel(), GetKerfLabel()}
+
+                Dim textWidth As Integer = TextRenderer.MeasureText(caption.Text, candidate, New Size(Integer.MaxValue, Integer.MaxValue), TextFormatFlags.SingleLine).Width
+                Dim textHeight As Integer = TextRenderer.MeasureText(caption.Text, candidate, New Size(Integer.MaxValue, Integer.MaxValue), TextFormatFlags.SingleLine).Height
+
+                ' Keep 8 px spare beside the padding and 2 px in height so text does not touch the
+                ' edges.
+                If textWidth > caption.ClientSize.Width - caption.Padding.Horizontal - 8 _
+                    OrElse textHeight > caption.ClientSize.Height - 2 Then
+
+                    fits = False
+
+                End If
+
+            Next
+            ' At 7 pt or below the font is applied even if it does not fit, which ends the loop.
+            If fits OrElse fontSize <= 7 Then
+
+                GetBarLengthLabel().Font = candidate
+                ' The second label gets its own Font instance, so the two labels never share one
+                ' object.
+                GetKerfLabel().Font = New Font(candidate, candidate.Style)
+                Return
+            End If
+
+            ' Only rejected candidates are disposed. The chosen one now belongs to the label.
+            candidate.Dispose()
+            fontSize -= 0.5F
+        Loop
+    End Sub
+
+    Private Sub FitLabelFonts()
+        Dim captions As Label() = {GetOrderCaptionLabel(), GetNameCaptionLabel(), GetColorCaptionLabel()}
+        For Each caption As Label In captions
+            If caption Is Nothing OrElse TxtOrderNumber Is Nothing Then Continue For
+
+            Dim limit As Integer = TxtOrderNumber.Left - 2
+            ' Cache each caption's first size so every refit starts from the designed size, not
+            ' from the last shrunk one.
+            If Not _labelBaseSizes.ContainsKey(caption) Then _labelBaseSizes(caption) = caption.Font.Size
+            Dim fontSize = _labelBaseSizes(caption)
+            ' AutoSize must be on for PreferredWidth to track the current font.
+            caption.AutoSize = True
+
+            Do
+                ' A new Font is created only when the size really changes.
+                If Math.Abs(caption.Font.Size - fontSize) > 0.01F Then
+                    caption.Font = New Font(caption.Font.FontFamily, fontSize, caption.Font.Style)
+                End If
+
+                ' The caption must end 2 px left of the order-number box. It shrinks in 0.25 pt
+                ' steps, never below 7 pt.
+                If caption.Left + caption.PreferredWidth <= limit OrElse fontSize <= 7 Then Exit Do
+                fontSize -= 0.25F
+            Loop
+
+        Next
+    End Sub
+
+    ''' <summary>วาดข้อความในหน้า ใหม่</summary>
+    Private Sub RefreshCaptions()
+        If GetBarLengthLabel() IsNot Nothing Then GetBarLengthLabel().Text = Translation.Translate(StringTable.TotalCapacityCaptionKey()) & StringTable.Separator() & RegistrySettings.TotalCapacity & StringTable.UnitSuffix()
+        If GetKerfLabel() IsNot Nothing Then GetKerfLabel().Text = Translation.Translate(StringTable.MinimumGapCaptionKey()) & StringTable.Separator() & RegistrySettings.MinimumGap & StringTable.UnitSuffix()
+        ' Text is set before fitting because fitting measures the current text.
+        FitTitleFonts()
+        FitLabelFonts()
+        If GetMinWasteLabel() IsNot Nothing Then GetMinWasteLabel().Text = Translation.Translate(StringTable.ChunkSizeCaptionKey()) & StringTable.Separator() & RegistrySettings.ChunkSize & StringTable.UnitSuffix()
+    End Sub
+
+    ''' <summary>เรียกใช้งาน แอพ ที่ติดตั้งในเครื่อง เพื่อเปิดไฟล์.</summary>
+    Private Sub OpenInViewer()
+        Dim filePath As String = Nothing
+        If Not TryCommitEdit() Then Return
+
+        ' Counts all rows, including a new-entry row if the grid shows one.
+        If GridResult.Rows.Count = 0 Then
+            MessageBox.Show(Translation.Translate(StringTable.NoDataMessageKey()), Translation.Translate(StringTable.InfoTitleKey()), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Dim baseName As String = If(String.IsNullOrWhiteSpace(TxtOrderNumber.Text), StringTable.GetCachedString4228(), SanitizeFileName(TxtOrderNumber.Text))
+        Try
+            Dim folder As String = Path.Combine(Path.GetTempPath(), StringTable.GetCachedString4229())
+            Directory.CreateDirectory(folder)
+            ' Temp exports older than seven days are cleared on each open.
+            DeleteOldTempFiles(folder)
+            filePath = Path.Combine(folder, baseName & StringTable.GetCachedString4230())
+            ' If the old export cannot be deleted, for example because a viewer still has it open,
+            ' a timestamped name is used instead.
+            If File.Exists(filePath) Then
+                Try
+                    File.Delete(filePath)
+                Catch
+                    filePath = Path.Combine(folder, baseName & StringTable.GetCachedString4231() & Date.Now.ToString(StringTable.GetCachedString4232()) & StringTable.GetCachedString4230())
+                End Try
+            End If
+            WriteReport(filePath)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Translation.Translate(StringTable.ExportErrorTitleKey()), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End Try
+
+        Try
+            ' With no program registered for the file type, Start throws and the user is offered a
+            ' save dialog instead.
+            Process.Start(New ProcessStartInfo(filePath) With {
+                .UseShellExecute = True
+            })
+            SetTextProvider(Function() filePath)
+        Catch
+            SaveAsCopy()
+        End Try
+    End Sub
+
+    ''' <summary>ถามว่าจะบันทึกไฟล์ที่ไหน.</summary>
+    Private Sub SaveAsCopy()
+        Using dialog As New SaveFileDialog()
+            dialog.Filter = Translation.Translate(StringTable.CsvFilterKey())
+            dialog.FilterIndex = 1
+            dialog.DefaultExt = StringTable.GetCachedString4233()
+            dialog.AddExtension = True
+            ' A blank order number gives a fixed default name.
+            dialog.FileName = If(String.IsNullOrWhiteSpace(TxtOrderNumber.Text), StringTable.GetCachedString4234(), SanitizeFileName(TxtOrderNumber.Text) & StringTable.GetCachedString4230())
+            If dialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Return
+            Try
+                Dim savedName As String
+                WriteReport(dialog.FileName)
+                savedName = Path.GetFileName(dialog.FileName)
+                SetTextProvider(Function() savedName)
+
+                MessageBox.Show(Translation.Translate(StringTable.ExportDoneMessageKey()), Translation.Translate(StringTable.InfoTitleKey()), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, Translation.Translate(StringTable.ExportErrorTitleKey()), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>ลบไฟล์เก่า ๆ.</summary>
+    ''' <param name="folder">เส้นทางไปยังโฟลเดอร์</param>
+    Private Shared Sub DeleteOldTempFiles(ByVal folder As String)
+        Try
+            ' Errors are swallowed per file and for the whole folder, so a locked or missing file
+            ' never blocks an export.
+            For Each oldFile As String In Directory.GetFiles(folder, StringTable.GetCachedString4235())
+                Try
+                    If File.GetLastWriteTime(oldFile) < Date.Now.AddDays(-7) Then File.Delete(oldFile)
+                Catch
+                End Try
+            Next
+        Catch
+        End Try
+    End Sub
+
+    ''' <summary>แปลงข้อความเป็นชื่อไฟล์ที่ใช้ได้.</summary>
+    Private Function SanitizeFileName(ByVal value As String) As String
+        Dim result As String = value.Trim()
+        Dim invalidChars As Char() = Path.GetInvalidFileNameChars()
+
+        Dim index As Integer = 0
+        Dim count As Integer = invalidChars.Length
+        While index < count
+            Dim invalidChar As Char = invalidChars(index)
+
+            ' Every invalid file-name character becomes an underscore. For example "A/B:1" becomes
+            ' "A_B_1".
+            result = result.Replace(invalidChar, "_"c)
+            index += 1
+        End While
+
+        ' Input that is blank after trimming, or made only of whitespace, gets the default name.
+        If String.IsNullOrWhiteSpace(result) Then result = StringTable.GetCachedString4228()
+
+        Return result
+    End Function
+
+    Private Sub WriteReport(ByVal filePath As String)
+        Dim rows As List(Of Record) = ReadRows()
+        ' Exporting with no result rows throws. The callers catch this and show it as an export
+        ' error.
+        If rows.Count = 0 Then Throw New InvalidDataException(Translation.Translate(StringTable.NoRowsMessageKey()))
+
+        ' Input rows with the same length are merged by summing their amounts. Rows whose length
+        ' or amount is zero, negative or not a number are left out.
+        Dim counts As New Dictionary(Of Integer, Integer)()
+        For Each row As DataGridViewRow In GridInput.Rows
+            If row.IsNewRow Then Continue For
+            Dim key As Integer = ToInt(row.Cells(StringTable.ColumnNamePrefix()).Value)
+            Dim amount As Integer = ToInt(row.Cells(StringTable.GetCachedString4196()).Value)
+            If key <= 0 OrElse amount <= 0 Then Continue For
+            If counts.ContainsKey(key) Then
+                counts(key) += amount
+            Else
+                counts.Add(key, amount)
+            End If
+        Next
+
+        Dim allocation As AllocationResult = BuildReportData()
+        Dim entry As New RecordEntry()
+        entry.Name(TxtOrderNumber.Text.Trim())
+        entry.Title(TxtName.Text.Trim())
+        entry.Label(TxtColor.Text.Trim())
+        entry.Date(Date.Today)
+        entry.Count(GetSecondLimit())
+        entry.Index(GetFirstLimit())
+        entry.Level(_highlightedBars)
+        entry.Code(If(_discountAmount > 0, FormatDiscount(), StringTable.EmptyValue()))
+        entry.Total(RegistrySettings.ChunkSize)
+        entry.Items(rows)
+        entry.Ratio(ParseDouble(LblYield.Text))
+        entry.Size(ParseLong(LblWaste.Text))
+        entry.Step(_bottomCount)
+        entry.Items(GetGroupedCounts())
+        entry.Options(allocation)
+        entry.Summary(GetSubtitle(allocation))
+        entry.Note(GetFilterText(allocation))
+        entry.Path(_customFilter)
+        entry.Ranges(counts.ToList())
+        entry.Active(_hasResults)
+        entry.Tag(FormatTotalSummary())
+
+        WorkbookBuilder.SaveWorkbook(filePath, entry)
+    End Sub
+
+    Private Sub EnsureSummaryLabels()
+        ' _lblHoverTarget is created last, so it marks that the labels already exist. This keeps
+        ' repeated calls from adding duplicates.
+        If _lblHoverTarget IsNot Nothing Then Exit Sub
+
+        For Each caption As Label In {GetEvalTyceCaptionLabel(), GetEvalWasteCaptionLabel(), GetEvalWasteCountCaptionLabel(), GetEvalYieldCaptionLabel(), GetEvalCalcCaptionLabel()}
+            caption.TextAlign = ContentAlignment.MiddleLeft
+            caption.Height = LblBarCount.Height
+        Next
+
+        ' Placed 38 scaled units below the calc caption, copying its size, font and colour.
+        _infoLabel = New Label() With {
+            .Text = Translation.Translate(StringTable.GetCachedString708()),
+            .Location = New Point(GetEvalCalcCaptionLabel().Left, GetEvalCalcCaptionLabel().Top + ScaleValue(38)),
+            .Size = GetEvalCalcCaptionLabel().Size,
+            .Tag = StringTable.GetCachedString4236(),
+            .Font = GetEvalCalcCaptionLabel().Font,
+            .ForeColor = GetEvalCalcCaptionLabel().ForeColor,
+            .TextAlign = GetEvalCalcCaptionLabel().TextAlign,
+            .AutoSize = False
+        }
+
+        _lblHoverTarget = New Label() With {
+            .Text = StringTable.GetCachedString1032(),
+            .Location = New Point(GetCalculationsLabel().Left, GetCalculationsLabel().Top + ScaleValue(38)),
+            .Size = GetCalculationsLabel().Size,
+            .TextAlign = GetCalculationsLabel().TextAlign,
+            .Tag = StringTable.GetCachedString4119(),
+            .Font = GetCalculationsLabel().Font,
+            .ForeColor = GetCalculationsLabel().ForeColor,
+            .AutoSize = False
+        }
+
+        _statusToolTip = New ToolTip()
+        _statusToolTip.SetToolTip(_infoLabel, Translation.Translate(StringTable.GetCachedString713()))
+
+        GetEvaluationGroup().Controls.Add(_infoLabel)
+        GetEvaluationGroup().Controls.Add(_lblHoverTarget)
+    End Sub
+
+    Private Function ComputeTotals() As (Balance As Long, MediaTime As Long)
+        Dim limit As Integer = GetSecondLimit()
+        Dim balance As Long = 0
+        Dim mediaTime As Long = 0
+
+        For Each item As Record In ReadRows()
+            ' A row's own depth is used if positive, otherwise the second limit. Negative ordinals
+            ' count as 0. For example, depth 0, limit 6000, ordinal 1200, rank 3 gives remaining
+            ' 4800, balance += 14400 and mediaTime += ceil(4.8)·3 = 15.
+            Dim remaining As Long = If(item.GetDepth() > 0, item.GetDepth(), limit) - Math.Max(0, item.GetOrdinal())
+            ' Rows with nothing remaining add to neither total.
+            If remaining > 0 Then
+                balance += remaining * item.GetRank()
+                mediaTime += CLng(Math.Ceiling(remaining / 1000)) * item.GetRank()
+            End If
+        Next
+
+        Return (balance, mediaTime)
+    End Function
+
+    ''' <summary>นำ ComputeTotals() มาใส่ข้อความ.</summary>
+    Private Function FormatTotalText() As String
+        Dim totals = ComputeTotals()
+
+        ' Balance is divided by 1000 for display, so 14400 shows as 14.4 in the given format.
+        Dim result As String = (totals.Balance / 1000).ToString(StringTable.GetCachedString4221()) & StringTable.GetCachedString4237()
+        ' The time part is added only when UseDarkTheme is set.
+        If RegistrySettings.UseDarkTheme Then result &= StringTable.GetCachedString4168() & totals.MediaTime.ToString() & StringTable.GetCachedString4238()
+
+        Return result
+    End Function
+
+    ''' <summary>นำ ComputeTotals() มาใส่สําหรับ ไฟล์ส่งออก.</summary>
+    Private Function FormatTotalSummary() As String
+        Dim totals = ComputeTotals()
+
+        Dim balanceText As String = (totals.Balance / 1000).ToString(StringTable.GetCachedString4221())
+        If RegistrySettings.UseDarkTheme Then Return String.Format(Translation.Translate(StringTable.TotalWithTimeFormatKey()), balanceText, totals.MediaTime)
+        Return String.Format(Translation.Translate(StringTable.TotalFormatKey()), balanceText)
+    End Function
+
+    Private Function FormatCountText() As String
+        Return String.Format(Translation.Translate(StringTable.GetCachedString711()), _bottomCount, LblBarCount.Text)
+    End Function
+
+    Private Function FormatDiscount() As String
+        Return Translation.Translate(StringTable.DiscountCaptionKey()) & StringTable.DiscountSeparator() & _discountAmount.ToString() & StringTable.GetCachedString4239() & Translation.Translate(StringTable.LimitCaptionKey()) & StringTable.Separator() & GetFirstLimit().ToString() & StringTable.GetCachedString4220()
+    End Function
+
+    Private Sub UpdateActionButtons(ByVal enabled As Boolean)
+        If GetEvalTyceCaptionLabel() Is Nothing Then Exit Sub
+
+        Dim key As String = If(enabled, StringTable.FilterOnKey(), StringTable.FilterOffKey())
+        GetEvalTyceCaptionLabel().Tag = StringTable.GetCachedString4120() & key
+        GetEvalTyceCaptionLabel().Text = Translation.Translate(key)
+
+        ' Buttons are enabled only when enabled is True and at least one result row is tagged
+        ' active.
+        Dim hasActive As Boolean = GridResult.Rows.Cast(Of DataGridViewRow).Any(Function(row As DataGridViewRow) row.Tag IsNot Nothing AndAlso CType(row.Tag, String) = StringTable.ActiveTag()) _
+                            AndAlso enabled
+
+        For Each item As ToolStripItem In New ToolStripItem() {_nextButton, _saveMenuItem, GetExcelToolButton(), GetExcelMenuItem(), GetPrintButton(), GetPrintMenuItem()}
+            ' Items not yet created are skipped.
+            If item Is Nothing Then Continue For
+            item.Enabled = hasActive
+        Next
+    End Sub
+
+    Private Sub OpenDetailsDialog(ByVal sender As Object, ByVal e As EventArgs)
+        If Not TryCommitEdit() Then Exit Sub
+
+        Dim rows As List(Of Record) = ReadRows()
+        If rows.Count = 0 Then Return
+
+        ' The dialog gets the sum of ordinals over active rows only.
+        Dim selectedTotal As Integer = rows.Where(Function(item As Record) item.IsActive()).Sum(Function(item As Record) item.GetOrdinal())
+        Using dialog As New ChartForm(rows, GetFirstLimit(), GetSecondLimit(), LblBarCount.Text, selectedTotal, LblWaste.Text, LblYield.Text, TxtOrderNumber.Text, _highlightedBars, If(_discountAmount > 0, FormatDiscount(), StringTable.EmptyValue()), _bottomCount, FormatTotalSummary(), FormatTotalText(), _hasResults)
+
+            dialog.ShowDialog(Me)
+
+        End Using
+    End Sub
+
+    Private Function GetPaymentStatus() As String
+        Dim rows = ReadRows()
+        If rows.Any(Function(item As Record) item.IsActive()) Then Return Translation.Translate(StringTable.SelectedStatusKey())
+        Return Translation.Translate(StringTable.DefaultStatusKey())
+    End Function
+
+    Private Function GetRemainingText() As String
+        Dim total As Integer = ReadRows().Where(Function(item As Record) item.IsActive()).Sum(Function(item As Record) item.GetOrdinal())
+        ' Nothing is shown when no active row has a positive ordinal.
+        If total <= 0 Then Return StringTable.EmptyValue()
+        Return StringTable.GetCachedString4240() & total.ToString() & StringTable.Separator() & Translation.Translate(StringTable.GetCachedString715()) & StringTable.CachedString1067()
+    End Function
+
+    ''' <summary>อ่าน Datagridview Row แล้ว กลายมาเป็น List.</summary>
+    Private Function ReadRows() As List(Of Record)
+        Dim items As New List(Of Record)()
+
+        For Each row As DataGridViewRow In GridResult.Rows
+            If row.IsNewRow Then Continue For
+            Dim item As New Record()
+            ' Null, blank or non-integer cells read as 0 through ToInt.
+            item.SetRank(ToInt(row.Cells(StringTable.RankColumnName()).Value))
+            item.SetDepth(ToInt(row.Cells(StringTable.GetCachedString4208()).Value))
+            item.SetOrdinal(ToInt(row.Cells(StringTable.OrdinalColumnName()).Value))
+            ' A row counts as active only when its Tag equals the active tag exactly (ordinal
+            ' comparison).
+            item.SetActive(String.Equals(CType(row.Tag, String), StringTable.ActiveTag(), StringComparison.Ordinal))
+            Dim memberCount As Integer = ToInt(row.Cells(StringTable.GetCachedString4169()).Value)
+            ' Member cells are named by prefix plus 1 to memberCount. A count of 0 or less reads
+            ' none, and non-positive members are dropped.
+            For index As Integer = 1 To memberCount
+                Dim cellValue As Object = row.Cells(StringTable.ColumnNamePrefix() & index).Value
+                Dim memberValue As Integer = ToInt(cellValue)
+                If memberValue > 0 Then item.GetMembers().Add(memberValue)
+            Next
+            items.Add(item)
+        Next
+
+        Return items
+    End Function
+
+    Private Function ToInt(ByVal value As Object) As Integer
+        Dim result As Integer
+        ' Convert.ToString turns Nothing into an empty string. TryParse then fails, so null, blank
+        ' and decimal text all give 0.
+        If Integer.TryParse(Convert.ToString(value), result) Then Return result
+        Return 0
+    End Function
+
+    Private Function ParseLong(ByVal value As String) As Long
+        Dim result As Long
+        ' กรอกว่างเปล่าเป็น 0
+        If Long.TryParse(value.Replace(StringTable.Separator(), StringTable.EmptyValue()), Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, result) Then Return result
+        If Long.TryParse(value.Replace(StringTable.Separator(), StringTable.EmptyValue()), Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, result) Then Return result
+
+        Return 0
+    End Function
+
+    Private Function ParseDouble(ByVal value As String) As Double
+        Dim result As Double
+        ' กรอกว่างเปล่าเป็น 0
+        If Double.TryParse(value.Replace(StringTable.Separator(), StringTable.EmptyValue()), Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, result) Then Return result
+        If Double.TryParse(value.Replace(StringTable.Separator(), StringTable.EmptyValue()), Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, result) Then Return result
+
+        Return 0
+    End Function
+
+    Private Sub Print(Optional ByVal toPdf As Boolean = False)
+        If Not TryCommitEdit() Then Exit Sub
+        ' Printing is refused when the only row is the new-entry row or there are no rows.
+        If GridResult.Rows.Cast(Of DataGridViewRow).All(Function(row As DataGridViewRow) row.IsNewRow) Then
+            MessageBox.Show(Translation.Translate(StringTable.NothingToPrintKey()), Translation.Translate(StringTable.PrintTitleKey()), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Using document As New PrintDocument()
+            _printDocument = document
+            document.DocumentName = StringTable.GetCachedString4241() & If(String.IsNullOrWhiteSpace(TxtOrderNumber.Text), Translation.Translate(StringTable.UntitledKey()), TxtOrderNumber.Text.Trim())
+            document.DefaultPageSettings.Margins = New Margins(45, 45, 45, 45)
+            ' Landscape is used when more than 7 visible, non-overflow columns would be printed.
+            document.DefaultPageSettings.Landscape = GridResult.Columns.Cast(Of DataGridViewColumn)().Count(Function(column As DataGridViewColumn) column.Visible AndAlso Not IsOverflowColumn(column)) > 7
+            AddHandler document.BeginPrint, AddressOf PrepareTotals
+            AddHandler document.PrintPage, AddressOf PrintPage
+
+            If toPdf Then
+                Try
+                    PdfPrinting.ExportToPdf(Me, document, If(String.IsNullOrWhiteSpace(TxtOrderNumber.Text), Translation.Translate(StringTable.UntitledKey()), TxtOrderNumber.Text.Trim()))
+                    ' The PDF path returns here. Finally still detaches the handlers and clears
+                    ' _printDocument.
+                    Return
+                Finally
+                    RemoveHandler document.BeginPrint, AddressOf PrepareTotals
+                    RemoveHandler document.PrintPage, AddressOf PrintPage
+                    _printDocument = Nothing
+                End Try
+            End If
+
+            ' The order is printer choice, then page setup, then a maximised preview. Cancelling
+            ' either of the first two ends printing.
+            Using printDialog As New PrintDialog()
+                printDialog.Document = document
+                printDialog.AllowSelection = False
+                printDialog.AllowSomePages = False
+                printDialog.UseEXDialog = True
+                If printDialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+            End Using
+
+            Using setupDialog As New PageSetupDialog()
+                setupDialog.Document = document
+                setupDialog.AllowMargins = True
+                setupDialog.AllowOrientation = True
+                setupDialog.AllowPaper = True
+                setupDialog.AllowPrinter = True
+                If setupDialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+            End Using
+
+            Using previewDialog As New PrintPreviewDialog()
+                previewDialog.Document = document
+                previewDialog.WindowState = FormWindowState.Maximized
+                previewDialog.Text = Translation.Translate(StringTable.PrintPreviewTitleKey()) & StringTable.GetCachedString4242()
+                previewDialog.ShowDialog(Me)
+            End Using
+
+            ' Handlers are detached before the Using block disposes the document.
+            RemoveHandler document.BeginPrint, AddressOf PrepareTotals
+            RemoveHandler document.PrintPage, AddressOf PrintPage
+            _printDocument = Nothing
+        End Using
+    End Sub
+
+End Class

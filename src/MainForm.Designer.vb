@@ -1,0 +1,50 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblVytaznost As Label
+    Friend WithEvents lblCalculations As Label
+    Friend WithEvents lblStatus As Label
+    Friend WithEvents lblElapsed As Label
+    Friend WithEvents lblBarLength As Label
+    Friend WithEvents lblKerf As Label
+    Friend WithEvents lblMinWaste As Label
+    Friend WithEvents lblMaxWaste As Label
+    Friend WithEvents grpEvaluation As GroupBox
+    Friend WithEvents grpOrder As GroupBox
+    Friend WithEvents grpInput As GroupBox
+    Friend WithEvents grpResult As GroupBox
+    Friend WithEvents lblEvalBarCaption As Label
+    Friend WithEvents lblEvalWasteCaption As Label
+    Friend WithEvents lblEvalWasteCountCaption As Label
+    Friend WithEvents lblEvalYieldCaption As Label
+    Friend WithEvents lblEvalCalcCaption As Label
+    Friend WithEvents lblDimCaption As Label
+    Friend WithEvents lblQtyCaption As Label
+    Friend WithEvents lblAddCaption As Label
+    Friend WithEvents lblOrderCaption As Label
+    Friend WithEvents lblNameCaption As Label
+    Friend WithEvents lblColorCaption As Label
+    Friend WithEvents mFile As ToolStripMenuItem
+    Friend WithEvents mNew As ToolStripMenuItem
+    Friend WithEvents mOpen As ToolStripMenuItem
+    Friend WithEvents mSave As ToolStripMenuItem
+    Friend WithEvents mSaveAs As ToolStripMenuItem
+    Friend WithEvents mExcel As ToolStripMenuItem
+    Friend WithEvents mPrint As ToolStripMenuItem
+    Friend WithEvents mClose As ToolStripMenuItem
+    Friend WithEvents mSettings As ToolStripMenuItem
+    Friend WithEvents mParameters As ToolStripMenuItem
+    Friend WithEvents mOptimize As ToolStripMenuItem
+    Friend WithEvents mOptimizeStart As ToolStripMenuItem
+    Friend WithEvents mOptimizeAI2 As ToolStripMenuItem
+    Friend WithEvents mOptimizeMax As ToolStripMenuItem
+    Friend WithEvents mInfo As ToolStripMenuItem
+    Friend WithEvents mAbout As ToolStripMenuItem
+    Friend WithEvents tbNew As ToolStripButton
+    Friend WithEvents tbOpen As ToolStripButton
+    Friend WithEvents tbSave As ToolStripButton
+    Friend WithEvents tbOpt As ToolStripButton
+    Friend WithEvents tbAI2 As ToolStripButton
+    Friend WithEvents tbMax As ToolStripButton
+    Friend WithEvents tbExcel As ToolStripButton
+End Class
