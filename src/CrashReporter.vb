@@ -44,11 +44,11 @@ Friend Module CrashReporter
  ''' </summary>
  Friend Function BuildErrorReport(ByVal ex As Exception) As String
   Dim builder As New System.Text.StringBuilder()
-  builder.AppendLine(StringTable.BK & Date.Now.ToString(StringTable.Bk) & StringTable.BL)
-  builder.AppendLine(StringTable.Bl & Environment.OSVersion.VersionString & If(Environment.Is64BitOperatingSystem, StringTable.BM, StringTable.u) & StringTable.Bm & Environment.Version.ToString())
+  builder.AppendLine(StringTable.BK & Date.Now.ToString(StringTable.Bk2) & StringTable.BL)
+  builder.AppendLine(StringTable.Bl2 & Environment.OSVersion.VersionString & If(Environment.Is64BitOperatingSystem, StringTable.BM, StringTable.u) & StringTable.Bm2 & Environment.Version.ToString())
   ' If reading the language or licence fails, only this line is left out of the report.
   Try
-   builder.AppendLine(StringTable.BN & RegistrySettings.LanguageCode & StringTable.Bn & LicenseManager2.GetCurrentLicense().bed.ToString())
+   builder.AppendLine(StringTable.BN & RegistrySettings.LanguageCode & StringTable.Bn2 & LicenseManager2.GetCurrentLicense().bed.ToString())
   Catch infoError As Exception
   End Try
   builder.AppendLine(If(ex Is Nothing, StringTable.BO, ex.ToString()))
@@ -79,7 +79,7 @@ Friend Module CrashReporter
     Clipboard.SetText(report)
    Catch clipboardError As Exception
    End Try
-   Dim message As String = Translation.Translate(StringTable.Bo) & Environment.NewLine & Environment.NewLine & If(ex Is Nothing, StringTable.u, ex.Message & Environment.NewLine & Environment.NewLine) & Translation.Translate(StringTable.BP) & Environment.NewLine & GetLogFilePath & Environment.NewLine & Translation.Translate(StringTable.Bp)
+   Dim message As String = Translation.Translate(StringTable.Bo2) & Environment.NewLine & Environment.NewLine & If(ex Is Nothing, StringTable.u, ex.Message & Environment.NewLine & Environment.NewLine) & Translation.Translate(StringTable.BP) & Environment.NewLine & GetLogFilePath & Environment.NewLine & Translation.Translate(StringTable.Bp2)
    If canContinue Then
     message &= Environment.NewLine & Environment.NewLine & Translation.Translate(StringTable.BQ)
     ' No ends the process at once with exit code 1. Yes keeps the program running.

@@ -6,7 +6,6 @@ Partial Public Class MainForm
     Inherits Form
 
     Private _blinkTimer As Timer
-    Private Shared ReadOnly LengthYieldTable As (Integer, Integer)()
 
     Private Sub AddHelpMenuItem()
         Dim tutorialItem = New ToolStripMenuItem(Translation.Translate(StringTable.TutorialMenuText()), Nothing, Sub(sender, e) StartTutorial(True)) With {.Tag = StringTable.GetCachedString4152()}

@@ -197,7 +197,7 @@ Partial Public Class MainForm
                 y += 10
                 g.DrawString(Translation.Translate(StringTable.Cz()), headerFont, textBrush, leftX, y)
                 y += 19
-                Dim summaryLines As String() = {GetPaymentStatus() & StringTable.au() & Me.LblBarCount.Text & StringTable.k() & Translation.Translate(StringTable.aV()) & GetRemainingText(), Translation.Translate(StringTable.cb()) & StringTable.au() & Me.LblWaste.Text & StringTable.aX() & Translation.Translate(StringTable.cc()) & StringTable.au() & Me.LblWasteCount.Text & StringTable.k() & Translation.Translate(StringTable.aV()), Translation.Translate(StringTable.cd()) & StringTable.au() & Me.LblYield.Text & StringTable.aY() & Translation.Translate(StringTable.Cc()) & StringTable.au() & Me.GetCalculationsLabel().Text, FormatTotalSummary()}
+                Dim summaryLines As String() = {GetPaymentStatus() & StringTable.au() & Me.LblBarCount.Text & StringTable.k() & Translation.Translate(StringTable.aV2()) & GetRemainingText(), Translation.Translate(StringTable.cb()) & StringTable.au() & Me.LblWaste.Text & StringTable.aX() & Translation.Translate(StringTable.cc()) & StringTable.au() & Me.LblWasteCount.Text & StringTable.k() & Translation.Translate(StringTable.aV2()), Translation.Translate(StringTable.cd2()) & StringTable.au() & Me.LblYield.Text & StringTable.aY2() & Translation.Translate(StringTable.Cc2()) & StringTable.au() & Me.GetCalculationsLabel().Text, FormatTotalSummary()}
 
                 For Each line In summaryLines
                     g.DrawString(line, textFont, textBrush, New RectangleF(leftX, y, area.Width, 16), leftFormat)
@@ -289,7 +289,7 @@ Partial Public Class MainForm
                 For index As Integer = 0 To _resultBars.Count - 1
                     Dim rec = _resultBars(index)
                     Dim length As Integer = If(rec.GetDepth() > 0, rec.GetDepth(), fallbackLength)
-                    Dim label = String.Concat((index + 1).ToString(), StringTable.GetCachedString4245(), rec.GetRank().ToString(), StringTable.GetCachedString4246(), length.ToString(), StringTable.GetCachedString4247(), Translation.Translate(If(rec.IsActive(), StringTable.Bg(), StringTable.BG())))
+                    Dim label = String.Concat((index + 1).ToString(), StringTable.GetCachedString4245(), rec.GetRank().ToString(), StringTable.GetCachedString4246(), length.ToString(), StringTable.GetCachedString4247(), Translation.Translate(If(rec.IsActive(), StringTable.Bg(), StringTable.BG2())))
                     labelWidth = Math.Max(labelWidth, g.MeasureString(label, boldFont).Width + 12.0F)
                 Next
 
@@ -314,7 +314,7 @@ Partial Public Class MainForm
                         ' A depth of zero or less falls back to the second limit, the same rule
                         ' used for the scale and labels.
                         Dim barLength As Integer = If(bar.GetDepth() > 0, bar.GetDepth(), fallbackLength)
-                        Dim state = Translation.Translate(If(bar.IsActive(), StringTable.Bg(), StringTable.BG()))
+                        Dim state = Translation.Translate(If(bar.IsActive(), StringTable.Bg(), StringTable.BG2()))
                         Dim caption = String.Concat((_resultIndex + 1).ToString(), StringTable.GetCachedString4245(), bar.GetRank().ToString(), StringTable.GetCachedString4246(), barLength.ToString(), StringTable.GetCachedString4247(), state)
                         g.DrawString(caption, If(bar.IsActive(), boldFont, textFont), textBrush, New RectangleF(leftX, y, labelWidth - 6, barHeight), leftFormat)
 
@@ -434,13 +434,13 @@ Partial Public Class MainForm
         Select Case If(RegistrySettings.LanguageCode, StringTable.aG()).ToLowerInvariant()
             Case StringTable.aH()
                 prefix = StringTable.GetCachedString4249()
-            Case StringTable.ah(), StringTable.aI()
+            Case StringTable.ah2(), StringTable.aI()
                 prefix = StringTable.GetCachedString4250()
-            Case StringTable.ai()
+            Case StringTable.ai2()
                 prefix = StringTable.GetCachedString4251()
             Case StringTable.aJ()
                 prefix = StringTable.GetCachedString4252()
-            Case StringTable.aj()
+            Case StringTable.aj2()
                 prefix = StringTable.GetCachedString4251()
             Case Else
                 prefix = StringTable.GetCachedString4253()
@@ -460,7 +460,7 @@ Partial Public Class MainForm
         }
 
         Try
-            g.DrawString(Translation.Translate(StringTable.BJ()) & StringTable.k() & _pageNumber.ToString(), footerFont, Brushes.DimGray, New RectangleF(area.Left, footerY, area.Width, 14), rightFormat)
+            g.DrawString(Translation.Translate(StringTable.BJ2()) & StringTable.k() & _pageNumber.ToString(), footerFont, Brushes.DimGray, New RectangleF(area.Left, footerY, area.Width, 14), rightFormat)
         Finally
             rightFormat.Dispose()
         End Try
@@ -515,6 +515,6 @@ Partial Public Class MainForm
     Private Function GetSummaryLine(result As AllocationResult) As String
         ' The first total is the sum of fulfilled and unfulfilled, so the three figures always add
         ' up.
-        Return Translation.Translate(StringTable.Fw()) & StringTable.au() & (result.FulfilledTotal + result.UnfulfilledTotal).ToString() & StringTable.k() & Translation.Translate(StringTable.aV()) & StringTable.CachedString1066 & Translation.Translate(StringTable.Fx()) & StringTable.k() & result.FulfilledTotal.ToString() & StringTable.k() & Translation.Translate(StringTable.aV()) & StringTable.GetCachedString4255() & Translation.Translate(StringTable.Fy()) & StringTable.k() & result.UnfulfilledTotal.ToString() & StringTable.k() & Translation.Translate(StringTable.aV()) & StringTable.CachedString1067
+        Return Translation.Translate(StringTable.Fw()) & StringTable.au() & (result.FulfilledTotal + result.UnfulfilledTotal).ToString() & StringTable.k() & Translation.Translate(StringTable.aV2()) & StringTable.CachedString1066 & Translation.Translate(StringTable.Fx()) & StringTable.k() & result.FulfilledTotal.ToString() & StringTable.k() & Translation.Translate(StringTable.aV2()) & StringTable.GetCachedString4255() & Translation.Translate(StringTable.Fy()) & StringTable.k() & result.UnfulfilledTotal.ToString() & StringTable.k() & Translation.Translate(StringTable.aV2()) & StringTable.CachedString1067
     End Function
 End Class

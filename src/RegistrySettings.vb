@@ -19,8 +19,8 @@ Module RegistrySettings
     Friend PendingPath As String = Text.StringTable.u()
     Friend LastSavedPath As String = Text.StringTable.u()
     Friend RecentItems As New List(Of String)()
-    Private ReadOnly ValidLanguageCodes As String() = {Text.StringTable.aG(), Text.StringTable.ag(), Text.StringTable.aH(), Text.StringTable.ah(), Text.StringTable.aI(), Text.StringTable.ai(),
-        Text.StringTable.aJ(), Text.StringTable.aj()}
+    Private ReadOnly ValidLanguageCodes As String() = {Text.StringTable.aG(), Text.StringTable.ag2(), Text.StringTable.aH(), Text.StringTable.ah2(), Text.StringTable.aI(), Text.StringTable.ai2(),
+        Text.StringTable.aJ(), Text.StringTable.aj2()}
 
     Friend Sub LoadSettings()
         Using Optimalizacia As RegistryKey = Registry.CurrentUser.OpenSubKey(Text.StringTable.aC())
@@ -30,24 +30,24 @@ Module RegistrySettings
             End If
 
             ChunkSize = ReadInt(Optimalizacia, Text.StringTable.aK(), ChunkSize)
-            ExtraSlots = ReadInt(Optimalizacia, Text.StringTable.ak(), ExtraSlots)
+            ExtraSlots = ReadInt(Optimalizacia, Text.StringTable.ak2(), ExtraSlots)
             MinimumGap = ReadInt(Optimalizacia, Text.StringTable.aL(), MinimumGap)
-            TotalCapacity = ReadInt(Optimalizacia, Text.StringTable.al(), TotalCapacity)
+            TotalCapacity = ReadInt(Optimalizacia, Text.StringTable.al2(), TotalCapacity)
             ShowPreview = ReadInt(Optimalizacia, Text.StringTable.aM(), If(ShowPreview, 1, 0)) <> 0
-            ShowNotifications = ReadInt(Optimalizacia, Text.StringTable.am(), If(ShowNotifications, 1, 0)) <> 0
+            ShowNotifications = ReadInt(Optimalizacia, Text.StringTable.am2(), If(ShowNotifications, 1, 0)) <> 0
             ' A missing value turns the dark theme off, rather than keeping the current field as
             ' the other flags do.
             UseDarkTheme = ReadInt(Optimalizacia, Text.StringTable.aN(), 0) <> 0
             ' The code is trimmed and lowercased before the check. An unknown code falls back to
             ' the first entry of ValidLanguageCodes.
-            LanguageCode = Convert.ToString(Optimalizacia.GetValue(Text.StringTable.an(), LanguageCode)).Trim().ToLowerInvariant()
+            LanguageCode = Convert.ToString(Optimalizacia.GetValue(Text.StringTable.an2(), LanguageCode)).Trim().ToLowerInvariant()
             If Not ValidLanguageCodes.Contains(LanguageCode) Then
                 LanguageCode = Text.StringTable.aG()
             End If
             ' Only exactly 1 counts as on here, while the other flags treat any nonzero value as
             ' on.
             StartMinimized = Convert.ToInt32(Optimalizacia.GetValue(Text.StringTable.aO(), 0)) = 1
-            LastSavedPath = Convert.ToString(Optimalizacia.GetValue(Text.StringTable.ao(), Text.StringTable.u())).Trim()
+            LastSavedPath = Convert.ToString(Optimalizacia.GetValue(Text.StringTable.ao2(), Text.StringTable.u())).Trim()
             RecentItems.Clear()
             ' A value stored as anything but a string array gives Nothing, and the list then stays
             ' empty.
@@ -77,7 +77,7 @@ Module RegistrySettings
             ' missing value, and any other failure is swallowed so loading still completes.
             PendingUpdate = Text.StringTable.u()
             Try
-                Optimalizacia.DeleteValue(Text.StringTable.ap(), False)
+                Optimalizacia.DeleteValue(Text.StringTable.ap2(), False)
             Catch
             End Try
         End Using
@@ -89,16 +89,16 @@ Module RegistrySettings
     ''' </summary>
     Private Sub LoadLegacySettings()
         Try
-            Using Optimalizacia As RegistryKey = Registry.CurrentUser.OpenSubKey(Text.StringTable.aQ())
+            Using Optimalizacia As RegistryKey = Registry.CurrentUser.OpenSubKey(Text.StringTable.aQ2())
                 If Optimalizacia Is Nothing Then Return
 
-                TotalCapacity = ReadInt(Optimalizacia, Text.StringTable.al(), TotalCapacity)
+                TotalCapacity = ReadInt(Optimalizacia, Text.StringTable.al2(), TotalCapacity)
                 MinimumGap = ReadInt(Optimalizacia, Text.StringTable.aL(), MinimumGap)
                 ChunkSize = ReadInt(Optimalizacia, Text.StringTable.aK(), ChunkSize)
                 ShowPreview = ReadInt(Optimalizacia, Text.StringTable.aM(), If(ShowPreview, 1, 0)) <> 0
-                ShowNotifications = ReadInt(Optimalizacia, Text.StringTable.am(), If(ShowNotifications, 1, 0)) <> 0
+                ShowNotifications = ReadInt(Optimalizacia, Text.StringTable.am2(), If(ShowNotifications, 1, 0)) <> 0
 
-                Dim var As String = Convert.ToString(Optimalizacia.GetValue(Text.StringTable.an(), LanguageCode)).Trim().ToLowerInvariant()
+                Dim var As String = Convert.ToString(Optimalizacia.GetValue(Text.StringTable.an2(), LanguageCode)).Trim().ToLowerInvariant()
                 ' An invalid legacy code keeps the current LanguageCode instead of resetting it.
                 If ValidLanguageCodes.Contains(var) Then LanguageCode = var
             End Using
@@ -113,18 +113,18 @@ Module RegistrySettings
     Friend Sub SaveSettings()
         Using Optimalizacia As RegistryKey = Registry.CurrentUser.CreateSubKey(Text.StringTable.aC())
             Optimalizacia.SetValue(Text.StringTable.aK(), ChunkSize)
-            Optimalizacia.SetValue(Text.StringTable.ak(), ExtraSlots)
+            Optimalizacia.SetValue(Text.StringTable.ak2(), ExtraSlots)
             Optimalizacia.SetValue(Text.StringTable.aL(), MinimumGap)
-            Optimalizacia.SetValue(Text.StringTable.al(), TotalCapacity)
+            Optimalizacia.SetValue(Text.StringTable.al2(), TotalCapacity)
             Optimalizacia.SetValue(Text.StringTable.aM(), If(ShowPreview, 1, 0))
-            Optimalizacia.SetValue(Text.StringTable.am(), If(ShowNotifications, 1, 0))
+            Optimalizacia.SetValue(Text.StringTable.am2(), If(ShowNotifications, 1, 0))
             Optimalizacia.SetValue(Text.StringTable.aN(), If(UseDarkTheme, 1, 0))
-            Optimalizacia.SetValue(Text.StringTable.an(), LanguageCode)
+            Optimalizacia.SetValue(Text.StringTable.an2(), LanguageCode)
             Optimalizacia.SetValue(Text.StringTable.aO(), If(StartMinimized, 1, 0))
             ' SetValue does not accept Nothing, so an empty path is stored instead.
-            Optimalizacia.SetValue(Text.StringTable.ao(), If(LastSavedPath, Text.StringTable.u()))
+            Optimalizacia.SetValue(Text.StringTable.ao2(), If(LastSavedPath, Text.StringTable.u()))
             Optimalizacia.SetValue(Text.StringTable.aP(), RecentItems.ToArray(), RegistryValueKind.MultiString)
-            Optimalizacia.DeleteValue(Text.StringTable.ap(), False)
+            Optimalizacia.DeleteValue(Text.StringTable.ap2(), False)
         End Using
     End Sub
 

@@ -1,0 +1,2 @@
+Friend NotInheritable Class AllocationResult
+End Class
