@@ -283,13 +283,13 @@ Partial Public Class MainForm
             ToolStrip.Items.Insert(ToolStrip.Items.IndexOf(GetMaxToolButton()) + 1, _nextButton)
         End If
 
-        If _saveMenuItem Is Nothing Then
-            _saveMenuItem = New ToolStripMenuItem(Translation.Translate(StringTable.NextToolTip())) With {
+        If _nextMenuItem Is Nothing Then
+            _nextMenuItem = New ToolStripMenuItem(Translation.Translate(StringTable.NextToolTip())) With {
                 .Tag = StringTable.GetCachedString4201(),
                 .Enabled = False
             }
-            AddHandler _saveMenuItem.Click, AddressOf OpenDetailsDialog
-            GetOptimizeMenuItem().DropDownItems.Insert(GetOptimizeMenuItem().DropDownItems.IndexOf(GetOptimizeMaxMenuItem()) + 1, _saveMenuItem)
+            AddHandler _nextMenuItem.Click, AddressOf OpenDetailsDialog
+            GetOptimizeMenuItem().DropDownItems.Insert(GetOptimizeMenuItem().DropDownItems.IndexOf(GetOptimizeMaxMenuItem()) + 1, _nextMenuItem)
         End If
 
         If _primaryButton Is Nothing Then

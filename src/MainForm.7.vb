@@ -415,7 +415,7 @@ Partial Public Class MainForm
         Dim hasActive As Boolean = GridResult.Rows.Cast(Of DataGridViewRow).Any(Function(row As DataGridViewRow) row.Tag IsNot Nothing AndAlso CType(row.Tag, String) = StringTable.ActiveTag()) _
                             AndAlso enabled
 
-        For Each item As ToolStripItem In New ToolStripItem() {_nextButton, _saveMenuItem, GetExcelToolButton(), GetExcelMenuItem(), GetPrintButton(), GetPrintMenuItem()}
+        For Each item As ToolStripItem In New ToolStripItem() {_nextButton, _nextMenuItem, GetExcelToolButton(), GetExcelMenuItem(), GetPrintButton(), GetPrintMenuItem()}
             ' Items not yet created are skipped.
             If item Is Nothing Then Continue For
             item.Enabled = hasActive

@@ -82,7 +82,7 @@ Partial Public Class MainForm
     Private _fileLabel As ToolStripLabel
     Private _primaryButton As ToolStripButton
     Private _nextButton As ToolStripButton
-    Private _saveMenuItem As ToolStripMenuItem
+    Private _nextMenuItem As ToolStripMenuItem
     Private _mnuSaveItem As ToolStripMenuItem
     Private _currentDocument As Node
     Private _inputRowCount As Integer
