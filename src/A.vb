@@ -190,11 +190,8 @@ Namespace Global.App2
     Public Module Program
         <STAThread>
         Public Sub Main()
-            ' Registers the legacy code-page encodings, which .NET does not provide by default.
-            System.Text.Encoding.RegisterProvider(System.Text.CodePagesEncodingProvider.Instance)
             Application.EnableVisualStyles()
             Application.SetCompatibleTextRenderingDefault(False)
-            Application.SetHighDpiMode(HighDpiMode.DpiUnawareGdiScaled)
             CrashReporter.RegisterExceptionHandlers()
             RegistrySettings.LoadSettings()
             ' When StartMinimized is set the agreement is skipped. Declining ends the program

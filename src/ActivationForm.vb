@@ -62,7 +62,7 @@ Friend Class ActivationForm
         ' normalisation.
         keyTextBox.CharacterCasing = CharacterCasing.Upper
         keyTextBox.MaxLength = 40
-        keyTextBox.PlaceholderText = StringTable.GetKeyPlaceholderText()
+        Call New ToolTip().SetToolTip(keyTextBox, StringTable.GetKeyPlaceholderText())
         keyTextBox.Margin = New Padding(0, 0, 8, 0)
         activateButton.Text = Translation.Translate(StringTable.GetActivateButtonText())
         activateButton.AutoSize = True

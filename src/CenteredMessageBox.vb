@@ -74,6 +74,12 @@ Partial Module CenteredMessageBox
         End Try
     End Function
 
+    Private Sub RemoveHook()
+        If hookHandle <> IntPtr.Zero Then UnhookWindowsHookEx(hookHandle)
+        hookHandle = IntPtr.Zero
+        ownerForm = Nothing
+    End Sub
+
     Private Function HookCallback(nCode As Integer, wParam As IntPtr, lParam As IntPtr) As IntPtr
         ' The handle is captured before RemoveHook so the chain call still receives it.
         Dim previousHook = hookHandle

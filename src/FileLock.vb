@@ -268,7 +268,7 @@ Friend NotInheritable Class FileLock
                        token,
                        Environment.MachineName,
                        Environment.UserName,
-                       Environment.ProcessId.ToString(Globalization.CultureInfo.InvariantCulture),
+                       Process.GetCurrentProcess().Id.ToString(Globalization.CultureInfo.InvariantCulture),
                        createdUtc.ToString(StringTable.GetCachedString4313(), Globalization.CultureInfo.InvariantCulture))
   End Function
 
@@ -344,7 +344,7 @@ Friend NotInheritable Class FileLock
       If lockAge.TotalSeconds > 15 AndAlso
          StringComparer.OrdinalIgnoreCase.Equals(lockInfo.Title, Environment.MachineName) AndAlso
          lockInfo.Version > 0 Then
-        If lockInfo.Version = Environment.ProcessId Then
+        If lockInfo.Version = Process.GetCurrentProcess().Id Then
           ' A lock left by this same process is never reclaimed by this check.
           Return False
         End If

@@ -128,13 +128,12 @@ Friend Class FolderChoiceDialog
     Private Sub BrowseButtonClick(ByVal sender As Object, ByVal e As EventArgs)
         Using folderBrowserDialog As FolderBrowserDialog = New FolderBrowserDialog() With {
             .Description = Translation.Translate(StringTable.GetCachedString743()),
-            .UseDescriptionForTitle = True,
             .ShowNewFolderButton = True
         }
             ' The folder browser opens at the typed path when there is one. Otherwise it keeps its
             ' own starting folder.
             If Not String.IsNullOrWhiteSpace(_pathTextBox.Text) Then
-                folderBrowserDialog.InitialDirectory = _pathTextBox.Text.Trim()
+                folderBrowserDialog.SelectedPath = _pathTextBox.Text.Trim()
             End If
 
             ' Cancelling the browser leaves the typed path unchanged.

@@ -1,4 +1,6 @@
-Imports System.Security.Cryptography
+Imports Org.BouncyCastle.Crypto
+Imports Org.BouncyCastle.OpenSsl
+Imports Org.BouncyCastle.Security
 Imports System.Text
 Imports System.Text.Json
 Imports App.Text
@@ -6,6 +8,8 @@ Imports App.Text
 Module LicenseFile
     Private Const DefaultPublicKey As String = "MFkwEwYHKoZIzj0CAQYIKoZIzj0DAQcDQgAE7iofouqFyMssFd0goFZ8RvDVaEpMinYSuHbFK4dm0UD4V1GHDkE3qrF4JtR18yHb9kFmLTtfH+e6xrg+4c3qag=="
     Friend PublicKeyOverride As String = Nothing
+    ' ECDSA over SHA-256 with a DER signature, through BouncyCastle because Mono has no ECDsa.
+    Private Const SignatureAlgorithm As String = "SHA-256withECDSA"
 
     Friend Enum LicenseStatus
         Valid
@@ -46,10 +50,10 @@ Module LicenseFile
         ' Any failure during key import or verification, including a malformed DER signature, is
         ' reported as BadSignature rather than Malformed.
         Try
-            Using verifier As ECDsa = ECDsa.Create()
-                verifier.ImportSubjectPublicKeyInfo(Convert.FromBase64String(If(PublicKeyOverride, StringTable.CachedString1135())), Nothing)
-                If Not verifier.VerifyData(payload, signature, HashAlgorithmName.SHA256, DSASignatureFormat.Rfc3279DerSequence) Then Return LicenseStatus.BadSignature
-            End Using
+            Dim verifier As ISigner = SignerUtilities.GetSigner(SignatureAlgorithm)
+            verifier.Init(False, PublicKeyFactory.CreateKey(Convert.FromBase64String(If(PublicKeyOverride, StringTable.CachedString1135()))))
+            verifier.BlockUpdate(payload, 0, payload.Length)
+            If Not verifier.VerifySignature(signature) Then Return LicenseStatus.BadSignature
         Catch
             Return LicenseStatus.BadSignature
         End Try
@@ -71,11 +75,12 @@ Module LicenseFile
     Friend Function SignLicense(info As LicenseInfo, privateKeyPem As String) As String
         Dim payload() As Byte = JsonSerializer.SerializeToUtf8Bytes(info, JsonOptions)
         Dim signature() As Byte
-        Using signer As ECDsa = ECDsa.Create()
-            ' Invalid PEM throws here and is not caught.
-            signer.ImportFromPem(privateKeyPem)
-            signature = signer.SignData(payload, HashAlgorithmName.SHA256, DSASignatureFormat.Rfc3279DerSequence)
-        End Using
+        ' Invalid PEM throws here and is not caught.
+        Dim pemKey As Object = New PemReader(New System.IO.StringReader(privateKeyPem)).ReadObject()
+        Dim signer As ISigner = SignerUtilities.GetSigner(SignatureAlgorithm)
+        signer.Init(True, If(TryCast(pemKey, AsymmetricCipherKeyPair)?.Private, DirectCast(pemKey, AsymmetricKeyParameter)))
+        signer.BlockUpdate(payload, 0, payload.Length)
+        signature = signer.GenerateSignature()
         Dim builder As New StringBuilder()
         builder.AppendLine(StringTable.CachedString1136())
         builder.AppendLine(StringTable.CachedString1137() & info.Customer)

@@ -4,15 +4,15 @@ Imports App.Text
 Partial Public Class MainForm
     Inherits Form
 
-    Private Async Sub OnRunSearchClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Async Sub OnRunSearchClick(ByVal sender As Object, ByVal e As EventArgs) Handles MaxToolButton.Click, OptimizeMaxMenuItem.Click
         Await SetBusyStateAsync(False, False, True)
     End Sub
 
-    Private Async Sub OnRunPlainSearchClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Async Sub OnRunPlainSearchClick(ByVal sender As Object, ByVal e As EventArgs) Handles OptToolButton.Click
         Await SetBusyStateAsync(False, False, False)
     End Sub
 
-    Private Async Sub OnRunCompactSearchClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Async Sub OnRunCompactSearchClick(ByVal sender As Object, ByVal e As EventArgs) Handles AI2ToolButton.Click
         Await SetBusyStateAsync(False, True, False)
     End Sub
 

@@ -107,7 +107,7 @@ Partial Public Class MainForm
         GetStatusLabel().Text = _displayText
     End Sub
 
-    Private Sub OnInputKeyDown(sender As Object, e As EventArgs)
+    Private Sub OnInputKeyDown(sender As Object, e As EventArgs) Handles NewMenuItem.Click, NewToolButton.Click
         ' AndAlso short-circuits. Nothing happens while busy, and the save prompt appears only
         ' after the pending edit commits. Any False leaves the current list untouched.
         If Not _isBusy AndAlso TryCommitEdit() AndAlso ConfirmRowSave() Then
@@ -115,7 +115,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnSecondaryKeyDown(sender As Object, e As EventArgs)
+    Private Sub OnSecondaryKeyDown(sender As Object, e As EventArgs) Handles OpenMenuItem.Click, OpenToolButton.Click
         ' This uses the same guard chain as clearing, so an unsaved list is confirmed before
         ' another file replaces it.
         If Not _isBusy AndAlso TryCommitEdit() AndAlso ConfirmRowSave() Then
@@ -123,39 +123,39 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnFilterOff(sender As Object, e As EventArgs)
+    Private Sub OnFilterOff(sender As Object, e As EventArgs) Handles SaveMenuItem.Click, SaveToolButton.Click
         SaveFile(False)
     End Sub
 
-    Private Sub OnFilterOn(sender As Object, e As EventArgs)
+    Private Sub OnFilterOn(sender As Object, e As EventArgs) Handles SaveAsMenuItem.Click
         SaveFile(True)
     End Sub
 
-    Private Sub OnRefreshClick(sender As Object, e As EventArgs)
+    Private Sub OnRefreshClick(sender As Object, e As EventArgs) Handles ExcelMenuItem.Click, tbExcel.Click
         OpenInViewer()
     End Sub
 
-    Private Sub OnEditOff(sender As Object, e As EventArgs)
+    Private Sub OnEditOff(sender As Object, e As EventArgs) Handles PrintMenuItem.Click, printButton.Click
         Print(False)
     End Sub
 
-    Private Sub OnFormClose(sender As Object, e As EventArgs)
+    Private Sub OnFormClose(sender As Object, e As EventArgs) Handles CloseMenuItem.Click
         Close()
     End Sub
 
-    Private Sub OnCancelClick(sender As Object, e As EventArgs)
+    Private Sub OnCancelClick(sender As Object, e As EventArgs) Handles ParametersMenuItem.Click, paramsButton.Click
         OpenSettings()
     End Sub
 
-    Private Sub OnSaveMenuClick(sender As Object, e As EventArgs)
+    Private Sub OnSaveMenuClick(sender As Object, e As EventArgs) Handles OptimizeStartMenuItem.Click
         OnStartAsync(sender, e)
     End Sub
 
-    Private Sub OnOpenMenuClick(sender As Object, e As EventArgs)
+    Private Sub OnOpenMenuClick(sender As Object, e As EventArgs) Handles OptimizeAI2MenuItem.Click
         OnRefreshAsync2(sender, e)
     End Sub
 
-    Private Sub OnAboutClick(sender As Object, e As EventArgs)
+    Private Sub OnAboutClick(sender As Object, e As EventArgs) Handles AboutMenuItem.Click, aboutButton.Click
         ShowAboutMessage()
     End Sub
 
@@ -376,7 +376,7 @@ Partial Public Class MainForm
             }
             For Each entry As String In New String() {StringTable.CachedString1147(), StringTable.CachedString1148(), StringTable.CachedString1149(), StringTable.CachedString1150(), StringTable.CachedString1151(), StringTable.CachedString1152(), StringTable.CachedString1153(), StringTable.CachedString1154()}
                 ' Each entry is "code|caption". An entry without "|" would make parts(1) throw.
-                Dim parts As String() = entry.Split("|"c, StringSplitOptions.None)
+                Dim parts As String() = entry.Split(New Char() {"|"c}, StringSplitOptions.None)
                 Dim code As String = parts(0)
                 Dim caption As String = parts(1)
                 Dim languageItem = New ToolStripMenuItem(caption) With {
@@ -448,6 +448,50 @@ Partial Public Class MainForm
         MenuStrip.Items.AddRange(New ToolStripItem() {fileMenu, editMenu, runMenu, helpMenu})
         MainMenuStrip = MenuStrip
         Controls.Add(MenuStrip)
+    End Sub
+
+    Private Sub RefreshSelection()
+        OnInputKeyDown(Nothing, EventArgs.Empty)
+    End Sub
+
+    Private Sub ClearSelection2()
+        OnSecondaryKeyDown(Nothing, EventArgs.Empty)
+    End Sub
+
+    Private Sub OpenDetails()
+        SaveFile(False)
+    End Sub
+
+    Private Sub CloseDetails()
+        Close()
+    End Sub
+
+    Private Sub ExportData()
+        OpenInViewer()
+    End Sub
+
+    Private Sub CancelEdit()
+        Print(False)
+    End Sub
+
+    Private Sub ExitApplication()
+        Close()
+    End Sub
+
+    Private Sub RefreshGrid()
+        OpenSettings()
+    End Sub
+
+    Private Sub ShowHelp()
+        OnStartAsync(Nothing, EventArgs.Empty)
+    End Sub
+
+    Private Sub PrintReport()
+        OnRefreshAsync2(Nothing, EventArgs.Empty)
+    End Sub
+
+    Private Sub SaveAll()
+        ShowAboutMessage()
     End Sub
 
     Private Sub BuildToolStrip()

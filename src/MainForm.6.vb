@@ -279,7 +279,7 @@ Partial Public Class MainForm
 #End Region
 
 #Region " Update UI pre BG thread"
-    Private Sub OnCancelRequested(be As Object, bf As EventArgs)
+    Private Sub OnCancelRequested(be As Object, bf As EventArgs) Handles BtnCancelOptimization.Click
 
         If Not _isBusy Then Exit Sub
 

@@ -289,27 +289,27 @@ Partial Public Class MainForm
 
         Dim allocation As AllocationResult = BuildReportData()
         Dim entry As New RecordEntry()
-        entry.Name(TxtOrderNumber.Text.Trim())
-        entry.Title(TxtName.Text.Trim())
-        entry.Label(TxtColor.Text.Trim())
-        entry.Date(Date.Today)
-        entry.Count(GetSecondLimit())
-        entry.Index(GetFirstLimit())
-        entry.Level(_highlightedBars)
-        entry.Code(If(_discountAmount > 0, FormatDiscount(), StringTable.EmptyValue()))
-        entry.Total(RegistrySettings.ChunkSize)
-        entry.Items(rows)
-        entry.Ratio(ParseDouble(LblYield.Text))
-        entry.Size(ParseLong(LblWaste.Text))
-        entry.Step(_bottomCount)
-        entry.Items(GetGroupedCounts())
-        entry.Options(allocation)
-        entry.Summary(GetSubtitle(allocation))
-        entry.Note(GetFilterText(allocation))
-        entry.Path(_customFilter)
-        entry.Ranges(counts.ToList())
-        entry.Active(_hasResults)
-        entry.Tag(FormatTotalSummary())
+        entry.Name = TxtOrderNumber.Text.Trim()
+        entry.Title = TxtName.Text.Trim()
+        entry.Label = TxtColor.Text.Trim()
+        entry.Date = Date.Today
+        entry.Count = GetSecondLimit()
+        entry.Index = GetFirstLimit()
+        entry.Level = _highlightedBars
+        entry.Code = If(_discountAmount > 0, FormatDiscount(), StringTable.EmptyValue())
+        entry.Total = RegistrySettings.ChunkSize
+        entry.Items = rows
+        entry.Ratio = ParseDouble(LblYield.Text)
+        entry.Size = ParseLong(LblWaste.Text)
+        entry.Step = _bottomCount
+        entry.Pairs = GetGroupedCounts()
+        entry.Options = allocation
+        entry.Summary = GetSubtitle(allocation)
+        entry.Note = GetFilterText(allocation)
+        entry.Path = _customFilter
+        entry.Ranges = counts.ToList()
+        entry.Active = _hasResults
+        entry.Tag = FormatTotalSummary()
 
         WorkbookBuilder.SaveWorkbook(filePath, entry)
     End Sub

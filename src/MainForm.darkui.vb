@@ -111,6 +111,10 @@ Partial Public Class MainForm
 
         Public Event Dismissed As DismissHandler
 
+        Public Sub AddDismissHandler(ByVal handler As DismissHandler)
+            AddHandler Dismissed, handler
+        End Sub
+
         Private ReadOnly _owner As MainForm
         Private ReadOnly _contentPanel As TableLayoutPanel
         Private ReadOnly _buttonPanel As FlowLayoutPanel

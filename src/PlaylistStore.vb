@@ -240,7 +240,7 @@ Friend Module PlaylistStore
                                    TypeOf ex Is UnauthorizedAccessException
           ' On filesystems or network shares where File.Replace is unavailable,
           ' fall back to Move with overwrite.
-          IO.File.Move(tempPath, stock.FilePath, True)
+          My.Computer.FileSystem.MoveFile(tempPath, stock.FilePath, True)
         End Try
       Else
         IO.File.Move(tempPath, stock.FilePath)

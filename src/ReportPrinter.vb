@@ -4,6 +4,7 @@ Imports App.Text
 ''' Формує документ для друку звіту за групами записів
 ''' </summary>
 Friend NotInheritable Class ReportPrinter
+    Private Delegate Sub Callback()
     Private Shared ReadOnly gridColor As Color = Color.FromArgb(210, 214, 220)
     Private Shared ReadOnly headerFillColor As Color = Color.FromArgb(243, 245, 247)
     Private Shared ReadOnly accentColor As Color = Color.FromArgb(77, 124, 15)
