@@ -529,10 +529,10 @@ Partial Public Class MainForm
         End If
         Dim license = LicenseManager2.GetCurrentLicense()
         Select Case license.Status
-            Case LicenseStatus.Licensed
+            Case MachineStatus.Licensed
                 _statusLabel.Text = Translation.Translate(StringTable.LicensedToText()) & StringTable.Separator() & license.Details.OwnerName
                 _statusLabel.LinkColor = Color.FromArgb(40, 90, 50)
-            Case LicenseStatus.Trial
+            Case MachineStatus.Trial
                 _statusLabel.Text = String.Format(Translation.Translate(StringTable.TrialFormat()), license.DaysRemaining)
                 _statusLabel.LinkColor = Color.FromArgb(160, 90, 0)
             Case Else
@@ -540,7 +540,7 @@ Partial Public Class MainForm
                 _statusLabel.LinkColor = Color.Firebrick
         End Select
 
-        If license.Status = LicenseStatus.Licensed AndAlso LicenseManager2.GetLastKnownKey() <> StringTable.EmptyText() Then
+        If license.Status = MachineStatus.Licensed AndAlso LicenseManager2.GetLastKnownKey() <> StringTable.EmptyText() Then
             _statusLabel.Text = Translation.Translate(StringTable.GetCachedString971())
             _statusLabel.LinkColor = Color.Firebrick
         End If
@@ -553,12 +553,12 @@ Partial Public Class MainForm
     Private Function BuildStatusText() As String
         Dim license = LicenseManager2.GetCurrentLicense()
         Select Case license.Status
-            Case LicenseStatus.Licensed
+            Case MachineStatus.Licensed
                 ' The invariant culture keeps the date text the same whatever the user's regional
                 ' settings are.
                 Return Translation.Translate(StringTable.LicensedToText()) & StringTable.Separator() & license.Details.OwnerName & Environment.NewLine &
                        Translation.Translate(StringTable.ValidUntilText()) & StringTable.Separator() & license.Details.GetExpiryDate().ToString(StringTable.DateFormat(), CultureInfo.InvariantCulture)
-            Case LicenseStatus.Trial
+            Case MachineStatus.Trial
                 Return String.Format(Translation.Translate(StringTable.TrialFormat()), license.DaysRemaining)
             Case Else
                 Return Translation.Translate(StringTable.GetCachedString957())

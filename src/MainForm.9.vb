@@ -207,7 +207,7 @@ Partial Public Class MainForm
         ' The server trial message is fetched only for trials with a subscription in Active or
         ' Grace status.
         Dim showMessage As Boolean = license.IsTrial() AndAlso license.Subscription IsNot Nothing AndAlso (
-                license.Status = LicenseStatus.Active OrElse license.Status = LicenseStatus.Grace)
+                license.Status = MachineStatus.Active OrElse license.Status = MachineStatus.Grace)
 
         Dim message As String = Nothing
         If showMessage Then

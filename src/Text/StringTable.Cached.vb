@@ -9476,6 +9476,22 @@ Partial Friend Class StringTable
         Return NameOf(GetCachedString4248)
     End Function
 
+    Public Shared Function GetCachedString4249() As String
+        Return NameOf(GetCachedString4249)
+    End Function
+
+    Public Shared Function GetCachedString4250() As String
+        Return NameOf(GetCachedString4250)
+    End Function
+
+    Public Shared Function GetCachedString4251() As String
+        Return NameOf(GetCachedString4251)
+    End Function
+
+    Public Shared Function GetCachedString4252() As String
+        Return NameOf(GetCachedString4252)
+    End Function
+
     Public Shared Function GetCachedString4253() As String
         Return NameOf(GetCachedString4253)
     End Function

@@ -1144,6 +1144,10 @@ Partial Friend Class StringTable
         Return NameOf(da4)
     End Function
 
+    Public Shared Function DateFormat() As String
+        Return NameOf(DateFormat)
+    End Function
+
     Public Shared Function DB() As String
         Return NameOf(DB)
     End Function
@@ -2760,6 +2764,18 @@ Partial Friend Class StringTable
         Return NameOf(GetExcelText)
     End Function
 
+    Public Shared Function GetExpiredText() As String
+        Return NameOf(GetExpiredText)
+    End Function
+
+    Public Shared Function GetExpiredTitleFormat() As String
+        Return NameOf(GetExpiredTitleFormat)
+    End Function
+
+    Public Shared Function GetExpiresCaption() As String
+        Return NameOf(GetExpiresCaption)
+    End Function
+
     Public Shared Function GetExportTitle() As String
         Return NameOf(GetExportTitle)
     End Function
@@ -2824,6 +2840,10 @@ Partial Friend Class StringTable
         Return NameOf(GetKeyQueryText)
     End Function
 
+    Public Shared Function GetLicensedToText() As String
+        Return NameOf(GetLicensedToText)
+    End Function
+
     Public Shared Function GetLicenseFilterName() As String
         Return NameOf(GetLicenseFilterName)
     End Function
@@ -2862,6 +2882,22 @@ Partial Friend Class StringTable
 
     Public Shared Function GetNewText() As String
         Return NameOf(GetNewText)
+    End Function
+
+    Public Shared Function GetNoLicenseText() As String
+        Return NameOf(GetNoLicenseText)
+    End Function
+
+    Public Shared Function GetNoLicenseTitle() As String
+        Return NameOf(GetNoLicenseTitle)
+    End Function
+
+    Public Shared Function GetNotActivatedTextFormat() As String
+        Return NameOf(GetNotActivatedTextFormat)
+    End Function
+
+    Public Shared Function GetNotActivatedTitle() As String
+        Return NameOf(GetNotActivatedTitle)
     End Function
 
     Public Shared Function GetNotesLabel() As String
@@ -4364,6 +4400,18 @@ Partial Friend Class StringTable
         Return NameOf(GetTitleText)
     End Function
 
+    Public Shared Function GetTrialEndedTextFormat() As String
+        Return NameOf(GetTrialEndedTextFormat)
+    End Function
+
+    Public Shared Function GetTrialEndedTitle() As String
+        Return NameOf(GetTrialEndedTitle)
+    End Function
+
+    Public Shared Function GetUpdatesUntilCaption() As String
+        Return NameOf(GetUpdatesUntilCaption)
+    End Function
+
     Public Shared Function GetValidationTitle() As String
         Return NameOf(GetValidationTitle)
     End Function
@@ -4728,6 +4776,10 @@ Partial Friend Class StringTable
         Return NameOf(LabelCaptionKey)
     End Function
 
+    Public Shared Function LabelColumnText() As String
+        Return NameOf(LabelColumnText)
+    End Function
+
     Public Shared Function LanguageKey1() As String
         Return NameOf(LanguageKey1)
     End Function
@@ -4774,6 +4826,10 @@ Partial Friend Class StringTable
 
     Public Shared Function LibraryFolderName() As String
         Return NameOf(LibraryFolderName)
+    End Function
+
+    Public Shared Function LicensedToText() As String
+        Return NameOf(LicensedToText)
     End Function
 
     Public Shared Function LimitCaptionKey() As String
@@ -5348,6 +5404,10 @@ Partial Friend Class StringTable
         Return NameOf(TotalWithTimeFormatKey)
     End Function
 
+    Public Shared Function TrialFormat() As String
+        Return NameOf(TrialFormat)
+    End Function
+
     Public Shared Function TryItText() As String
         Return NameOf(TryItText)
     End Function
@@ -5390,6 +5450,10 @@ Partial Friend Class StringTable
 
     Public Shared Function UntitledKey() As String
         Return NameOf(UntitledKey)
+    End Function
+
+    Public Shared Function ValidUntilText() As String
+        Return NameOf(ValidUntilText)
     End Function
 
     Public Shared Function ViewText() As String
