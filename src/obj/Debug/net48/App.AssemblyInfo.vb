@@ -15,7 +15,7 @@ Imports System.Reflection
 <Assembly: System.Reflection.AssemblyCompanyAttribute("App"),  _
  Assembly: System.Reflection.AssemblyConfigurationAttribute("Debug"),  _
  Assembly: System.Reflection.AssemblyFileVersionAttribute("1.0.0.0"),  _
- Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+6740c4e13a556d952282c5ba0429fc128cd3f5a6"),  _
+ Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+09cc73b81319f67be1118a03ddebe7639b3dd3ed"),  _
  Assembly: System.Reflection.AssemblyProductAttribute("App"),  _
  Assembly: System.Reflection.AssemblyTitleAttribute("App"),  _
  Assembly: System.Reflection.AssemblyVersionAttribute("1.0.0.0"),  _
