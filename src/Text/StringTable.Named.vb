@@ -48,14 +48,6 @@ Partial Friend Class StringTable
         Return NameOf(ActiveLengthTip)
     End Function
 
-    Public Shared Function ActiveNoticeKey() As String
-        Return NameOf(ActiveNoticeKey)
-    End Function
-
-    Public Shared Function ActiveSumCaptionKey() As String
-        Return NameOf(ActiveSumCaptionKey)
-    End Function
-
     Public Shared Function ActiveTag() As String
         Return NameOf(ActiveTag)
     End Function
@@ -118,10 +110,6 @@ Partial Friend Class StringTable
 
     Public Shared Function am2() As String
         Return NameOf(am2)
-    End Function
-
-    Public Shared Function AmountSuffix() As String
-        Return NameOf(AmountSuffix)
     End Function
 
     Public Shared Function aN() As String
@@ -936,10 +924,6 @@ Partial Friend Class StringTable
         Return NameOf(ColumnNamePrefix)
     End Function
 
-    Public Shared Function CountCaptionKey() As String
-        Return NameOf(CountCaptionKey)
-    End Function
-
     Public Shared Function CountTitle() As String
         Return NameOf(CountTitle)
     End Function
@@ -1230,10 +1214,6 @@ Partial Friend Class StringTable
 
     Public Shared Function DefaultValue() As String
         Return NameOf(DefaultValue)
-    End Function
-
-    Public Shared Function DetailsHeadingKey() As String
-        Return NameOf(DetailsHeadingKey)
     End Function
 
     Public Shared Function DF() As String
@@ -2352,10 +2332,6 @@ Partial Friend Class StringTable
         Return NameOf(FontName)
     End Function
 
-    Public Shared Function FooterNoteKey() As String
-        Return NameOf(FooterNoteKey)
-    End Function
-
     Public Shared Function FP() As String
         Return NameOf(FP)
     End Function
@@ -2628,28 +2604,12 @@ Partial Friend Class StringTable
         Return NameOf(GetAboutText)
     End Function
 
-    Public Shared Function GetActivateButtonText() As String
-        Return NameOf(GetActivateButtonText)
-    End Function
-
-    Public Shared Function GetActivatedMessage() As String
-        Return NameOf(GetActivatedMessage)
-    End Function
-
     Public Shared Function GetAddCaptionText() As String
         Return NameOf(GetAddCaptionText)
     End Function
 
     Public Shared Function GetAddText() As String
         Return NameOf(GetAddText)
-    End Function
-
-    Public Shared Function GetAllFilesFilterName() As String
-        Return NameOf(GetAllFilesFilterName)
-    End Function
-
-    Public Shared Function GetAllFilesFilterPattern() As String
-        Return NameOf(GetAllFilesFilterPattern)
     End Function
 
     Public Shared Function GetAppTitle() As String
@@ -2662,10 +2622,6 @@ Partial Friend Class StringTable
 
     Public Shared Function GetBarsCaptionText() As String
         Return NameOf(GetBarsCaptionText)
-    End Function
-
-    Public Shared Function GetBuyButtonText() As String
-        Return NameOf(GetBuyButtonText)
     End Function
 
     Public Shared Function GetCalculationsCaptionText() As String
@@ -2716,20 +2672,8 @@ Partial Friend Class StringTable
         Return NameOf(GetColumnHeader7)
     End Function
 
-    Public Shared Function GetContinueButtonText() As String
-        Return NameOf(GetContinueButtonText)
-    End Function
-
-    Public Shared Function GetCopyButtonText() As String
-        Return NameOf(GetCopyButtonText)
-    End Function
-
     Public Shared Function GetDateFormat() As String
         Return NameOf(GetDateFormat)
-    End Function
-
-    Public Shared Function GetDeactivateButtonText() As String
-        Return NameOf(GetDeactivateButtonText)
     End Function
 
     Public Shared Function GetDefaultFileTitle() As String
@@ -2764,24 +2708,8 @@ Partial Friend Class StringTable
         Return NameOf(GetExcelText)
     End Function
 
-    Public Shared Function GetExpiredText() As String
-        Return NameOf(GetExpiredText)
-    End Function
-
-    Public Shared Function GetExpiredTitleFormat() As String
-        Return NameOf(GetExpiredTitleFormat)
-    End Function
-
-    Public Shared Function GetExpiresCaption() As String
-        Return NameOf(GetExpiresCaption)
-    End Function
-
     Public Shared Function GetExportTitle() As String
         Return NameOf(GetExportTitle)
-    End Function
-
-    Public Shared Function GetFieldSeparator() As String
-        Return NameOf(GetFieldSeparator)
     End Function
 
     Public Shared Function GetFileDateFormat() As String
@@ -2794,14 +2722,6 @@ Partial Friend Class StringTable
 
     Public Shared Function GetFontName() As String
         Return NameOf(GetFontName)
-    End Function
-
-    Public Shared Function GetImportButtonText() As String
-        Return NameOf(GetImportButtonText)
-    End Function
-
-    Public Shared Function GetImportHelpText() As String
-        Return NameOf(GetImportHelpText)
     End Function
 
     Public Shared Function GetInfoText() As String
@@ -2828,40 +2748,8 @@ Partial Friend Class StringTable
         Return NameOf(GetItemEditTitle)
     End Function
 
-    Public Shared Function GetKeyFontName() As String
-        Return NameOf(GetKeyFontName)
-    End Function
-
-    Public Shared Function GetKeyPlaceholderText() As String
-        Return NameOf(GetKeyPlaceholderText)
-    End Function
-
     Public Shared Function GetKeyQueryText() As String
         Return NameOf(GetKeyQueryText)
-    End Function
-
-    Public Shared Function GetLicensedToText() As String
-        Return NameOf(GetLicensedToText)
-    End Function
-
-    Public Shared Function GetLicenseFilterName() As String
-        Return NameOf(GetLicenseFilterName)
-    End Function
-
-    Public Shared Function GetLicenseFilterPattern() As String
-        Return NameOf(GetLicenseFilterPattern)
-    End Function
-
-    Public Shared Function GetLicenseKeyCaption() As String
-        Return NameOf(GetLicenseKeyCaption)
-    End Function
-
-    Public Shared Function GetMachineIdCaption() As String
-        Return NameOf(GetMachineIdCaption)
-    End Function
-
-    Public Shared Function GetMachineIdPromptText() As String
-        Return NameOf(GetMachineIdPromptText)
     End Function
 
     Public Shared Function GetMoveDownText() As String
@@ -2884,36 +2772,12 @@ Partial Friend Class StringTable
         Return NameOf(GetNewText)
     End Function
 
-    Public Shared Function GetNoLicenseText() As String
-        Return NameOf(GetNoLicenseText)
-    End Function
-
-    Public Shared Function GetNoLicenseTitle() As String
-        Return NameOf(GetNoLicenseTitle)
-    End Function
-
-    Public Shared Function GetNotActivatedTextFormat() As String
-        Return NameOf(GetNotActivatedTextFormat)
-    End Function
-
-    Public Shared Function GetNotActivatedTitle() As String
-        Return NameOf(GetNotActivatedTitle)
-    End Function
-
     Public Shared Function GetNotesLabel() As String
         Return NameOf(GetNotesLabel)
     End Function
 
     Public Shared Function GetNumberLabel() As String
         Return NameOf(GetNumberLabel)
-    End Function
-
-    Public Shared Function GetOfflineGroupText() As String
-        Return NameOf(GetOfflineGroupText)
-    End Function
-
-    Public Shared Function GetOfflineHelpText() As String
-        Return NameOf(GetOfflineHelpText)
     End Function
 
     Public Shared Function GetOkText() As String
@@ -2988,24 +2852,8 @@ Partial Friend Class StringTable
         Return NameOf(GetQuantityLabel)
     End Function
 
-    Public Shared Function GetRecheckButtonText() As String
-        Return NameOf(GetRecheckButtonText)
-    End Function
-
-    Public Shared Function GetRegisterGroupText() As String
-        Return NameOf(GetRegisterGroupText)
-    End Function
-
-    Public Shared Function GetRegisterHelpText() As String
-        Return NameOf(GetRegisterHelpText)
-    End Function
-
     Public Shared Function GetRemoveText() As String
         Return NameOf(GetRemoveText)
-    End Function
-
-    Public Shared Function GetRenewButtonText() As String
-        Return NameOf(GetRenewButtonText)
     End Function
 
     Public Shared Function GetRequiredFieldsMessage() As String
@@ -4392,26 +4240,6 @@ Partial Friend Class StringTable
         Return NameOf(GetTitleSeparator)
     End Function
 
-    Public Shared Function GetTitleSuffix() As String
-        Return NameOf(GetTitleSuffix)
-    End Function
-
-    Public Shared Function GetTitleText() As String
-        Return NameOf(GetTitleText)
-    End Function
-
-    Public Shared Function GetTrialEndedTextFormat() As String
-        Return NameOf(GetTrialEndedTextFormat)
-    End Function
-
-    Public Shared Function GetTrialEndedTitle() As String
-        Return NameOf(GetTrialEndedTitle)
-    End Function
-
-    Public Shared Function GetUpdatesUntilCaption() As String
-        Return NameOf(GetUpdatesUntilCaption)
-    End Function
-
     Public Shared Function GetValidationTitle() As String
         Return NameOf(GetValidationTitle)
     End Function
@@ -4724,10 +4552,6 @@ Partial Friend Class StringTable
         Return NameOf(i2)
     End Function
 
-    Public Shared Function IndexCaptionKey() As String
-        Return NameOf(IndexCaptionKey)
-    End Function
-
     Public Shared Function InfoTitleKey() As String
         Return NameOf(InfoTitleKey)
     End Function
@@ -4770,10 +4594,6 @@ Partial Friend Class StringTable
 
     Public Shared Function l2() As String
         Return NameOf(l2)
-    End Function
-
-    Public Shared Function LabelCaptionKey() As String
-        Return NameOf(LabelCaptionKey)
     End Function
 
     Public Shared Function LabelColumnText() As String
@@ -4900,10 +4720,6 @@ Partial Friend Class StringTable
         Return NameOf(NameCaption)
     End Function
 
-    Public Shared Function NameCaptionKey() As String
-        Return NameOf(NameCaptionKey)
-    End Function
-
     Public Shared Function Networkoverview() As String
         Return NameOf(Networkoverview)
     End Function
@@ -4960,10 +4776,6 @@ Partial Friend Class StringTable
         Return NameOf(OpenFileFilter)
     End Function
 
-    Public Shared Function OpenSumCaptionKey() As String
-        Return NameOf(OpenSumCaptionKey)
-    End Function
-
     Public Shared Function OpenText() As String
         Return NameOf(OpenText)
     End Function
@@ -4994,14 +4806,6 @@ Partial Friend Class StringTable
 
     Public Shared Function PageWord() As String
         Return NameOf(PageWord)
-    End Function
-
-    Public Shared Function PairsHeadingKey() As String
-        Return NameOf(PairsHeadingKey)
-    End Function
-
-    Public Shared Function PathCaptionKey() As String
-        Return NameOf(PathCaptionKey)
     End Function
 
     Public Shared Function PercentSuffix() As String
@@ -5084,24 +4888,8 @@ Partial Friend Class StringTable
         Return NameOf(R2)
     End Function
 
-    Public Shared Function RangeSeparator() As String
-        Return NameOf(RangeSeparator)
-    End Function
-
     Public Shared Function RankColumnName() As String
         Return NameOf(RankColumnName)
-    End Function
-
-    Public Shared Function RankSuffix() As String
-        Return NameOf(RankSuffix)
-    End Function
-
-    Public Shared Function RatioCaptionKey() As String
-        Return NameOf(RatioCaptionKey)
-    End Function
-
-    Public Shared Function RatioSuffix() As String
-        Return NameOf(RatioSuffix)
     End Function
 
     Public Shared Function RegistryKeyPath() As String
@@ -5114,10 +4902,6 @@ Partial Friend Class StringTable
 
     Public Shared Function ReportText() As String
         Return NameOf(ReportText)
-    End Function
-
-    Public Shared Function ReportTitle() As String
-        Return NameOf(ReportTitle)
     End Function
 
     Public Shared Function RestartText() As String
@@ -5188,10 +4972,6 @@ Partial Friend Class StringTable
         Return NameOf(SaveText)
     End Function
 
-    Public Shared Function SecondaryPairsHeadingKey() As String
-        Return NameOf(SecondaryPairsHeadingKey)
-    End Function
-
     Public Shared Function SecondTipColumnName() As String
         Return NameOf(SecondTipColumnName)
     End Function
@@ -5218,10 +4998,6 @@ Partial Friend Class StringTable
 
     Public Shared Function ShowWebLinks() As String
         Return NameOf(ShowWebLinks)
-    End Function
-
-    Public Shared Function SizeCaptionKey() As String
-        Return NameOf(SizeCaptionKey)
     End Function
 
     Public Shared Function SkippedLinesMessage() As String
@@ -5320,20 +5096,8 @@ Partial Friend Class StringTable
         Return NameOf(Step7Title)
     End Function
 
-    Public Shared Function StepCaptionKey() As String
-        Return NameOf(StepCaptionKey)
-    End Function
-
     Public Shared Function String_Empty() As String
         Return NameOf(String_Empty)
-    End Function
-
-    Public Shared Function SumCaptionKey() As String
-        Return NameOf(SumCaptionKey)
-    End Function
-
-    Public Shared Function SummarySheetKey() As String
-        Return NameOf(SummarySheetKey)
     End Function
 
     Public Shared Function T() As String
@@ -5350,10 +5114,6 @@ Partial Friend Class StringTable
 
     Public Shared Function TipSuffix() As String
         Return NameOf(TipSuffix)
-    End Function
-
-    Public Shared Function TitleCaptionKey() As String
-        Return NameOf(TitleCaptionKey)
     End Function
 
     Public Shared Function TitleFour() As String
@@ -5388,14 +5148,6 @@ Partial Friend Class StringTable
         Return NameOf(TotalCapacityCaptionKey)
     End Function
 
-    Public Shared Function TotalCaptionKey() As String
-        Return NameOf(TotalCaptionKey)
-    End Function
-
-    Public Shared Function TotalCountCaptionKey() As String
-        Return NameOf(TotalCountCaptionKey)
-    End Function
-
     Public Shared Function TotalFormatKey() As String
         Return NameOf(TotalFormatKey)
     End Function
@@ -5426,10 +5178,6 @@ Partial Friend Class StringTable
 
     Public Shared Function UiFontName() As String
         Return NameOf(UiFontName)
-    End Function
-
-    Public Shared Function UnitKey() As String
-        Return NameOf(UnitKey)
     End Function
 
     Public Shared Function UnitSeparator() As String
