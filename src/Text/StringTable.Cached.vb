@@ -9,7 +9,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString41() As String
-        Return NameOf(GetCachedString41)
+        Return String.Empty
     End Function
 
     Public Shared Function GetCachedString55() As String
@@ -17,35 +17,35 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString64() As String
-        Return NameOf(CachedString64)
+        Return NameOf(CachedString64).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString65() As String
-        Return NameOf(CachedString65)
+        Return NameOf(CachedString65).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString66() As String
-        Return NameOf(CachedString66)
+        Return NameOf(CachedString66).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString67() As String
-        Return NameOf(CachedString67)
+        Return NameOf(CachedString67).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString68() As String
-        Return NameOf(CachedString68)
+        Return NameOf(CachedString68).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString69() As String
-        Return NameOf(CachedString69)
+        Return NameOf(CachedString69).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString70() As String
-        Return NameOf(CachedString70)
+        Return NameOf(CachedString70).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString71() As String
-        Return NameOf(CachedString71)
+        Return NameOf(CachedString71).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString86() As String
@@ -1201,7 +1201,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString613() As String
-        Return CachedString613()
+        Return NameOf(GetCachedString613) & " {0}"
     End Function
 
     Public Shared Function CachedString615() As String
@@ -1381,7 +1381,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString711() As String
-        Return NameOf(GetCachedString711)
+        Return NameOf(GetCachedString711) & " {0} {1}"
     End Function
 
     Public Shared Function GetCachedString712() As String
@@ -1469,7 +1469,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString733() As String
-        Return NameOf(GetCachedString733)
+        Return NameOf(GetCachedString733) & " {0} {1} {2}"
     End Function
 
     Public Shared Function GetCachedString734() As String
@@ -1965,7 +1965,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString857() As String
-        Return NameOf(GetCachedString857)
+        Return NameOf(GetCachedString857) & "|*.pdf"
     End Function
 
     Public Shared Function GetCachedString858() As String
@@ -2381,7 +2381,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString961() As String
-        Return NameOf(GetCachedString961)
+        Return NameOf(GetCachedString961) & " {0}"
     End Function
 
     Public Shared Function GetCachedString962() As String
@@ -2397,7 +2397,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString965() As String
-        Return NameOf(GetCachedString965)
+        Return NameOf(GetCachedString965) & " {0}"
     End Function
 
     Public Shared Function GetCachedString966() As String
@@ -2413,7 +2413,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString969() As String
-        Return NameOf(GetCachedString969)
+        Return NameOf(GetCachedString969) & " {0}"
     End Function
 
     Public Shared Function GetCachedString970() As String
@@ -2429,7 +2429,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString973() As String
-        Return NameOf(GetCachedString973)
+        Return NameOf(GetCachedString973) & " {0}"
     End Function
 
     Public Shared Function GetCachedString974() As String
@@ -2485,7 +2485,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString1026() As String
-        Return NameOf(GetCachedString1026)
+        Return "d"
     End Function
 
     Public Shared Function GetCachedString1032() As String
@@ -2505,7 +2505,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString1060() As String
-        Return NameOf(CachedString1060)
+        Return ControlChars.Cr
     End Function
 
     Public Shared Function CachedString1066() As String
@@ -2517,79 +2517,79 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString1068() As String
-        Return NameOf(CachedString1068)
+        Return "1"
     End Function
 
     Public Shared Function CachedString1069() As String
-        Return NameOf(CachedString1069)
+        Return NameOf(CachedString1069).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString1070() As String
-        Return NameOf(CachedString1070)
+        Return NameOf(CachedString1070).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString1071() As String
-        Return NameOf(CachedString1071)
+        Return NameOf(CachedString1071).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString1072() As String
-        Return NameOf(CachedString1072)
+        Return NameOf(CachedString1072).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString1073() As String
-        Return NameOf(CachedString1073)
+        Return NameOf(CachedString1073).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString1074() As String
-        Return NameOf(CachedString1074)
+        Return NameOf(CachedString1074).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString1075() As String
-        Return NameOf(CachedString1075)
+        Return NameOf(CachedString1075).ToLowerInvariant()
     End Function
 
     Public Shared Function CachedString1130() As String
-        Return NameOf(CachedString1130)
+        Return "|"
     End Function
 
     Public Shared Function CachedString1132() As String
-        Return NameOf(CachedString1132)
+        Return ControlChars.Lf
     End Function
 
     Public Shared Function CachedString1147() As String
-        Return NameOf(CachedString1147)
+        Return aG() & "|" & NameOf(CachedString1147)
     End Function
 
     Public Shared Function CachedString1148() As String
-        Return NameOf(CachedString1148)
+        Return ag2() & "|" & NameOf(CachedString1148)
     End Function
 
     Public Shared Function CachedString1149() As String
-        Return NameOf(CachedString1149)
+        Return aH() & "|" & NameOf(CachedString1149)
     End Function
 
     Public Shared Function CachedString1150() As String
-        Return NameOf(CachedString1150)
+        Return ah2() & "|" & NameOf(CachedString1150)
     End Function
 
     Public Shared Function CachedString1151() As String
-        Return NameOf(CachedString1151)
+        Return aI() & "|" & NameOf(CachedString1151)
     End Function
 
     Public Shared Function CachedString1152() As String
-        Return NameOf(CachedString1152)
+        Return ai2() & "|" & NameOf(CachedString1152)
     End Function
 
     Public Shared Function CachedString1153() As String
-        Return NameOf(CachedString1153)
+        Return aJ() & "|" & NameOf(CachedString1153)
     End Function
 
     Public Shared Function CachedString1154() As String
-        Return NameOf(CachedString1154)
+        Return aj2() & "|" & NameOf(CachedString1154)
     End Function
 
     Public Shared Function CachedString1196() As String
-        Return NameOf(CachedString1196)
+        Return ControlChars.CrLf
     End Function
 
     Public Shared Function GetCachedString1660() As String
@@ -2621,7 +2621,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString1953() As String
-        Return NameOf(CachedString1953)
+        Return "^" & GetCachedString4171() & "\s*(\d+)$"
     End Function
 
     Public Shared Function CachedString1954() As String
@@ -8629,7 +8629,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4120() As String
-        Return NameOf(GetCachedString4120)
+        Return NameOf(GetCachedString4120).Substring(0, 10)
     End Function
 
     Public Shared Function GetCachedString4121() As String
@@ -8829,7 +8829,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4170() As String
-        Return NameOf(GetCachedString4170)
+        Return "\d+$"
     End Function
 
     Public Shared Function GetCachedString4171() As String
@@ -8985,47 +8985,47 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4209() As String
-        Return NameOf(GetCachedString4209)
+        Return GetCachedString287() & "1"
     End Function
 
     Public Shared Function GetCachedString4210() As String
-        Return NameOf(GetCachedString4210)
+        Return GetCachedString287() & "2"
     End Function
 
     Public Shared Function GetCachedString4211() As String
-        Return NameOf(GetCachedString4211)
+        Return GetCachedString4171() & "2"
     End Function
 
     Public Shared Function GetCachedString4212() As String
-        Return NameOf(GetCachedString4212)
+        Return GetCachedString287() & "3"
     End Function
 
     Public Shared Function GetCachedString4213() As String
-        Return NameOf(GetCachedString4213)
+        Return GetCachedString4171() & "3"
     End Function
 
     Public Shared Function GetCachedString4214() As String
-        Return NameOf(GetCachedString4214)
+        Return GetCachedString287() & "4"
     End Function
 
     Public Shared Function GetCachedString4215() As String
-        Return NameOf(GetCachedString4215)
+        Return GetCachedString4171() & "4"
     End Function
 
     Public Shared Function GetCachedString4216() As String
-        Return NameOf(GetCachedString4216)
+        Return GetCachedString287() & "5"
     End Function
 
     Public Shared Function GetCachedString4217() As String
-        Return NameOf(GetCachedString4217)
+        Return GetCachedString4171() & "5"
     End Function
 
     Public Shared Function GetCachedString4218() As String
-        Return NameOf(GetCachedString4218)
+        Return GetCachedString287() & "6"
     End Function
 
     Public Shared Function GetCachedString4219() As String
-        Return NameOf(GetCachedString4219)
+        Return GetCachedString4171() & "6"
     End Function
 
     Public Shared Function GetCachedString4220() As String
@@ -9033,11 +9033,11 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4221() As String
-        Return NameOf(GetCachedString4221)
+        Return "0.00"
     End Function
 
     Public Shared Function GetCachedString4222() As String
-        Return NameOf(GetCachedString4222)
+        Return "N0"
     End Function
 
     Public Shared Function GetCachedString4223() As String
@@ -9045,7 +9045,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4224() As String
-        Return NameOf(GetCachedString4224)
+        Return "00"
     End Function
 
     Public Shared Function GetCachedString4225() As String
@@ -9057,7 +9057,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4227() As String
-        Return NameOf(GetCachedString4227)
+        Return "txt"
     End Function
 
     Public Shared Function GetCachedString4228() As String
@@ -9069,7 +9069,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4230() As String
-        Return NameOf(GetCachedString4230)
+        Return ".xlsx"
     End Function
 
     Public Shared Function GetCachedString4231() As String
@@ -9077,11 +9077,11 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4232() As String
-        Return NameOf(GetCachedString4232)
+        Return "yyyyMMddHHmmss"
     End Function
 
     Public Shared Function GetCachedString4233() As String
-        Return NameOf(GetCachedString4233)
+        Return "xlsx"
     End Function
 
     Public Shared Function GetCachedString4234() As String
@@ -9089,7 +9089,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4235() As String
-        Return NameOf(GetCachedString4235)
+        Return "*.xlsx"
     End Function
 
     Public Shared Function GetCachedString4236() As String
@@ -9141,7 +9141,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4248() As String
-        Return NameOf(GetCachedString4248)
+        Return "^" & GetCachedString287() & "\d+$"
     End Function
 
     Public Shared Function GetCachedString4249() As String
@@ -9173,7 +9173,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4282() As String
-        Return NameOf(GetCachedString4282)
+        Return ","
     End Function
 
     Public Shared Function GetCachedString4302() As String
@@ -9181,15 +9181,15 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4306() As String
-        Return NameOf(GetCachedString4306)
+        Return ".tmp"
     End Function
 
     Public Shared Function GetCachedString4307() As String
-        Return NameOf(GetCachedString4307)
+        Return "*.xml"
     End Function
 
     Public Shared Function GetCachedString4308() As String
-        Return NameOf(GetCachedString4308)
+        Return "yyyy-MM-dd HH:mm"
     End Function
 
     Public Shared Function GetCachedString4309() As String
@@ -9197,11 +9197,11 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4310() As String
-        Return NameOf(GetCachedString4310)
+        Return ".lock"
     End Function
 
     Public Shared Function GetCachedString4311() As String
-        Return NameOf(GetCachedString4311)
+        Return ".tmp"
     End Function
 
     Public Shared Function GetCachedString4312() As String
@@ -9209,7 +9209,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4313() As String
-        Return NameOf(GetCachedString4313)
+        Return "o"
     End Function
 
     Public Shared Function GetCachedString4314() As String
@@ -9225,7 +9225,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4317() As String
-        Return NameOf(GetCachedString4317)
+        Return ".xml"
     End Function
 
     Public Shared Function GetCachedString4318() As String
@@ -9233,7 +9233,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4320() As String
-        Return NameOf(GetCachedString4320)
+        Return "0.00"
     End Function
 
     Public Shared Function GetCachedString4321() As String
@@ -9305,7 +9305,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4338() As String
-        Return NameOf(GetCachedString4338)
+        Return "t"
     End Function
 
     Public Shared Function GetCachedString4339() As String
@@ -9317,19 +9317,19 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4341() As String
-        Return NameOf(GetCachedString4341)
+        Return PdfPrinting.PdfPrinterName
     End Function
 
     Public Shared Function GetCachedString4342() As String
-        Return NameOf(GetCachedString4342)
+        Return "pdf"
     End Function
 
     Public Shared Function GetCachedString4343() As String
-        Return NameOf(GetCachedString4343)
+        Return ".pdf"
     End Function
 
     Public Shared Function GetCachedString4453() As String
-        Return NameOf(GetCachedString4453)
+        Return ","
     End Function
 
     Public Shared Function GetCachedString4465() As String

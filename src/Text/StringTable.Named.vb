@@ -33,7 +33,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function aC() As String
-        Return NameOf(aC)
+        Return "Software\DRARILIX\pipe-tunes\nastavenia"
     End Function
 
     Public Shared Function ActiveBarTip() As String
@@ -49,7 +49,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function ActiveTag() As String
-        Return NameOf(ActiveTag)
+        Return ActiveKindText()
     End Function
 
     Public Shared Function AddText() As String
@@ -57,35 +57,35 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function aG() As String
-        Return NameOf(aG)
+        Return CachedString64()
     End Function
 
     Public Shared Function ag2() As String
-        Return NameOf(ag2)
+        Return CachedString67()
     End Function
 
     Public Shared Function aH() As String
-        Return NameOf(aH)
+        Return CachedString65()
     End Function
 
     Public Shared Function ah2() As String
-        Return NameOf(ah2)
+        Return CachedString66()
     End Function
 
     Public Shared Function aI() As String
-        Return NameOf(aI)
+        Return CachedString68()
     End Function
 
     Public Shared Function ai2() As String
-        Return NameOf(ai2)
+        Return CachedString69()
     End Function
 
     Public Shared Function aJ() As String
-        Return NameOf(aJ)
+        Return CachedString70()
     End Function
 
     Public Shared Function aj2() As String
-        Return NameOf(aj2)
+        Return CachedString71()
     End Function
 
     Public Shared Function aK() As String
@@ -145,11 +145,11 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function aq() As String
-        Return NameOf(aq)
+        Return "#32770"
     End Function
 
     Public Shared Function aQ2() As String
-        Return NameOf(aQ2)
+        Return "Software\DRARILIX\pipe-tunes\nastavenia"
     End Function
 
     Public Shared Function aR() As String
@@ -377,7 +377,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function Bk2() As String
-        Return NameOf(Bk2)
+        Return "yyyy-MM-dd HH:mm:ss"
     End Function
 
     Public Shared Function bK3() As String
@@ -877,7 +877,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function cn() As String
-        Return NameOf(cn)
+        Return GetCachedString287()
     End Function
 
     Public Shared Function CN2() As String
@@ -921,7 +921,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function ColumnNamePrefix() As String
-        Return NameOf(ColumnNamePrefix)
+        Return GetCachedString287()
     End Function
 
     Public Shared Function CountTitle() As String
@@ -993,7 +993,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CsvFilterKey() As String
-        Return NameOf(CsvFilterKey)
+        Return NameOf(CsvFilterKey) & "|*.xlsx"
     End Function
 
     Public Shared Function CT() As String
@@ -1129,7 +1129,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function DateFormat() As String
-        Return NameOf(DateFormat)
+        Return "yyyy-MM-dd"
     End Function
 
     Public Shared Function DB() As String
@@ -1205,7 +1205,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function DefaultText() As String
-        Return NameOf(DefaultText)
+        Return String.Empty
     End Function
 
     Public Shared Function DefaultTitle() As String
@@ -1213,7 +1213,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function DefaultValue() As String
-        Return NameOf(DefaultValue)
+        Return String.Empty
     End Function
 
     Public Shared Function DF() As String
@@ -1285,7 +1285,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function DimensionText() As String
-        Return NameOf(DimensionText)
+        Return GetCachedString287()
     End Function
 
     Public Shared Function DirectPrint() As String
@@ -1453,7 +1453,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function DS() As String
-        Return NameOf(DS)
+        Return NameOf(DS) & " {0}"
     End Function
 
     Public Shared Function Ds2() As String
@@ -1801,11 +1801,11 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function EmptyText() As String
-        Return NameOf(EmptyText)
+        Return String.Empty
     End Function
 
     Public Shared Function EmptyValue() As String
-        Return NameOf(EmptyValue)
+        Return String.Empty
     End Function
 
     Public Shared Function EN() As String
@@ -2061,7 +2061,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function FallbackText() As String
-        Return NameOf(FallbackText)
+        Return String.Empty
     End Function
 
     Public Shared Function FB() As String
@@ -2193,7 +2193,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function FileFilterKey() As String
-        Return NameOf(FileFilterKey)
+        Return NameOf(FileFilterKey) & "|*.txt"
     End Function
 
     Public Shared Function FileMenuText() As String
@@ -2225,7 +2225,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function FirstTipColumnName() As String
-        Return NameOf(FirstTipColumnName)
+        Return ResultColumn1Name()
     End Function
 
     Public Shared Function FJ() As String
@@ -2673,7 +2673,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetDateFormat() As String
-        Return NameOf(GetDateFormat)
+        Return "yyyy-MM-dd"
     End Function
 
     Public Shared Function GetDefaultFileTitle() As String
@@ -2689,11 +2689,11 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetEmptyString() As String
-        Return NameOf(GetEmptyString)
+        Return String.Empty
     End Function
 
     Public Shared Function GetEmptyText() As String
-        Return NameOf(GetEmptyText)
+        Return String.Empty
     End Function
 
     Public Shared Function GetEvaluationText() As String
@@ -2713,7 +2713,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetFileDateFormat() As String
-        Return NameOf(GetFileDateFormat)
+        Return "yyyyMMdd-HHmmss"
     End Function
 
     Public Shared Function GetFileText() As String
@@ -2765,7 +2765,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetNewIconName() As String
-        Return NameOf(GetNewIconName)
+        Return GetCachedString3967()
     End Function
 
     Public Shared Function GetNewText() As String
@@ -2889,7 +2889,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetStateSeparator() As String
-        Return NameOf(GetStateSeparator)
+        Return "|"
     End Function
 
     Public Shared Function GetStatusText() As String
@@ -4245,7 +4245,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetVersionTitleFormat() As String
-        Return NameOf(GetVersionTitleFormat)
+        Return NameOf(GetVersionTitleFormat) & " {0}"
     End Function
 
     Public Shared Function GetWasteCaptionText() As String
@@ -4477,7 +4477,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GuidFormat() As String
-        Return NameOf(GuidFormat)
+        Return "N"
     End Function
 
     Public Shared Function GV() As String
@@ -4573,7 +4573,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function InvalidQuantityMessage() As String
-        Return NameOf(InvalidQuantityMessage)
+        Return NameOf(InvalidQuantityMessage) & " {0}"
     End Function
 
     Public Shared Function Jersey() As String
@@ -4601,31 +4601,31 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function LanguageKey1() As String
-        Return NameOf(LanguageKey1)
+        Return CachedString65()
     End Function
 
     Public Shared Function LanguageKey2() As String
-        Return NameOf(LanguageKey2)
+        Return CachedString66()
     End Function
 
     Public Shared Function LanguageKey3() As String
-        Return NameOf(LanguageKey3)
+        Return CachedString67()
     End Function
 
     Public Shared Function LanguageKey4() As String
-        Return NameOf(LanguageKey4)
+        Return CachedString68()
     End Function
 
     Public Shared Function LanguageKey5() As String
-        Return NameOf(LanguageKey5)
+        Return CachedString69()
     End Function
 
     Public Shared Function LanguageKey6() As String
-        Return NameOf(LanguageKey6)
+        Return CachedString70()
     End Function
 
     Public Shared Function LanguageKey7() As String
-        Return NameOf(LanguageKey7)
+        Return CachedString71()
     End Function
 
     Public Shared Function LanguageText() As String
@@ -4637,7 +4637,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function LengthColumnName() As String
-        Return NameOf(LengthColumnName)
+        Return GetCachedString287()
     End Function
 
     Public Shared Function LengthTooLargeMessage() As String
@@ -4661,7 +4661,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function LockedColumnName() As String
-        Return NameOf(LockedColumnName)
+        Return GetCachedString287()
     End Function
 
     Public Shared Function LockMoveMarker() As String
@@ -4773,7 +4773,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function OpenFileFilter() As String
-        Return NameOf(OpenFileFilter)
+        Return NameOf(OpenFileFilter) & "|*.txt"
     End Function
 
     Public Shared Function OpenText() As String
@@ -4789,7 +4789,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function OrdinalColumnName() As String
-        Return NameOf(OrdinalColumnName)
+        Return ResultColumn4Name()
     End Function
 
     Public Shared Function P() As String
@@ -4817,7 +4817,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function PeriodsMissing() As String
-        Return NameOf(PeriodsMissing)
+        Return NameOf(PeriodsMissing) & " {0}"
     End Function
 
     Public Shared Function Players() As String
@@ -4825,7 +4825,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function PlayerSegment() As String
-        Return NameOf(PlayerSegment)
+        Return NameOf(PlayerSegment) & " {0} {1} {2}"
     End Function
 
     Public Shared Function PrimaryText() As String
@@ -4889,11 +4889,11 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function RankColumnName() As String
-        Return NameOf(RankColumnName)
+        Return ResultColumn1Name()
     End Function
 
     Public Shared Function RegistryKeyPath() As String
-        Return NameOf(RegistryKeyPath)
+        Return "Software\DRARILIX\pipe-tunes\nastavenia"
     End Function
 
     Public Shared Function RemoveText() As String
@@ -4937,7 +4937,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function ResultColumn6Header() As String
-        Return NameOf(ResultColumn6Header)
+        Return GetCachedString4171() & "1"
     End Function
 
     Public Shared Function ResultGroupTitle() As String
@@ -4973,7 +4973,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function SecondTipColumnName() As String
-        Return NameOf(SecondTipColumnName)
+        Return ResultColumn4Name()
     End Function
 
     Public Shared Function SectionCuts() As String
@@ -5097,7 +5097,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function String_Empty() As String
-        Return NameOf(String_Empty)
+        Return String.Empty
     End Function
 
     Public Shared Function T() As String
@@ -5105,7 +5105,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function TimeSeparator() As String
-        Return NameOf(TimeSeparator)
+        Return ":"
     End Function
 
     Public Shared Function TipInfix() As String
@@ -5149,15 +5149,15 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function TotalFormatKey() As String
-        Return NameOf(TotalFormatKey)
+        Return NameOf(TotalFormatKey) & " {0}"
     End Function
 
     Public Shared Function TotalWithTimeFormatKey() As String
-        Return NameOf(TotalWithTimeFormatKey)
+        Return NameOf(TotalWithTimeFormatKey) & " {0} {1}"
     End Function
 
     Public Shared Function TrialFormat() As String
-        Return NameOf(TrialFormat)
+        Return NameOf(TrialFormat) & " {0}"
     End Function
 
     Public Shared Function TryItText() As String
@@ -5169,7 +5169,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function u() As String
-        Return NameOf(u)
+        Return String.Empty
     End Function
 
     Public Shared Function U2() As String
