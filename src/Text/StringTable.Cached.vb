@@ -2553,7 +2553,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString1132() As String
-        Return NameOf(CachedString1132)
+        Return vbLf
     End Function
 
     Public Shared Function CachedString1147() As String

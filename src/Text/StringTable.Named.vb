@@ -4477,7 +4477,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GuidFormat() As String
-        Return NameOf(GuidFormat)
+        Return "N"
     End Function
 
     Public Shared Function GV() As String
