@@ -10,7 +10,7 @@ Friend Module StockPlanner
         Dim requests As New List(Of Options)
         For Each bar As Record In root.GetChildren()
             Dim length As Integer = bar.GetOrdinal() - start
-            If length > 0 AndAlso length < limit AndAlso bar.GetRank() > 0 Then
+            If length > 0 AndAlso length < limit Then
                 requests.Add(New Options With {.Limit = length, .Count = bar.GetRank(), .Enabled = length >= chunkSize, .Name = name})
             End If
         Next
@@ -20,8 +20,9 @@ Friend Module StockPlanner
     ''' <summary>
     ''' Under the list's FileLock, removes from the stock list at path the remnants a plan cut
     ''' (used: length, count) and adds its kept offcuts (the enabled requests). Returns False and
-    ''' leaves the file untouched when another holder has the lock (conflict names it) or when the list no longer holds the remnants the plan cut,
-    ''' which is also what a second save of the same plan meets.
+    ''' leaves the file untouched when another holder has the lock (conflict names it) or when the
+    ''' list no longer holds the remnants the plan cut, which is also what a second save of the
+    ''' same plan meets. Throws when the lock cannot be made at all.
     ''' </summary>
     Friend Function UpdateStock(ByVal path As String, ByVal used As List(Of KeyValuePair(Of Integer, Integer)), ByVal requests As List(Of Options), ByRef conflict As HistoryEntry) As Boolean
         Dim fullPath As String = IO.Path.GetFullPath(path)
