@@ -2517,7 +2517,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString1068() As String
-        Return NameOf(CachedString1068)
+        Return "1"
     End Function
 
     Public Shared Function CachedString1069() As String
@@ -4081,7 +4081,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString2318() As String
-        Return NameOf(CachedString2318)
+        Return "count"
     End Function
 
     Public Shared Function CachedString2319() As String
@@ -4101,7 +4101,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString2323() As String
-        Return NameOf(CachedString2323)
+        Return "dimension"
     End Function
 
     Public Shared Function CachedString2324() As String
@@ -8769,7 +8769,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4155() As String
-        Return NameOf(GetCachedString4155)
+        Return "0"
     End Function
 
     Public Shared Function GetCachedString4156() As String
@@ -8805,7 +8805,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4164() As String
-        Return NameOf(GetCachedString4164)
+        Return "row"
     End Function
 
     Public Shared Function GetCachedString4165() As String
@@ -8817,7 +8817,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4167() As String
-        Return NameOf(GetCachedString4167)
+        Return "header"
     End Function
 
     Public Shared Function GetCachedString4168() As String
@@ -8877,7 +8877,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4182() As String
-        Return NameOf(GetCachedString4182)
+        Return "max"
     End Function
 
     Public Shared Function GetCachedString4183() As String
@@ -9069,7 +9069,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4230() As String
-        Return NameOf(GetCachedString4230)
+        Return ".xlsx"
     End Function
 
     Public Shared Function GetCachedString4231() As String
@@ -9081,7 +9081,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4233() As String
-        Return NameOf(GetCachedString4233)
+        Return "xlsx"
     End Function
 
     Public Shared Function GetCachedString4234() As String
@@ -9089,7 +9089,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4235() As String
-        Return NameOf(GetCachedString4235)
+        Return "*.xlsx"
     End Function
 
     Public Shared Function GetCachedString4236() As String
@@ -9161,7 +9161,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4253() As String
-        Return NameOf(GetCachedString4253)
+        Return "R"
     End Function
 
     Public Shared Function GetCachedString4254() As String
@@ -9305,7 +9305,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4338() As String
-        Return NameOf(GetCachedString4338)
+        Return "t"
     End Function
 
     Public Shared Function GetCachedString4339() As String

@@ -993,7 +993,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CsvFilterKey() As String
-        Return NameOf(CsvFilterKey)
+        Return NameOf(CsvFilterKey) & "|*.xlsx"
     End Function
 
     Public Shared Function CT() As String
@@ -1801,7 +1801,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function EmptyText() As String
-        Return NameOf(EmptyText)
+        Return ""
     End Function
 
     Public Shared Function EmptyValue() As String
@@ -5013,7 +5013,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function SpaceText() As String
-        Return NameOf(SpaceText)
+        Return " "
     End Function
 
     Public Shared Function StandardKindText() As String

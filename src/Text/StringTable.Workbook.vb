@@ -49,7 +49,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function RangeSeparator() As String
-        Return NameOf(RangeSeparator)
+        Return ":"
     End Function
 
     Public Shared Function RankSuffix() As String
@@ -105,167 +105,167 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString987() As String
-        Return NameOf(GetCachedString987)
+        Return "http://schemas.openxmlformats.org/spreadsheetml/2006/main"
     End Function
 
     Public Shared Function GetCachedString988() As String
-        Return NameOf(GetCachedString988)
+        Return "A7C7E7"
     End Function
 
     Public Shared Function GetCachedString989() As String
-        Return NameOf(GetCachedString989)
+        Return "F6C89F"
     End Function
 
     Public Shared Function GetCachedString990() As String
-        Return NameOf(GetCachedString990)
+        Return "B5D99C"
     End Function
 
     Public Shared Function GetCachedString991() As String
-        Return NameOf(GetCachedString991)
+        Return "F4A6A6"
     End Function
 
     Public Shared Function GetCachedString992() As String
-        Return NameOf(GetCachedString992)
+        Return "C9B6E4"
     End Function
 
     Public Shared Function GetCachedString993() As String
-        Return NameOf(GetCachedString993)
+        Return "F9E79F"
     End Function
 
     Public Shared Function GetCachedString994() As String
-        Return NameOf(GetCachedString994)
+        Return "A8DADC"
     End Function
 
     Public Shared Function GetCachedString995() As String
-        Return NameOf(GetCachedString995)
+        Return "E6B8D4"
     End Function
 
     Public Shared Function GetCachedString996() As String
-        Return NameOf(GetCachedString996)
+        Return "D5C4A1"
     End Function
 
     Public Shared Function GetCachedString997() As String
-        Return NameOf(GetCachedString997)
+        Return "B8E0D2"
     End Function
 
     Public Shared Function GetCachedString998() As String
-        Return NameOf(GetCachedString998)
+        Return "F7CAC9"
     End Function
 
     Public Shared Function GetCachedString999() As String
-        Return NameOf(GetCachedString999)
+        Return "C5CAE9"
     End Function
 
     Public Shared Function GetCachedString1000() As String
-        Return NameOf(GetCachedString1000)
+        Return "#,##0"
     End Function
 
     Public Shared Function GetCachedString1001() As String
-        Return NameOf(GetCachedString1001)
+        Return "[Content_Types].xml"
     End Function
 
     Public Shared Function GetCachedString1002() As String
-        Return NameOf(GetCachedString1002)
+        Return "<?xml version=""1.0"" encoding=""UTF-8"" standalone=""yes""?><Types xmlns=""http://schemas.openxmlformats.org/package/2006/content-types""><Default Extension=""rels"" ContentType=""application/vnd.openxmlformats-package.relationships+xml""/><Default Extension=""xml"" ContentType=""application/xml""/><Override PartName=""/xl/workbook.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.sheet.main+xml""/><Override PartName=""/xl/worksheets/sheet1.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.worksheet+xml""/><Override PartName=""/xl/worksheets/sheet2.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.worksheet+xml""/><Override PartName=""/xl/styles.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.styles+xml""/></Types>"
     End Function
 
     Public Shared Function GetCachedString1003() As String
-        Return NameOf(GetCachedString1003)
+        Return "_rels/.rels"
     End Function
 
     Public Shared Function GetCachedString1004() As String
-        Return NameOf(GetCachedString1004)
+        Return "<?xml version=""1.0"" encoding=""UTF-8"" standalone=""yes""?><Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/officeDocument"" Target=""xl/workbook.xml""/></Relationships>"
     End Function
 
     Public Shared Function GetCachedString1005() As String
-        Return NameOf(GetCachedString1005)
+        Return "'"
     End Function
 
     Public Shared Function GetCachedString1006() As String
-        Return NameOf(GetCachedString1006)
+        Return "''"
     End Function
 
     Public Shared Function GetCachedString1007() As String
-        Return NameOf(GetCachedString1007)
+        Return "'!$A$1:$"
     End Function
 
     Public Shared Function GetCachedString1008() As String
-        Return NameOf(GetCachedString1008)
+        Return "$"
     End Function
 
     Public Shared Function GetCachedString1009() As String
-        Return NameOf(GetCachedString1009)
+        Return "xl/workbook.xml"
     End Function
 
     Public Shared Function GetCachedString1010() As String
-        Return NameOf(GetCachedString1010)
+        Return "<?xml version=""1.0"" encoding=""UTF-8"" standalone=""yes""?><workbook xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships""><bookViews><workbookView activeTab=""0""/></bookViews><sheets><sheet name="""
     End Function
 
     Public Shared Function GetCachedString1011() As String
-        Return NameOf(GetCachedString1011)
+        Return """ sheetId=""1"" r:id=""rId1""/><sheet name="""
     End Function
 
     Public Shared Function GetCachedString1012() As String
-        Return NameOf(GetCachedString1012)
+        Return """ sheetId=""2"" r:id=""rId2""/></sheets><definedNames><definedName name=""_xlnm.Print_Area"" localSheetId=""0"">"
     End Function
 
     Public Shared Function GetCachedString1013() As String
-        Return NameOf(GetCachedString1013)
+        Return "</definedName></definedNames></workbook>"
     End Function
 
     Public Shared Function GetCachedString1014() As String
-        Return NameOf(GetCachedString1014)
+        Return "xl/_rels/workbook.xml.rels"
     End Function
 
     Public Shared Function GetCachedString1015() As String
-        Return NameOf(GetCachedString1015)
+        Return "<?xml version=""1.0"" encoding=""UTF-8"" standalone=""yes""?><Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/worksheet"" Target=""worksheets/sheet1.xml""/><Relationship Id=""rId2"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/worksheet"" Target=""worksheets/sheet2.xml""/><Relationship Id=""rId3"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/styles"" Target=""styles.xml""/></Relationships>"
     End Function
 
     Public Shared Function GetCachedString1016() As String
-        Return NameOf(GetCachedString1016)
+        Return "xl/worksheets/sheet1.xml"
     End Function
 
     Public Shared Function GetCachedString1017() As String
-        Return NameOf(GetCachedString1017)
+        Return "xl/worksheets/sheet2.xml"
     End Function
 
     Public Shared Function GetCachedString1018() As String
-        Return NameOf(GetCachedString1018)
+        Return "xl/styles.xml"
     End Function
 
     Public Shared Function GetCachedString1019() As String
-        Return NameOf(GetCachedString1019)
+        Return "[]:*?/\"
     End Function
 
     Public Shared Function GetCachedString1020() As String
-        Return NameOf(GetCachedString1020)
+        Return "l:thin:DCE2E8;r:thin:DCE2E8;t:thin:DCE2E8;b:thin:DCE2E8"
     End Function
 
     Public Shared Function GetCachedString1021() As String
-        Return NameOf(GetCachedString1021)
+        Return "5A6774"
     End Function
 
     Public Shared Function GetCachedString1022() As String
-        Return NameOf(GetCachedString1022)
+        Return "left"
     End Function
 
     Public Shared Function GetCachedString1023() As String
-        Return NameOf(GetCachedString1023)
+        Return "solid"
     End Function
 
     Public Shared Function GetCachedString1024() As String
-        Return NameOf(GetCachedString1024)
+        Return "3F6212"
     End Function
 
     Public Shared Function GetCachedString1025() As String
-        Return NameOf(GetCachedString1025)
+        Return "0F1A24"
     End Function
 
     Public Shared Function GetCachedString1027() As String
-        Return NameOf(GetCachedString1027)
+        Return "right"
     End Function
 
     Public Shared Function GetCachedString1028() As String
-        Return NameOf(GetCachedString1028)
+        Return "4D7C0F"
     End Function
 
     Public Shared Function GetCachedString1029() As String
@@ -273,35 +273,35 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString1030() As String
-        Return NameOf(GetCachedString1030)
+        Return "B42318"
     End Function
 
     Public Shared Function GetCachedString1031() As String
-        Return NameOf(GetCachedString1031)
+        Return "0.0"
     End Function
 
     Public Shared Function GetCachedString1033() As String
-        Return NameOf(GetCachedString1033)
+        Return "F4F6F8"
     End Function
 
     Public Shared Function GetCachedString1034() As String
-        Return NameOf(GetCachedString1034)
+        Return "EEF5E3"
     End Function
 
     Public Shared Function GetCachedString1035() As String
-        Return NameOf(GetCachedString1035)
+        Return "r:medium:FFFFFF"
     End Function
 
     Public Shared Function GetCachedString1036() As String
-        Return NameOf(GetCachedString1036)
+        Return "b:medium:4D7C0F"
     End Function
 
     Public Shared Function GetCachedString1037() As String
-        Return NameOf(GetCachedString1037)
+        Return "EBEFF3"
     End Function
 
     Public Shared Function GetCachedString1038() As String
-        Return NameOf(GetCachedString1038)
+        Return "center"
     End Function
 
     Public Shared Function GetCachedString1039() As String
@@ -309,7 +309,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString1040() As String
-        Return NameOf(GetCachedString1040)
+        Return "F8FAFB"
     End Function
 
     Public Shared Function GetCachedString1041() As String
@@ -317,15 +317,15 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString1043() As String
-        Return NameOf(GetCachedString1043)
+        Return "b:medium:"
     End Function
 
     Public Shared Function GetCachedString1044() As String
-        Return NameOf(GetCachedString1044)
+        Return "b:thin:DCE2E8"
     End Function
 
     Public Shared Function GetCachedString1045() As String
-        Return NameOf(GetCachedString1045)
+        Return "t:thin:5A6774"
     End Function
 
     Public Shared Function GetCachedString1046() As String
@@ -337,7 +337,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString1048() As String
-        Return NameOf(GetCachedString1048)
+        Return "DCE2E8"
     End Function
 
     Public Shared Function GetCachedString1049() As String
@@ -345,7 +345,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString1050() As String
-        Return NameOf(GetCachedString1050)
+        Return "l:thin:FFFFFF;r:thin:FFFFFF;t:thin:FFFFFF;b:thin:FFFFFF"
     End Function
 
     Public Shared Function GetCachedString1051() As String
@@ -353,7 +353,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString1052() As String
-        Return NameOf(GetCachedString1052)
+        Return "m"
     End Function
 
     Public Shared Function GetCachedString1053() As String
@@ -361,443 +361,443 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString1056() As String
-        Return NameOf(GetCachedString1056)
+        Return "5A6774"
     End Function
 
     Public Shared Function GetCachedString1057() As String
-        Return NameOf(GetCachedString1057)
+        Return "lightUp"
     End Function
 
     Public Shared Function GetCachedString1058() As String
-        Return NameOf(GetCachedString1058)
+        Return "FBE9E6"
     End Function
 
     Public Shared Function CachedString1059() As String
-        Return NameOf(CachedString1059)
+        Return ";r:medium:0F1A24"
     End Function
 
     Public Shared Function GetCachedString4256() As String
-        Return NameOf(GetCachedString4256)
+        Return "space"
     End Function
 
     Public Shared Function GetCachedString4260() As String
-        Return NameOf(GetCachedString4260)
+        Return "&"
     End Function
 
     Public Shared Function GetCachedString4349() As String
-        Return NameOf(GetCachedString4349)
+        Return "<fill><patternFill patternType=""none""/></fill>"
     End Function
 
     Public Shared Function GetCachedString4350() As String
-        Return NameOf(GetCachedString4350)
+        Return "<fill><patternFill patternType=""gray125""/></fill>"
     End Function
 
     Public Shared Function GetCachedString4351() As String
-        Return NameOf(GetCachedString4351)
+        Return "<border><left/><right/><top/><bottom/><diagonal/></border>"
     End Function
 
     Public Shared Function GetCachedString4352() As String
-        Return NameOf(GetCachedString4352)
+        Return "<xf numFmtId=""0"" fontId=""0"" fillId=""0"" borderId=""0"" xfId=""0""/>"
     End Function
 
     Public Shared Function GetCachedString4353() As String
-        Return NameOf(GetCachedString4353)
+        Return "<font>"
     End Function
 
     Public Shared Function GetCachedString4354() As String
-        Return NameOf(GetCachedString4354)
+        Return "<b/>"
     End Function
 
     Public Shared Function GetCachedString4355() As String
-        Return NameOf(GetCachedString4355)
+        Return "<i/>"
     End Function
 
     Public Shared Function GetCachedString4356() As String
-        Return NameOf(GetCachedString4356)
+        Return "<sz val="""
     End Function
 
     Public Shared Function GetCachedString4357() As String
-        Return NameOf(GetCachedString4357)
+        Return """/><color rgb=""FF"
     End Function
 
     Public Shared Function GetCachedString4358() As String
-        Return NameOf(GetCachedString4358)
+        Return """/><name val=""Calibri""/><family val=""2""/></font>"
     End Function
 
     Public Shared Function GetCachedString4359() As String
-        Return NameOf(GetCachedString4359)
+        Return "<fill><patternFill patternType=""solid""><fgColor rgb=""FF"
     End Function
 
     Public Shared Function GetCachedString4360() As String
-        Return NameOf(GetCachedString4360)
+        Return """/><bgColor indexed=""64""/></patternFill></fill>"
     End Function
 
     Public Shared Function GetCachedString4361() As String
-        Return NameOf(GetCachedString4361)
+        Return "<fill><patternFill patternType="""
     End Function
 
     Public Shared Function GetCachedString4362() As String
-        Return NameOf(GetCachedString4362)
+        Return """><fgColor rgb=""FF"
     End Function
 
     Public Shared Function GetCachedString4363() As String
-        Return NameOf(GetCachedString4363)
+        Return """/><bgColor rgb=""FFFFFFFF""/></patternFill></fill>"
     End Function
 
     Public Shared Function GetCachedString4364() As String
-        Return NameOf(GetCachedString4364)
+        Return "<"
     End Function
 
     Public Shared Function GetCachedString4365() As String
-        Return NameOf(GetCachedString4365)
+        Return " style="""
     End Function
 
     Public Shared Function GetCachedString4366() As String
-        Return NameOf(GetCachedString4366)
+        Return """><color rgb=""FF"
     End Function
 
     Public Shared Function GetCachedString4367() As String
-        Return NameOf(GetCachedString4367)
+        Return """/></"
     End Function
 
     Public Shared Function GetCachedString4368() As String
-        Return NameOf(GetCachedString4368)
+        Return ">"
     End Function
 
     Public Shared Function GetCachedString4369() As String
-        Return NameOf(GetCachedString4369)
+        Return "<border>"
     End Function
 
     Public Shared Function GetCachedString4370() As String
-        Return NameOf(GetCachedString4370)
+        Return "l"
     End Function
 
     Public Shared Function GetCachedString4371() As String
-        Return NameOf(GetCachedString4371)
+        Return "r"
     End Function
 
     Public Shared Function GetCachedString4372() As String
-        Return NameOf(GetCachedString4372)
+        Return "b"
     End Function
 
     Public Shared Function GetCachedString4373() As String
-        Return NameOf(GetCachedString4373)
+        Return "/>"
     End Function
 
     Public Shared Function GetCachedString4374() As String
-        Return NameOf(GetCachedString4374)
+        Return "<diagonal/></border>"
     End Function
 
     Public Shared Function GetCachedString4375() As String
-        Return NameOf(GetCachedString4375)
+        Return "<xf numFmtId="""
     End Function
 
     Public Shared Function GetCachedString4376() As String
-        Return NameOf(GetCachedString4376)
+        Return """ fontId="""
     End Function
 
     Public Shared Function GetCachedString4377() As String
-        Return NameOf(GetCachedString4377)
+        Return """ fillId="""
     End Function
 
     Public Shared Function GetCachedString4378() As String
-        Return NameOf(GetCachedString4378)
+        Return """ borderId="""
     End Function
 
     Public Shared Function GetCachedString4379() As String
-        Return NameOf(GetCachedString4379)
+        Return """ xfId=""0"" applyNumberFormat=""1"" applyFont=""1"" applyFill=""1"" applyBorder=""1"" applyAlignment=""1""><alignment horizontal="""
     End Function
 
     Public Shared Function GetCachedString4380() As String
-        Return NameOf(GetCachedString4380)
+        Return """ vertical=""center"""
     End Function
 
     Public Shared Function GetCachedString4381() As String
-        Return NameOf(GetCachedString4381)
+        Return " wrapText=""1"""
     End Function
 
     Public Shared Function GetCachedString4382() As String
-        Return NameOf(GetCachedString4382)
+        Return "/></xf>"
     End Function
 
     Public Shared Function GetCachedString4383() As String
-        Return NameOf(GetCachedString4383)
+        Return "top"
     End Function
 
     Public Shared Function GetCachedString4384() As String
-        Return NameOf(GetCachedString4384)
+        Return "bottom"
     End Function
 
     Public Shared Function GetCachedString4385() As String
-        Return NameOf(GetCachedString4385)
+        Return "<?xml version=""1.0"" encoding=""UTF-8"" standalone=""yes""?>"
     End Function
 
     Public Shared Function GetCachedString4386() As String
-        Return NameOf(GetCachedString4386)
+        Return "<styleSheet xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"""
     End Function
 
     Public Shared Function GetCachedString4387() As String
-        Return NameOf(GetCachedString4387)
+        Return ">"
     End Function
 
     Public Shared Function GetCachedString4388() As String
-        Return NameOf(GetCachedString4388)
+        Return "<fonts count="""
     End Function
 
     Public Shared Function GetCachedString4389() As String
-        Return NameOf(GetCachedString4389)
+        Return """>"
     End Function
 
     Public Shared Function GetCachedString4390() As String
-        Return NameOf(GetCachedString4390)
+        Return "</fonts>"
     End Function
 
     Public Shared Function GetCachedString4391() As String
-        Return NameOf(GetCachedString4391)
+        Return "<fills count="""
     End Function
 
     Public Shared Function GetCachedString4392() As String
-        Return NameOf(GetCachedString4392)
+        Return "</fills>"
     End Function
 
     Public Shared Function GetCachedString4393() As String
-        Return NameOf(GetCachedString4393)
+        Return "<borders count="""
     End Function
 
     Public Shared Function GetCachedString4394() As String
-        Return NameOf(GetCachedString4394)
+        Return "</borders>"
     End Function
 
     Public Shared Function GetCachedString4395() As String
-        Return NameOf(GetCachedString4395)
+        Return "<cellStyleXfs count=""1""><xf numFmtId=""0"" fontId=""0"" fillId=""0"" borderId=""0""/></cellStyleXfs>"
     End Function
 
     Public Shared Function GetCachedString4396() As String
-        Return NameOf(GetCachedString4396)
+        Return "<cellXfs count="""
     End Function
 
     Public Shared Function GetCachedString4397() As String
-        Return NameOf(GetCachedString4397)
+        Return "</cellXfs>"
     End Function
 
     Public Shared Function GetCachedString4398() As String
-        Return NameOf(GetCachedString4398)
+        Return "<cellStyles count=""1""><cellStyle name=""Normal"" xfId=""0"" builtinId=""0""/></cellStyles>"
     End Function
 
     Public Shared Function GetCachedString4399() As String
-        Return NameOf(GetCachedString4399)
+        Return "</styleSheet>"
     End Function
 
     Public Shared Function GetCachedString4400() As String
-        Return NameOf(GetCachedString4400)
+        Return "c"
     End Function
 
     Public Shared Function GetCachedString4401() As String
-        Return NameOf(GetCachedString4401)
+        Return "s"
     End Function
 
     Public Shared Function GetCachedString4402() As String
-        Return NameOf(GetCachedString4402)
+        Return "inlineStr"
     End Function
 
     Public Shared Function GetCachedString4403() As String
-        Return NameOf(GetCachedString4403)
+        Return "preserve"
     End Function
 
     Public Shared Function GetCachedString4404() As String
-        Return NameOf(GetCachedString4404)
+        Return "is"
     End Function
 
     Public Shared Function GetCachedString4405() As String
-        Return NameOf(GetCachedString4405)
+        Return "v"
     End Function
 
     Public Shared Function GetCachedString4406() As String
-        Return NameOf(GetCachedString4406)
+        Return "worksheet"
     End Function
 
     Public Shared Function GetCachedString4407() As String
-        Return NameOf(GetCachedString4407)
+        Return "sheetPr"
     End Function
 
     Public Shared Function GetCachedString4408() As String
-        Return NameOf(GetCachedString4408)
+        Return "pageSetUpPr"
     End Function
 
     Public Shared Function GetCachedString4409() As String
-        Return NameOf(GetCachedString4409)
+        Return "fitToPage"
     End Function
 
     Public Shared Function GetCachedString4410() As String
-        Return NameOf(GetCachedString4410)
+        Return "ref"
     End Function
 
     Public Shared Function GetCachedString4411() As String
-        Return NameOf(GetCachedString4411)
+        Return "A1:"
     End Function
 
     Public Shared Function GetCachedString4412() As String
-        Return NameOf(GetCachedString4412)
+        Return "sheetViews"
     End Function
 
     Public Shared Function GetCachedString4413() As String
-        Return NameOf(GetCachedString4413)
+        Return "sheetView"
     End Function
 
     Public Shared Function GetCachedString4414() As String
-        Return NameOf(GetCachedString4414)
+        Return "showGridLines"
     End Function
 
     Public Shared Function GetCachedString4415() As String
-        Return NameOf(GetCachedString4415)
+        Return "workbookViewId"
     End Function
 
     Public Shared Function GetCachedString4416() As String
-        Return NameOf(GetCachedString4416)
+        Return "sheetFormatPr"
     End Function
 
     Public Shared Function GetCachedString4417() As String
-        Return NameOf(GetCachedString4417)
+        Return "defaultRowHeight"
     End Function
 
     Public Shared Function GetCachedString4418() As String
-        Return NameOf(GetCachedString4418)
+        Return "15"
     End Function
 
     Public Shared Function GetCachedString4419() As String
-        Return NameOf(GetCachedString4419)
+        Return "cols"
     End Function
 
     Public Shared Function GetCachedString4420() As String
-        Return NameOf(GetCachedString4420)
+        Return "col"
     End Function
 
     Public Shared Function GetCachedString4421() As String
-        Return NameOf(GetCachedString4421)
+        Return "min"
     End Function
 
     Public Shared Function GetCachedString4422() As String
-        Return NameOf(GetCachedString4422)
+        Return "width"
     End Function
 
     Public Shared Function GetCachedString4423() As String
-        Return NameOf(GetCachedString4423)
+        Return "customWidth"
     End Function
 
     Public Shared Function GetCachedString4424() As String
-        Return NameOf(GetCachedString4424)
+        Return "sheetData"
     End Function
 
     Public Shared Function GetCachedString4425() As String
-        Return NameOf(GetCachedString4425)
+        Return "ht"
     End Function
 
     Public Shared Function GetCachedString4426() As String
-        Return NameOf(GetCachedString4426)
+        Return "customHeight"
     End Function
 
     Public Shared Function GetCachedString4427() As String
-        Return NameOf(GetCachedString4427)
+        Return "mergeCells"
     End Function
 
     Public Shared Function GetCachedString4428() As String
-        Return NameOf(GetCachedString4428)
+        Return "mergeCell"
     End Function
 
     Public Shared Function GetCachedString4429() As String
-        Return NameOf(GetCachedString4429)
+        Return "pageMargins"
     End Function
 
     Public Shared Function GetCachedString4430() As String
-        Return NameOf(GetCachedString4430)
+        Return "0.4"
     End Function
 
     Public Shared Function GetCachedString4431() As String
-        Return NameOf(GetCachedString4431)
+        Return "0.5"
     End Function
 
     Public Shared Function GetCachedString4432() As String
-        Return NameOf(GetCachedString4432)
+        Return "0.3"
     End Function
 
     Public Shared Function GetCachedString4433() As String
-        Return NameOf(GetCachedString4433)
+        Return "footer"
     End Function
 
     Public Shared Function GetCachedString4434() As String
-        Return NameOf(GetCachedString4434)
+        Return "pageSetup"
     End Function
 
     Public Shared Function GetCachedString4435() As String
-        Return NameOf(GetCachedString4435)
+        Return "paperSize"
     End Function
 
     Public Shared Function GetCachedString4436() As String
-        Return NameOf(GetCachedString4436)
+        Return "9"
     End Function
 
     Public Shared Function GetCachedString4437() As String
-        Return NameOf(GetCachedString4437)
+        Return "orientation"
     End Function
 
     Public Shared Function GetCachedString4438() As String
-        Return NameOf(GetCachedString4438)
+        Return "portrait"
     End Function
 
     Public Shared Function GetCachedString4439() As String
-        Return NameOf(GetCachedString4439)
+        Return "landscape"
     End Function
 
     Public Shared Function GetCachedString4440() As String
-        Return NameOf(GetCachedString4440)
+        Return "fitToWidth"
     End Function
 
     Public Shared Function GetCachedString4441() As String
-        Return NameOf(GetCachedString4441)
+        Return "fitToHeight"
     End Function
 
     Public Shared Function GetCachedString4442() As String
-        Return NameOf(GetCachedString4442)
+        Return "headerFooter"
     End Function
 
     Public Shared Function GetCachedString4443() As String
-        Return NameOf(GetCachedString4443)
+        Return "oddFooter"
     End Function
 
     Public Shared Function GetCachedString4444() As String
-        Return NameOf(GetCachedString4444)
+        Return "&L"
     End Function
 
     Public Shared Function GetCachedString4445() As String
-        Return NameOf(GetCachedString4445)
+        Return "&&"
     End Function
 
     Public Shared Function GetCachedString4446() As String
-        Return NameOf(GetCachedString4446)
+        Return "&R&P/&N"
     End Function
 
     Public Shared Function GetCachedString4447() As String
-        Return NameOf(GetCachedString4447)
+        Return "rowBreaks"
     End Function
 
     Public Shared Function GetCachedString4448() As String
-        Return NameOf(GetCachedString4448)
+        Return "manualBreakCount"
     End Function
 
     Public Shared Function GetCachedString4449() As String
-        Return NameOf(GetCachedString4449)
+        Return "brk"
     End Function
 
     Public Shared Function GetCachedString4450() As String
-        Return NameOf(GetCachedString4450)
+        Return "id"
     End Function
 
     Public Shared Function GetCachedString4451() As String
-        Return NameOf(GetCachedString4451)
+        Return "16383"
     End Function
 
     Public Shared Function GetCachedString4452() As String
-        Return NameOf(GetCachedString4452)
+        Return "man"
     End Function
 End Class
 End Namespace
