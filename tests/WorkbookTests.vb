@@ -87,8 +87,8 @@ Public Class WorkbookTests
 
     <Fact>
     Public Sub CellsHoldThePlan()
-        Dim sheet = WritePlan()("xl/worksheets/sheet1.xml")
-        Dim cells = sheet.Descendants(Main + "c").ToDictionary(Function(c) c.Attribute("r").Value, Function(c) If(c.Element(Main + "v")?.Value, String.Concat(c.Descendants(Main + "t").Select(Function(t) t.Value))))
+        Dim parts = WritePlan()
+        Dim cells = parts("xl/worksheets/sheet1.xml").Descendants(Main + "c").ToDictionary(Function(c) c.Attribute("r").Value, Function(c) If(c.Element(Main + "v")?.Value, String.Concat(c.Descendants(Main + "t").Select(Function(t) t.Value))))
         ' Bars: count, length, remainder and pieces per pattern, then the total bar count.
         Assert.Equal({"2", "6000", "480", "2000", "2000", "1500", ""}, {"C15", "D15", "F15", "G15", "H15", "I15", "J15"}.Select(Function(k) cells(k)))
         Assert.Equal({"1", "6000", "1580", "1500", "1500", "700", "700"}, {"C16", "D16", "F16", "G16", "H16", "I16", "J16"}.Select(Function(k) cells(k)))
@@ -98,5 +98,8 @@ Public Class WorkbookTests
         Assert.Equal({"1580", "1", "1"}, {"B23", "F23", "F24"}.Select(Function(k) cells(k)))
         ' Pieces ordered, largest first, with how many were asked for.
         Assert.Equal({"2000", "4", "1500", "4", "700", "2"}, {"B29", "D29", "B30", "D30", "B31", "D31"}.Select(Function(k) cells(k)))
+        ' The chart labels each bar's segments with its pieces.
+        Dim bars = parts("xl/worksheets/sheet2.xml").Descendants(Main + "row").Where(Function(row) row.Attribute("r").Value = "6" OrElse row.Attribute("r").Value = "8")
+        Assert.Equal({"2000,2000,1500", "1500,1500,700,700"}, bars.Select(Function(row) String.Join(",", row.Descendants(Main + "t").Select(Function(x) x.Value).Where(Function(x) x.All(AddressOf Char.IsDigit)))))
     End Sub
 End Class
