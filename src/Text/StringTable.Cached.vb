@@ -4081,7 +4081,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString2318() As String
-        Return NameOf(CachedString2318)
+        Return "count"
     End Function
 
     Public Shared Function CachedString2319() As String
@@ -4101,7 +4101,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString2323() As String
-        Return NameOf(CachedString2323)
+        Return "dimension"
     End Function
 
     Public Shared Function CachedString2324() As String
@@ -8769,7 +8769,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4155() As String
-        Return NameOf(GetCachedString4155)
+        Return "0"
     End Function
 
     Public Shared Function GetCachedString4156() As String
@@ -8805,7 +8805,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4164() As String
-        Return NameOf(GetCachedString4164)
+        Return "row"
     End Function
 
     Public Shared Function GetCachedString4165() As String
@@ -8817,7 +8817,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4167() As String
-        Return NameOf(GetCachedString4167)
+        Return "header"
     End Function
 
     Public Shared Function GetCachedString4168() As String
@@ -8877,7 +8877,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4182() As String
-        Return NameOf(GetCachedString4182)
+        Return "max"
     End Function
 
     Public Shared Function GetCachedString4183() As String
@@ -9161,7 +9161,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4253() As String
-        Return NameOf(GetCachedString4253)
+        Return "R"
     End Function
 
     Public Shared Function GetCachedString4254() As String

@@ -5013,7 +5013,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function SpaceText() As String
-        Return NameOf(SpaceText)
+        Return " "
     End Function
 
     Public Shared Function StandardKindText() As String
