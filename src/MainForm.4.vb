@@ -387,6 +387,8 @@ Partial Public Class MainForm
                 ' language code.
                 AddHandler languageItem.Click, Sub(sender As Object, e As EventArgs)
                                                    RegistrySettings.LanguageCode = code
+                                                   ' Saved at once, so the choice is kept for the next start.
+                                                   RegistrySettings.SaveSettings()
                                                    ' Only menu items are added to this submenu, so the
                                                    ' typed loop meets no other item kind. Exactly the
                                                    ' chosen code ends up checked.
