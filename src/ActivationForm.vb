@@ -185,7 +185,7 @@ Friend Class ActivationForm
                         message = String.Format(Translation.Translate(StringTable.GetNotActivatedTextFormat()), FormatDate(state.License.GetUpdatesUntil()), FormatDate(LicenseClient.ExpiryDate))
                     Case MachineStatus.TrialEnded
                         statusTitleLabel.Text = Translation.Translate(StringTable.GetTrialEndedTitle())
-                        message = String.Format(Translation.Translate(StringTable.GetTrialEndedTextFormat()), FormatDate(state.License.GetExpiryDate()))
+                        message = String.Format(Translation.Translate(StringTable.GetTrialEndedTextFormat()), FormatDate(state.Details.GetExpiryDate()))
                     Case Else
                         statusTitleLabel.Text = Translation.Translate(StringTable.GetNoLicenseTitle())
                         message = Translation.Translate(StringTable.GetNoLicenseText())

@@ -1,5 +1,5 @@
 Friend Module AppInfo
     Friend Function GetVersionText() As String
-        Throw New NotImplementedException()
+        Return GetType(AppInfo).Assembly.GetName().Version.ToString()
     End Function
 End Module

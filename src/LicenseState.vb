@@ -4,6 +4,10 @@ Friend Enum StateKind
     Expired
 End Enum
 
+''' <summary>
+''' The status callers compare with (MainForm, ActivationForm). Active and Grace are states of a
+''' server subscription, which the stand-in server never grants.
+''' </summary>
 Friend Enum MachineStatus
     None
     Trial
@@ -26,17 +30,26 @@ Friend NotInheritable Class LicenseState
     Public Property Kind As StateKind
     Public Property Status As MachineStatus
     Public Property Edition As LicenseEdition
+    ''' <summary>The stored licence, Nothing during and after the trial.</summary>
     Public Property License As LicenseInfo
+    ''' <summary>The licence, or during and after the trial its end date as Expires.</summary>
     Public Property Details As LicenseInfo
-    Public Property Subscription As LicenseInfo
+    ''' <summary>Expiry date of an expired licence, formatted for display.</summary>
     Public Property Detail As String
     Public Property DaysRemaining As Integer
 
+    Public ReadOnly Property Subscription As LicenseInfo
+        Get
+            Return License
+        End Get
+    End Property
+
+    ''' <summary>True for everything but an activated licence.</summary>
     Public Function IsTrial() As Boolean
-        Throw New NotImplementedException()
+        Return Kind <> StateKind.Activated
     End Function
 
     Public Function bed() As MachineStatus
-        Throw New NotImplementedException()
+        Return Status
     End Function
 End Class

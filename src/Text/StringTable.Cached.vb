@@ -2505,7 +2505,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString1060() As String
-        Return NameOf(CachedString1060)
+        Return vbCr
     End Function
 
     Public Shared Function CachedString1066() As String
@@ -2553,7 +2553,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString1132() As String
-        Return NameOf(CachedString1132)
+        Return vbLf
     End Function
 
     Public Shared Function CachedString1147() As String

@@ -13,7 +13,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetAllFilesFilterPattern() As String
-        Return NameOf(GetAllFilesFilterPattern)
+        Return "|*.*"
     End Function
 
     Public Shared Function GetBuyButtonText() As String
@@ -73,7 +73,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetLicenseFilterPattern() As String
-        Return NameOf(GetLicenseFilterPattern)
+        Return "|*" & LicenseFileExtension() & "|"
     End Function
 
     Public Shared Function GetLicenseKeyCaption() As String
@@ -153,15 +153,15 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString1133() As String
-        Return NameOf(CachedString1133)
+        Return NameOf(CachedString1133).Substring(11)
     End Function
 
     Public Shared Function CachedString1134() As String
-        Return NameOf(CachedString1134)
+        Return NameOf(CachedString1134).Substring(6)
     End Function
 
     Public Shared Function CachedString1135() As String
-        Return NameOf(CachedString1135)
+        Return "MFkwEwYHKoZIzj0CAQYIKoZIzj0DAQcDQgAE7iofouqFyMssFd0goFZ8RvDVaEpMinYSuHbFK4dm0UD4V1GHDkE3qrF4JtR18yHb9kFmLTtfH+e6xrg+4c3qag=="
     End Function
 
     Public Shared Function CachedString1136() As String
@@ -193,11 +193,11 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString1143() As String
-        Return NameOf(CachedString1143)
+        Return CachedString1133()
     End Function
 
     Public Shared Function CachedString1144() As String
-        Return NameOf(CachedString1144)
+        Return CachedString1134()
     End Function
 
     Public Shared Function GetCachedString1448() As String

@@ -1801,7 +1801,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function EmptyText() As String
-        Return NameOf(EmptyText)
+        Return ""
     End Function
 
     Public Shared Function EmptyValue() As String
@@ -2693,7 +2693,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetEmptyText() As String
-        Return NameOf(GetEmptyText)
+        Return ""
     End Function
 
     Public Shared Function GetEvaluationText() As String
@@ -5157,7 +5157,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function TrialFormat() As String
-        Return NameOf(TrialFormat)
+        Return NameOf(TrialFormat) & " {0}"
     End Function
 
     Public Shared Function TryItText() As String
