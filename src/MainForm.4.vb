@@ -214,6 +214,8 @@ Partial Public Class MainForm
         AddHandler GetInputGroup().Resize, AddressOf HandleResize
 
         AddHandler FormClosing, AddressOf HandleFormClosing
+        AddHandler Shown, AddressOf OpenExistingFile
+        AddHandler Shown, AddressOf ShowReleaseNotes
 
         ' Settings are loaded before the first RefreshCaptions and ClearAll. They are also loaded
         ' before the language menu reads RegistrySettings.LanguageCode to tick the current entry.
