@@ -1,0 +1,164 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports App.Text
+
+Public Class MainWindowTests
+    Private Shared Function RowCount(form As App.MainForm) As Integer
+        Return form.GridInput.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
+    End Function
+
+    <Fact>
+    Public Sub AChangedListIsReportedAsChangedAndASavedOneIsNot()
+        Dim file = Path.GetTempFileName()
+        Using snapshot As New SettingsSnapshot(), form = Create()
+            [Call](form, "AddRow", 1200, 3)
+            [Call](form, "OnGridRowsChanged")
+            Assert.True(CBool(Field(form, "_isDirty")))
+
+            App.RegistrySettings.DefaultTextValue = file
+            Assert.True(CBool([Call](form, "SaveFile", False)))
+            Assert.False(CBool(Field(form, "_isDirty")))
+            ' Nothing is asked for a saved list, so New, Open and closing go ahead.
+            Assert.True(CBool([Call](form, "ConfirmRowSave")))
+            Assert.Equal(file, App.RegistrySettings.RecentItems(0))
+        End Using
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub RemoveRecentFilePutsTheFileFirstAndKeepsEight()
+        Using snapshot As New SettingsSnapshot(), form = Create()
+            App.RegistrySettings.RecentItems.Clear()
+            App.RegistrySettings.RecentItems.AddRange(Enumerable.Range(1, 8).Select(Function(i) "/tmp/list" & i & ".txt"))
+
+            [Call](form, "RemoveRecentFile", "/TMP/LIST5.TXT")
+            [Call](form, "RemoveRecentFile", "/tmp/new.txt")
+
+            Assert.Equal({"/tmp/new.txt", "/TMP/LIST5.TXT", "/tmp/list1.txt"}, App.RegistrySettings.RecentItems.Take(3))
+            Assert.Equal(8, App.RegistrySettings.RecentItems.Count)
+            Dim menu = DirectCast(Field(form, "_mnuLastItem"), ToolStripMenuItem)
+            Assert.Equal(App.RegistrySettings.RecentItems, menu.DropDownItems.OfType(Of ToolStripMenuItem)().Take(8).Select(Function(i) i.Text))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ARecentFileThatIsGoneIsDroppedWithAMessage()
+        Using snapshot As New SettingsSnapshot(), form = Create()
+            App.RegistrySettings.RecentItems.Clear()
+            App.RegistrySettings.RecentItems.Add("/tmp/no-such-dir/gone.txt")
+            [Call](form, "RebuildRecentFilesMenu")
+            Dim menu = DirectCast(Field(form, "_mnuLastItem"), ToolStripMenuItem)
+
+            Assert.Equal(1, Dismissing(Sub() menu.DropDownItems(0).PerformClick()))
+            Assert.Empty(App.RegistrySettings.RecentItems)
+            ' Only the disabled entry that clears the list is left.
+            Assert.False(menu.DropDownItems.Cast(Of ToolStripItem)().Single().Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClipboardTextBecomesRowsAndBadLinesAreSkipped()
+        Using form = Create()
+            Clipboard.SetText("1200" & vbTab & "4" & vbCrLf & "Length" & vbTab & "Qty" & vbCrLf & "800;2" & vbCrLf & vbCrLf & "0" & vbTab & "5" & vbCrLf & "650 100000" & vbCrLf)
+            Assert.Equal(1, Dismissing(Sub() [Call](form, "PasteFromClipboard")))
+            Assert.Equal(2, RowCount(form))
+            Assert.Equal(800, CInt(form.GridInput.Rows(1).Cells(0).Value))
+            Assert.Equal(2, CInt(form.GridInput.Rows(1).Cells(1).Value))
+            Assert.True(CBool(Field(form, "_isDirty")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ACellValueOutOfBoundsIsRefusedAndTheEditStaysOpen()
+        Using form = Create()
+            form.Show()
+            [Call](form, "AddRow", 1200, 3)
+            Dim grid = form.GridInput
+            For Each bad In {New With {.Column = 0, .Text = App.RegistrySettings.GetAvailableSize().ToString()}, New With {.Column = 1, .Text = "100000"}}
+                grid.CurrentCell = grid.Rows(0).Cells(bad.Column)
+                Assert.True(grid.BeginEdit(True))
+                grid.EditingControl.Text = bad.Text
+                Dim committed As Boolean = True
+                Assert.Equal(1, Dismissing(Sub() committed = grid.EndEdit()))
+                Assert.False(committed)
+                Assert.True(grid.IsCurrentCellInEditMode)
+                grid.EditingControl.Text = "99"
+                Assert.True(grid.EndEdit())
+            Next
+            Assert.Equal(99, CInt(grid.Rows(0).Cells(0).Value))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TextBoxesAndTheGridsNamedColumnsTakeDigitsOnly()
+        Dim box As New TextBox()
+        App.UiHelpers.ConfigureTextBox(box, 5)
+        Assert.Equal(5, box.MaxLength)
+        Assert.Equal({False, True, False}, {"7"c, "x"c, ChrW(8)}.Select(Function(c) KeyPressHandled(box, c)))
+
+        Using form = Create()
+            form.Show()
+            [Call](form, "AddRow", 1200, 3)
+            form.GridInput.CurrentCell = form.GridInput.Rows(0).Cells(1)
+            form.GridInput.BeginEdit(True)
+            Assert.True(KeyPressHandled(form.GridInput.EditingControl, "x"c))
+        End Using
+    End Sub
+
+    Private Shared Function KeyPressHandled(box As Control, c As Char) As Boolean
+        Dim e As New KeyPressEventArgs(c)
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, {e})
+        Return e.Handled
+    End Function
+
+    <Fact>
+    Public Sub TheStartupOptionIsKeptInTheSettings()
+        Using snapshot As New SettingsSnapshot(), form = Create()
+            Dim item = form.GetSettingsMenuItem().DropDownItems.OfType(Of ToolStripMenuItem)().Single(Function(i) i.CheckOnClick)
+            Dim before = App.RegistrySettings.StartMinimized
+            item.PerformClick()
+            Assert.Equal(Not before, App.RegistrySettings.StartMinimized)
+            App.RegistrySettings.StartMinimized = before
+            App.RegistrySettings.LoadSettings()
+            Assert.Equal(Not before, App.RegistrySettings.StartMinimized)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AKeptResultEnablesItsSaveButtonsUntilTheListIsCleared()
+        Using form = Create()
+            Dim button = DirectCast(Field(form, "_primaryButton"), ToolStripButton)
+            Dim menuItem = DirectCast(Field(form, "_mnuSaveItem"), ToolStripMenuItem)
+            SetField(form, "_currentDocument", New App.Node())
+            [Call](form, "UpdateSaveEnabled")
+            Assert.True(button.Enabled AndAlso menuItem.Enabled)
+
+            [Call](form, "ClearAll")
+            Assert.Null(Field(form, "_currentDocument"))
+            Assert.False(button.Enabled OrElse menuItem.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheUpdateCheckWaitsWhileATourBalloonIsOpen()
+        Using form = Create()
+            Dim balloon = New App.MainForm.ConfirmDialog(form, 300)
+            SetField(form, "_solverContext", balloon)
+            Dim waiting = DirectCast([Call](form, "WaitForDismissAsync"), Threading.Tasks.Task)
+            Pump(700)
+            Assert.False(waiting.IsCompleted)
+            SetField(form, "_solverContext", Nothing)
+            balloon.Dispose()
+            Pump(1200)
+            Assert.True(waiting.IsCompleted)
+        End Using
+    End Sub
+
+    Private Shared Sub Pump(milliseconds As Integer)
+        Dim watch = Diagnostics.Stopwatch.StartNew()
+        While watch.ElapsedMilliseconds < milliseconds
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+End Class
