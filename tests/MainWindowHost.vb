@@ -2,34 +2,15 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Microsoft.Win32
 
-''' <summary>
-''' Builds the main window for the tests. While a skeleton of another issue (the licence side) stops
-''' the constructor with NotImplementedException, the window is built in design mode, where the
-''' constructor returns right after InitializeComponent, and the constructor's own steps that these
-''' tests need are run here.
-''' </summary>
 Friend Module MainWindowHost
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
+    ''' <summary>
+    ''' The main window as the program builds it, never shown: showing it would open the release
+    ''' notes and the activation dialog.
+    ''' </summary>
     Friend Function Create() As App.MainForm
-        Try
-            Return New App.MainForm()
-        Catch ex As NotImplementedException
-        End Try
-        Dim previous = System.ComponentModel.LicenseManager.CurrentContext
-        System.ComponentModel.LicenseManager.CurrentContext = New System.ComponentModel.Design.DesigntimeLicenseContext()
-        Dim form As App.MainForm
-        Try
-            form = New App.MainForm()
-        Finally
-            System.ComponentModel.LicenseManager.CurrentContext = previous
-        End Try
-        For Each stepName In {"ConfigureDataGrid", "ConfigureSummaryGrid", "ApplyAnchors", "ClearAll", "AddSwapButtons", "EnsureRecentFilesMenu", "CreatePasteButton", "InitializeStartupOption"}
-            [Call](form, stepName)
-        Next
-        App.UiHelpers.AttachColumnEditFilter(form.GridInput, {App.Text.StringTable.LockedColumnName(), App.Text.StringTable.GetCachedString4196()})
-        AddHandler form.GridInput.CellValidating, DirectCast([Delegate].CreateDelegate(GetType(DataGridViewCellValidatingEventHandler), form, "OnCellValidating"), DataGridViewCellValidatingEventHandler)
-        Return form
+        Return New App.MainForm()
     End Function
 
     Friend Function [Call](target As Object, name As String, ParamArray args As Object()) As Object

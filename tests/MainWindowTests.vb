@@ -21,6 +21,8 @@ Public Class MainWindowTests
             ' Nothing is asked for a saved list, so New, Open and closing go ahead.
             Assert.True(CBool([Call](form, "ConfirmRowSave")))
             Assert.Equal(file, App.RegistrySettings.RecentItems(0))
+            form.TxtName.Text = "changed"
+            Assert.True(CBool(Field(form, "_isDirty")))
         End Using
         IO.File.Delete(file)
     End Sub
@@ -71,7 +73,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ACellValueOutOfBoundsIsRefusedAndTheEditStaysOpen()
         Using form = Create()
-            form.Show()
+            Assert.NotEqual(IntPtr.Zero, form.GridInput.Handle)
             [Call](form, "AddRow", 1200, 3)
             Dim grid = form.GridInput
             For Each bad In {New With {.Column = 0, .Text = App.RegistrySettings.GetAvailableSize().ToString()}, New With {.Column = 1, .Text = "100000"}}
@@ -97,7 +99,7 @@ Public Class MainWindowTests
         Assert.Equal({False, True, False}, {"7"c, "x"c, ChrW(8)}.Select(Function(c) KeyPressHandled(box, c)))
 
         Using form = Create()
-            form.Show()
+            Assert.NotEqual(IntPtr.Zero, form.GridInput.Handle)
             [Call](form, "AddRow", 1200, 3)
             form.GridInput.CurrentCell = form.GridInput.Rows(0).Cells(1)
             form.GridInput.BeginEdit(True)
