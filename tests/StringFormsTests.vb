@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Windows.Forms
 Imports App
 
 Public Class StringFormsTests
@@ -42,5 +43,41 @@ Public Class StringFormsTests
             Assert.Contains(Environment.MachineName, FileLock.GetCurrentOwner(listPath).Describe())
         End Using
         Assert.Null(FileLock.GetCurrentOwner(listPath))
+    End Sub
+
+    <Fact>
+    Public Sub ACuttingListReadsBackAndAFileWithoutTheHeaderIsRefused()
+        Using New MainWindowHost.SettingsSnapshot()
+            Dim listPath = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+            Dim form = MainWindowHost.Create()
+            form.TxtOrderNumber.Text = "A-17" : form.TxtName.Text = "Frame" : form.TxtColor.Text = "RAL 9016"
+            MainWindowHost.Call(form, "AddRow", 2000, 3)
+            MainWindowHost.Call(form, "AddRow", 700, 6)
+            RegistrySettings.DefaultTextValue = listPath
+            Assert.True(CBool(MainWindowHost.Call(form, "SaveFile", False)))
+
+            Dim other = MainWindowHost.Create()
+            Assert.True(CBool(MainWindowHost.Call(other, "LoadFile", listPath)))
+            Assert.Equal({"A-17", "Frame", "RAL 9016"}, {other.TxtOrderNumber.Text, other.TxtName.Text, other.TxtColor.Text})
+            Dim rows = other.GridInput.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).
+                Select(Function(r) $"{r.Cells(0).Value}x{r.Cells(1).Value}")
+            Assert.Equal({"2000x3", "700x6"}, rows)
+
+            File.WriteAllLines(listPath, {"A-18", "Frame", "RAL 9016", "1500", "2"})
+            Dim result As Boolean = True
+            Assert.Equal(1, MainWindowHost.Dismissing(Sub() result = CBool(MainWindowHost.Call(other, "LoadFile", listPath))))
+            Assert.False(result)
+            Assert.Equal("A-17", other.TxtOrderNumber.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NumberedResultColumnsAreRecognised()
+        Using New MainWindowHost.SettingsSnapshot()
+            Dim form = MainWindowHost.Create()
+            Dim numbered = form.GridResult.Columns(App.Text.StringTable.GetCachedString287() & "2")
+            Assert.True(form.IsOverflowColumn(numbered))
+            Assert.False(form.IsOverflowColumn(form.GridResult.Columns(App.Text.StringTable.ResultColumn1Name())))
+        End Using
     End Sub
 End Class
