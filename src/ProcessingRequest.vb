@@ -3,7 +3,15 @@ Friend NotInheritable Class ProcessingRequest
     Public Property Items As List(Of StockItem)
     Public Property Level As Integer
 
+    ''' <summary>
+    ''' Runs the solver on the expanded pieces. The solver's capacity is the bar length less the
+    ''' reserved end trim (6000 - 20 = 5980; it adds one kerf itself, giving 5985 units), the kerf
+    ''' is its overhead and Level its mode. The order strategy of the options (largest dimensions
+    ''' first) is its descending flag. A cancel on CancelSource makes it throw
+    ''' OperationCanceledException.
+    ''' </summary>
     Public Function Build() As Node
-        Throw New NotImplementedException()
+        Return PackSolver.Solve(State.SelectedIds, State.TotalCount - State.SkippedCount, State.Offset, Level, RegistrySettings.ShowPreview, Items, State.Progress,
+                                Function() State.CancelSource IsNot Nothing AndAlso State.CancelSource.IsCancellationRequested)
     End Function
 End Class

@@ -1,4 +1,5 @@
 Imports System.Threading
+Imports App.Text
 
 ''' <summary>
 ''' One optimisation run: its mode, its pieces, the bar settings and its progress and cancel.
@@ -14,15 +15,28 @@ Friend NotInheritable Class SearchState
     Public Property CancelSource As CancellationTokenSource
     Public Property Progress As IProgress(Of Integer)
 
+    ''' <summary>
+    ''' The status text while the run goes: the running caption and the mode's subtitle, in the
+    ''' same order of modes as the button text.
+    ''' </summary>
     Public Function GetStatusMessage() As String
-        Throw New NotImplementedException()
+        Dim mode = If(IsSaving, StringTable.GetCachedString619(), If(IsExporting, StringTable.GetCachedString197(), If(IsPreview, StringTable.GetCachedString195(), StringTable.GetCachedString297())))
+        Return Translation.Translate(StringTable.GetOptimisationRunningText()) & StringTable.GetCachedString21() & Translation.Translate(mode)
     End Function
 
+    ''' <summary>
+    ''' The units a bar's pieces take, each piece with one kerf, times the bar's count: 2000 and
+    ''' 1500 with kerf 5 on 2 bars give 7010.
+    ''' </summary>
     Public Function ComputeWeightedTotal(ByVal record As Record) As Long
-        Throw New NotImplementedException()
+        Return record.GetMembers().Sum(Function(piece) CLng(piece) + Offset) * record.GetRank()
     End Function
 
+    ''' <summary>
+    ''' The stock length a bar takes, times its count: a leftover bar its own length, a standard
+    ''' bar the whole bar length with its end trim.
+    ''' </summary>
     Public Function ComputeValue(ByVal record As Record) As Long
-        Throw New NotImplementedException()
+        Return CLng(If(record.IsActive(), record.GetDepth(), TotalCount)) * record.GetRank()
     End Function
 End Class

@@ -1,0 +1,70 @@
+Imports System.Threading
+
+Public Class OptimisationTests
+    ' The state as SetBusyStateAsync builds it: one entry per piece, kerf, bar length, end trim.
+    Private Shared Function NewRequest(level As Integer, skipped As Integer) As App.ProcessingRequest
+        Dim state As New App.SearchState With {.SelectedIds = New List(Of Integer), .Offset = 6, .TotalCount = 6000, .SkippedCount = skipped,
+            .CancelSource = New CancellationTokenSource, .IsPreview = level = 1, .IsExporting = level = 2, .IsSaving = level = 3}
+        For Each entry In {(2000, 3), (1500, 4), (700, 6)}
+            state.SelectedIds.AddRange(Enumerable.Repeat(entry.Item1, entry.Item2))
+        Next
+        Return New App.ProcessingRequest With {.State = state, .Items = New List(Of App.StockItem), .Level = level}
+    End Function
+
+    Private Shared Function Placed(result As App.Node) As List(Of Integer)
+        Return result.GetChildren().SelectMany(Function(bar) Enumerable.Repeat(bar.GetMembers(), bar.GetRank()).SelectMany(Function(m) m)).OrderBy(Function(x) x).ToList()
+    End Function
+
+    <Fact>
+    Public Sub EachModeGivesBarsWhosePiecesKerfsAndOffcutsMakeTheBarLength()
+        For Each skipped In {0, 16}
+            For level = 0 To 3
+                Dim request = NewRequest(level, skipped)
+                Dim result = request.Build()
+                Assert.Equal(request.State.SelectedIds.OrderBy(Function(x) x), Placed(result))
+                For Each bar In result.GetChildren()
+                    Assert.False(bar.IsActive())
+                    Assert.Equal(6000, bar.GetMembers().Sum() + 6 * (bar.GetMembers().Count - 1) + bar.GetOrdinal() + skipped)
+                Next
+                ' 16200 of pieces and 13 kerfs need at least 3 bars; the list packs into 3.
+                Assert.Equal(3, result.GetChildren().Sum(Function(bar) bar.GetRank()))
+            Next
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub LeftoverStockIsCutFirstAndMarkedActive()
+        For Each level In {0, 3}
+            Dim request = NewRequest(level, 0)
+            request.Items.Add(New App.StockItem With {.Number = 4100, .Quantity = 1})
+            Dim result = request.Build()
+            Dim stock = result.GetChildren().Where(Function(bar) bar.IsActive()).ToList()
+            Assert.Single(stock)
+            Assert.Equal(4100, stock(0).GetDepth())
+            Assert.Equal(4100, stock(0).GetMembers().Sum() + 6 * (stock(0).GetMembers().Count - 1) + stock(0).GetOrdinal())
+            Assert.True(stock(0).GetOrdinal() < 700)
+            Assert.Equal(request.State.SelectedIds.OrderBy(Function(x) x), Placed(result))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ACancelledRunThrows()
+        Dim request = NewRequest(0, 0)
+        request.State.CancelSource.Cancel()
+        Assert.Throws(Of OperationCanceledException)(Function() request.Build())
+    End Sub
+
+    <Fact>
+    Public Sub WeightedTotalAndValueOfAKnownResult()
+        Dim state As New App.SearchState With {.Offset = 5, .TotalCount = 6000, .SkippedCount = 20}
+        Dim bars As New App.Record()
+        bars.SetRank(2) : bars.SetMembers(New List(Of Integer) From {2000, 2000, 1500})
+        Dim remnant As New App.Record()
+        remnant.SetRank(1) : remnant.SetDepth(4000) : remnant.SetActive(True) : remnant.SetMembers(New List(Of Integer) From {1500, 1500})
+        ' Pieces with one kerf each, times the count of bars.
+        Assert.Equal(11030L, state.ComputeWeightedTotal(bars))
+        ' Stock taken: a standard bar its whole length with the trim, a leftover bar its own.
+        Assert.Equal(12000L, state.ComputeValue(bars))
+        Assert.Equal(4000L, state.ComputeValue(remnant))
+    End Sub
+End Class
