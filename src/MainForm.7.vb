@@ -410,10 +410,9 @@ Partial Public Class MainForm
         GetEvalTyceCaptionLabel().Tag = StringTable.GetCachedString4120() & key
         GetEvalTyceCaptionLabel().Text = Translation.Translate(key)
 
-        ' Buttons are enabled only when enabled is True and at least one result row is tagged
-        ' active.
-        Dim hasActive As Boolean = GridResult.Rows.Cast(Of DataGridViewRow).Any(Function(row As DataGridViewRow) row.Tag IsNot Nothing AndAlso CType(row.Tag, String) = StringTable.ActiveTag()) _
-                            AndAlso enabled
+        ' Buttons are enabled when the grid holds a result row (tagged with its kind); enabled
+        ' only chooses the caption.
+        Dim hasActive As Boolean = GridResult.Rows.Cast(Of DataGridViewRow).Any(Function(row As DataGridViewRow) row.Tag IsNot Nothing)
 
         For Each item As ToolStripItem In New ToolStripItem() {_nextButton, _nextMenuItem, GetExcelToolButton(), GetExcelMenuItem(), GetPrintButton(), GetPrintMenuItem()}
             ' Items not yet created are skipped.

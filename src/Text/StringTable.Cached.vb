@@ -465,7 +465,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString287() As String
-        Return NameOf(CachedString287)
+        Return DimensionText()
     End Function
 
     Public Shared Function GetCachedString287() As String
@@ -8829,7 +8829,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4170() As String
-        Return NameOf(GetCachedString4170)
+        Return "\d+$"
     End Function
 
     Public Shared Function GetCachedString4171() As String
@@ -8985,11 +8985,11 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4209() As String
-        Return NameOf(GetCachedString4209)
+        Return LengthColumnName() & "1"
     End Function
 
     Public Shared Function GetCachedString4210() As String
-        Return NameOf(GetCachedString4210)
+        Return LengthColumnName() & "2"
     End Function
 
     Public Shared Function GetCachedString4211() As String
@@ -8997,7 +8997,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4212() As String
-        Return NameOf(GetCachedString4212)
+        Return LengthColumnName() & "3"
     End Function
 
     Public Shared Function GetCachedString4213() As String
@@ -9005,7 +9005,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4214() As String
-        Return NameOf(GetCachedString4214)
+        Return LengthColumnName() & "4"
     End Function
 
     Public Shared Function GetCachedString4215() As String
@@ -9013,7 +9013,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4216() As String
-        Return NameOf(GetCachedString4216)
+        Return LengthColumnName() & "5"
     End Function
 
     Public Shared Function GetCachedString4217() As String
@@ -9021,7 +9021,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4218() As String
-        Return NameOf(GetCachedString4218)
+        Return LengthColumnName() & "6"
     End Function
 
     Public Shared Function GetCachedString4219() As String
@@ -9033,11 +9033,11 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4221() As String
-        Return NameOf(GetCachedString4221)
+        Return "0.00"
     End Function
 
     Public Shared Function GetCachedString4222() As String
-        Return NameOf(GetCachedString4222)
+        Return "N0"
     End Function
 
     Public Shared Function GetCachedString4223() As String
@@ -9141,7 +9141,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4248() As String
-        Return NameOf(GetCachedString4248)
+        Return "^" & LengthColumnName() & "\d+$"
     End Function
 
     Public Shared Function GetCachedString4249() As String

@@ -49,7 +49,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function ActiveTag() As String
-        Return NameOf(ActiveTag)
+        Return ActiveKindText()
     End Function
 
     Public Shared Function AddText() As String
@@ -921,7 +921,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function ColumnNamePrefix() As String
-        Return NameOf(ColumnNamePrefix)
+        Return DimensionText()
     End Function
 
     Public Shared Function CountTitle() As String
@@ -2225,7 +2225,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function FirstTipColumnName() As String
-        Return NameOf(FirstTipColumnName)
+        Return ResultColumn1Name()
     End Function
 
     Public Shared Function FJ() As String
@@ -4637,7 +4637,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function LengthColumnName() As String
-        Return NameOf(LengthColumnName)
+        Return DimensionText()
     End Function
 
     Public Shared Function LengthTooLargeMessage() As String
@@ -4789,7 +4789,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function OrdinalColumnName() As String
-        Return NameOf(OrdinalColumnName)
+        Return ResultColumn4Name()
     End Function
 
     Public Shared Function P() As String
@@ -4889,7 +4889,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function RankColumnName() As String
-        Return NameOf(RankColumnName)
+        Return ResultColumn1Name()
     End Function
 
     Public Shared Function RegistryKeyPath() As String
@@ -4973,7 +4973,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function SecondTipColumnName() As String
-        Return NameOf(SecondTipColumnName)
+        Return ResultColumn4Name()
     End Function
 
     Public Shared Function SectionCuts() As String
