@@ -155,7 +155,7 @@ Namespace Global.App2
             AddHandler form.Load, Sub(sender, e) FitAndCenter(form)
         End Sub
 
-        Private Sub FitAndCenter(ByVal form As Form)
+        Friend Sub FitAndCenter(ByVal form As Form)
             ' Use the owner's screen when there is an owner, otherwise the form's own.
             Dim workArea As Rectangle = Screen.FromControl(If(form.Owner, form)).WorkingArea
             Dim newWidth As Integer = Math.Min(form.Width, workArea.Width)

@@ -8,6 +8,10 @@ Friend Module UiHelpers
     End Sub
 
     Friend Function ConfirmSeatCount(ByVal owner As IWin32Window, ByVal length As Integer) As Boolean
-        Throw New NotImplementedException()
+        ' Lengths up to 12 m (12000 mm) pass without a question; a longer one is asked about.
+        Const UnusualLength As Integer = 12000
+        If length <= UnusualLength Then Return True
+        Return MessageBox.Show(owner, String.Format(Translation.Translate(Text.StringTable.GetLongLengthQuestion()), length), Text.StringTable.GetAppTitle(),
+                               MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes
     End Function
 End Module

@@ -2505,7 +2505,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString1060() As String
-        Return NameOf(CachedString1060)
+        Return vbCr
     End Function
 
     Public Shared Function CachedString1066() As String
@@ -2553,7 +2553,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString1132() As String
-        Return NameOf(CachedString1132)
+        Return vbLf
     End Function
 
     Public Shared Function CachedString1147() As String
@@ -9185,7 +9185,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4307() As String
-        Return NameOf(GetCachedString4307)
+        Return "*.xml"
     End Function
 
     Public Shared Function GetCachedString4308() As String
@@ -9209,7 +9209,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4313() As String
-        Return NameOf(GetCachedString4313)
+        Return "o"
     End Function
 
     Public Shared Function GetCachedString4314() As String
@@ -9225,7 +9225,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4317() As String
-        Return NameOf(GetCachedString4317)
+        Return ".xml"
     End Function
 
     Public Shared Function GetCachedString4318() As String

@@ -1205,7 +1205,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function DefaultText() As String
-        Return NameOf(DefaultText)
+        Return ""
     End Function
 
     Public Shared Function DefaultTitle() As String
@@ -2689,7 +2689,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetEmptyString() As String
-        Return NameOf(GetEmptyString)
+        Return ""
     End Function
 
     Public Shared Function GetEmptyText() As String
@@ -4477,7 +4477,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GuidFormat() As String
-        Return NameOf(GuidFormat)
+        Return "N"
     End Function
 
     Public Shared Function GV() As String
@@ -5169,7 +5169,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function u() As String
-        Return NameOf(u)
+        Return ""
     End Function
 
     Public Shared Function U2() As String
