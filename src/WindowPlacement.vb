@@ -31,12 +31,13 @@ Friend Class WindowPlacement
         Dim table As New TableLayoutPanel() With {.Dock = DockStyle.Fill, .Padding = New Padding(12), .ColumnCount = 2, .RowCount = 6}
         table.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 40.0F))
         table.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 60.0F))
-        ' Folder row, list headers, lists, their buttons, the chosen list, and the closing row.
+        ' Folder row, list headers, lists, their buttons and the chosen list (rows that grow when the
+        ' buttons wrap), and the closing row.
         table.RowStyles.Add(New RowStyle(SizeType.Absolute, 36.0F))
         table.RowStyles.Add(New RowStyle(SizeType.Absolute, 26.0F))
         table.RowStyles.Add(New RowStyle(SizeType.Percent, 100.0F))
-        table.RowStyles.Add(New RowStyle(SizeType.Absolute, 42.0F))
-        table.RowStyles.Add(New RowStyle(SizeType.Absolute, 42.0F))
+        table.RowStyles.Add(New RowStyle(SizeType.AutoSize))
+        table.RowStyles.Add(New RowStyle(SizeType.AutoSize))
         table.RowStyles.Add(New RowStyle(SizeType.Absolute, 46.0F))
 
         _folderLabel.Dock = DockStyle.Fill
@@ -72,13 +73,13 @@ Friend Class WindowPlacement
         AddHandler _itemGrid.CellDoubleClick, AddressOf EditItemClick
         table.Controls.Add(_itemGrid, 1, 2)
 
-        Dim listPanel As New FlowLayoutPanel() With {.Dock = DockStyle.Fill, .WrapContents = False}
+        Dim listPanel As New FlowLayoutPanel() With {.Anchor = AnchorStyles.Left Or AnchorStyles.Right, .AutoSize = True}
         listPanel.Controls.Add(NewButton(StringTable.GetLibraryNewListButton(), AddressOf NewListClick))
         _listButtons.Add(NewButton(StringTable.GetLibraryEditListButton(), AddressOf EditListClick))
         _listButtons.Add(NewButton(StringTable.GetLibraryDeleteListButton(), AddressOf DeleteListClick))
         listPanel.Controls.AddRange(_listButtons.ToArray())
         table.Controls.Add(listPanel, 0, 3)
-        Dim itemPanel As New FlowLayoutPanel() With {.Dock = DockStyle.Fill, .WrapContents = False}
+        Dim itemPanel As New FlowLayoutPanel() With {.Anchor = AnchorStyles.Left Or AnchorStyles.Right, .AutoSize = True}
         _listButtons.Add(NewButton(StringTable.GetLibraryAddItemButton(), AddressOf AddItemClick))
         _itemButtons.Add(NewButton(StringTable.GetLibraryEditItemButton(), AddressOf EditItemClick))
         _itemButtons.Add(NewButton(StringTable.GetLibraryDeleteItemButton(), AddressOf DeleteItemClick))
@@ -87,7 +88,7 @@ Friend Class WindowPlacement
         table.Controls.Add(itemPanel, 1, 3)
 
         ' The chosen list is the one the optimiser cuts from first; None clears the choice.
-        Dim choicePanel As New FlowLayoutPanel() With {.Dock = DockStyle.Fill, .WrapContents = False}
+        Dim choicePanel As New FlowLayoutPanel() With {.Anchor = AnchorStyles.Left Or AnchorStyles.Right, .AutoSize = True}
         _listButtons.Add(NewButton(StringTable.GetLibraryUseButton(), Sub(s, e) ChooseList(SelectedList())))
         choicePanel.Controls.Add(_listButtons.Last())
         choicePanel.Controls.Add(NewButton(StringTable.GetLibraryUseNoneButton(), Sub(s, e) ChooseList(Nothing)))
@@ -100,7 +101,7 @@ Friend Class WindowPlacement
 
         ' Right-to-left flow puts Close at the right edge with Print to its left.
         Dim buttonPanel As New FlowLayoutPanel() With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.RightToLeft, .Padding = New Padding(0, 6, 0, 0)}
-        Dim closeButton As New Button() With {.Text = StringTable.GetLibraryCloseButton(), .DialogResult = DialogResult.OK, .Width = 105, .Height = 34}
+        Dim closeButton As New Button() With {.Text = StringTable.GetLibraryCloseButton(), .DialogResult = DialogResult.OK, .AutoSize = True, .MinimumSize = New Size(105, 34)}
         buttonPanel.Controls.Add(closeButton)
         buttonPanel.Controls.Add(NewButton(StringTable.GetLibraryPrintButton(), AddressOf PrintClick))
         table.Controls.Add(buttonPanel, 0, 5)

@@ -1,0 +1,106 @@
+Imports System.IO
+Imports App
+
+' The library dialog's file paths, run on a temp folder set as PlaylistStore's folder; the settings
+' are restored afterwards (only the in-memory values are changed).
+Public Class LibraryTests
+    Implements IDisposable
+
+    Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly _oldFolder As String = RegistrySettings.LastSavedPath
+    Private ReadOnly _oldChoice As String = RegistrySettings.PendingUpdate
+
+    Public Sub New()
+        Directory.CreateDirectory(_folder)
+        RegistrySettings.LastSavedPath = _folder
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        RegistrySettings.LastSavedPath = _oldFolder
+        RegistrySettings.PendingUpdate = _oldChoice
+        Directory.Delete(_folder, True)
+    End Sub
+
+    Private Shared Function NewList(title As String, ParamArray lengths As Integer()) As Playlist
+        Dim stock As New Playlist With {.Title = title, .Artist = "supplier"}
+        PlaylistStore.SavePlaylist(stock)
+        Dim holder As HistoryEntry = Nothing
+        For Each length In lengths
+            Assert.True(WindowPlacement.ChangeList(stock, Function(saved)
+                                                              saved.Items.Add(New StockItem With {.Number = length, .Quantity = 2, .Label = "rest"})
+                                                              Return True
+                                                          End Function, holder))
+        Next
+        Return stock
+    End Function
+
+    <Fact>
+    Public Sub ListCreatedItemAddedAndEditedThenDeletedLeavesTheFiles()
+        Dim stock = NewList("list", 1500)
+        Assert.Equal({stock.FilePath}, Directory.GetFiles(_folder))
+        Assert.EndsWith(".xml", stock.FilePath)
+
+        Dim holder As HistoryEntry = Nothing
+        Assert.True(WindowPlacement.ChangeList(stock, Function(saved)
+                                                          saved.Items(0).Number = 1600
+                                                          saved.Items(0).Quantity = 5
+                                                          Return True
+                                                      End Function, holder))
+        Dim loaded = PlaylistStore.LoadAll().Single()
+        Assert.Equal(stock.FilePath, loaded.FilePath)
+        Assert.Equal("list", loaded.Title)
+        Dim item = loaded.Items.Single()
+        Assert.Equal({1600, 5}, {item.Number, item.Quantity})
+        Assert.Equal("rest", item.Label)
+        Assert.Empty(PlaylistStore.TakeNewInvalidFiles())
+
+        ' A change that asks for no save leaves the file as it is.
+        Dim before = File.ReadAllText(stock.FilePath)
+        Assert.True(WindowPlacement.ChangeList(stock, Function(saved) saved.Items.Remove(Nothing), holder))
+        Assert.Equal(before, File.ReadAllText(stock.FilePath))
+
+        Assert.True(WindowPlacement.DeleteList(loaded, holder))
+        Assert.Empty(Directory.GetFiles(_folder))
+    End Sub
+
+    <Fact>
+    Public Sub ListLockedByAnotherLockCannotBeChanged()
+        Dim stock = NewList("locked", 2000)
+        Dim before = File.ReadAllText(stock.FilePath)
+        Dim holder As HistoryEntry = Nothing
+        Using other = FileLock.Acquire(Path.GetFullPath(stock.FilePath), holder)
+            Assert.NotNull(other)
+            Assert.False(WindowPlacement.ChangeList(stock, Function(saved) saved.Items.Remove(saved.Items(0)), holder))
+            Assert.Equal(Environment.MachineName, holder.Title)
+            Assert.False(WindowPlacement.DeleteList(stock, holder))
+            Assert.NotNull(holder)
+            ' Writing with a lock taken for another path is refused as well.
+            Assert.Throws(Of AppException)(Sub() PlaylistStore.UpdatePlaylist(stock.FilePath & "x", other, Function(saved) True))
+        End Using
+        Assert.Equal(before, File.ReadAllText(stock.FilePath))
+        Assert.True(WindowPlacement.ChangeList(stock, Function(saved) saved.Items.Remove(saved.Items(0)), holder))
+        Assert.Empty(PlaylistStore.LoadAll().Single().Items)
+    End Sub
+
+    <Fact>
+    Public Sub ChosenListIsTheOneTheOptimiserCutsFrom()
+        NewList("first", 1000)
+        NewList("second", 2500, 3100)
+        WindowPlacement.ChooseList(PlaylistStore.LoadAll().Single(Function(p) p.Title = "second"))
+
+        ' The look-up SetBusyStateAsync makes to fill ProcessingRequest.Items.
+        Assert.True(File.Exists(RegistrySettings.PendingUpdate))
+        Dim chosen = PlaylistStore.LoadAll().FirstOrDefault(Function(entry) entry.FilePath = RegistrySettings.PendingUpdate)
+        Assert.Equal({2500, 3100}, chosen.Items.Select(Function(i) i.Number))
+
+        ' Deleting the chosen list chooses none.
+        Dim holder As HistoryEntry = Nothing
+        Assert.True(WindowPlacement.DeleteList(chosen, holder))
+        Assert.True(String.IsNullOrWhiteSpace(RegistrySettings.PendingUpdate))
+    End Sub
+
+    <Fact>
+    Public Sub UsualBarLengthNeedsNoQuestion()
+        Assert.True(UiHelpers.ConfirmSeatCount(Nothing, 6000))
+    End Sub
+End Class
