@@ -8629,7 +8629,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function GetCachedString4120() As String
-        Return NameOf(GetCachedString4120).Substring(0, 10)
+        Return New String("~"c, 10)
     End Function
 
     Public Shared Function GetCachedString4121() As String
