@@ -465,7 +465,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString287() As String
-        Return NameOf(CachedString287)
+        Return NameOf(CachedString287) & "_"
     End Function
 
     Public Shared Function GetCachedString287() As String

@@ -2081,7 +2081,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function fC() As String
-        Return NameOf(fC)
+        Return GetCachedString576()
     End Function
 
     Public Shared Function FC2() As String

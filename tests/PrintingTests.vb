@@ -1,0 +1,95 @@
+Imports System.Drawing
+Imports System.Drawing.Printing
+Imports System.Windows.Forms
+Imports App.Text
+
+Public Class PrintingTests
+    ' An A4 page in hundredths of an inch with the plan's margins of 45: the same units and
+    ' bounds a print or preview passes.
+    Private Shared ReadOnly PageBounds As New Rectangle(0, 0, 827, 1169)
+    Private Shared ReadOnly Margins As New Rectangle(45, 45, 737, 1079)
+
+    ''' <summary>
+    ''' A main window holding a result of the given number of single bars (6000 long, two pieces,
+    ''' a 1000 offcut) as a run leaves it, and the cutting list they were cut from.
+    ''' </summary>
+    Private Shared Function PlanWindow(bars As Integer) As App.MainForm
+        Dim form = Create()
+        Dim plan As New App.Node()
+        For i = 1 To bars
+            Dim bar As New App.Record()
+            bar.SetRank(1)
+            bar.SetDepth(6000)
+            bar.SetOrdinal(1000)
+            bar.SetMembers(New List(Of Integer) From {3000, 2000 - i})
+            plan.GetChildren().Add(bar)
+        Next
+        [Call](form, "AddRow", 3000, bars)
+        [Call](form, "PopulateGrid", plan, "")
+        Return form
+    End Function
+
+    ''' <summary>
+    ''' Starts a print job on document and raises its pages on a bitmap until the handler says
+    ''' there are no more (at most 30); returns the number of pages.
+    ''' </summary>
+    Private Shared Function PrintedPages(beginPrint As Action, printPage As Action(Of PrintPageEventArgs)) As Integer
+        Using page As New Bitmap(PageBounds.Width, PageBounds.Height), g = Graphics.FromImage(page)
+            page.SetResolution(100, 100)
+            beginPrint()
+            For count = 1 To 30
+                g.Clear(Color.White)
+                Dim e As New PrintPageEventArgs(g, Margins, PageBounds, Nothing)
+                printPage(e)
+                If Not e.HasMorePages Then Return count
+            Next
+            Return 31
+        End Using
+    End Function
+
+    Private Shared Function PlanPages(form As App.MainForm) As Integer
+        Dim document As New PrintDocument()
+        Return PrintedPages(Sub() [Call](form, "PrepareTotals", document, New PrintEventArgs()),
+                            Sub(e) [Call](form, "PrintPage", document, e))
+    End Function
+
+    <Fact>
+    Public Sub ALongPlanPrintsOnFourPagesAgainAndAgain()
+        Using form = PlanWindow(60)
+            ' Page 1: heading and 43 of 60 rows (22 each from 158 to 1106). Page 2: 17 rows,
+            ' the summary block, the sections and the totals. Pages 3 and 4: the diagrams, which
+            ' start on a page of their own, 31 + 29 bars of 30 below their heading at 168.
+            Assert.Equal(4, PlanPages(form))
+            Assert.Equal(4, PlanPages(form))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AShortPlanPrintsOnTwoPages()
+        Using form = PlanWindow(3)
+            ' The table, summary, sections and totals share page 1; the diagrams take page 2.
+            Assert.Equal(2, PlanPages(form))
+            Assert.Equal(2, PlanPages(form))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ColumnTitlesTakeTheLanguagesPrefix()
+        Dim expected As New Dictionary(Of String, String) From {
+            {StringTable.aG(), StringTable.GetCachedString4253()}, {StringTable.ag2(), StringTable.GetCachedString4253()},
+            {StringTable.aH(), StringTable.GetCachedString4249()}, {StringTable.ah2(), StringTable.GetCachedString4250()},
+            {StringTable.aI(), StringTable.GetCachedString4250()}, {StringTable.ai2(), StringTable.GetCachedString4251()},
+            {StringTable.aJ(), StringTable.GetCachedString4252()}, {StringTable.aj2(), StringTable.GetCachedString4251()}}
+        Dim language = App.RegistrySettings.LanguageCode
+        Using form = Create(), column As New DataGridViewTextBoxColumn With {.Name = StringTable.GetCachedString287() & "12", .HeaderText = "header"}
+            Try
+                For Each entry In expected
+                    App.RegistrySettings.LanguageCode = entry.Key
+                    Assert.Equal(entry.Value & "12", [Call](form, "GetColumnTitle", column))
+                Next
+            Finally
+                App.RegistrySettings.LanguageCode = language
+            End Try
+        End Using
+    End Sub
+End Class
