@@ -92,4 +92,36 @@ Public Class PrintingTests
             End Try
         End Using
     End Sub
+
+    Private Shared Function StockList(title As String, items As Integer) As App.Playlist
+        Dim list As New App.Playlist With {.Title = title, .Artist = "store", .Notes = "note"}
+        For i = 1 To items
+            list.Items.Add(New App.StockItem With {.Number = 500 + 10 * i, .Quantity = 1 + i Mod 3, .Label = "rack " & i})
+        Next
+        Return list
+    End Function
+
+    ''' <summary>
+    ''' Prints the lists through the document ReportPrinter makes, raising its own BeginPrint
+    ''' and PrintPage (twice, so the second run shows the reset); returns the pages of each run.
+    ''' </summary>
+    Private Shared Function ReportPages(lists As List(Of App.Playlist), checkColumn As Boolean, pagePerGroup As Boolean) As Integer()
+        Using document = New App.ReportPrinter(lists, checkColumn, pagePerGroup).CreateDocument()
+            Dim raise = Sub(name As String, args As Object) GetType(PrintDocument).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(document, {args})
+            Return Enumerable.Range(1, 2).Select(Function(run) PrintedPages(Sub() raise("OnBeginPrint", New PrintEventArgs()), Sub(e) raise("OnPrintPage", e))).ToArray()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub StockListsPrintTheirGroupsAndTotals()
+        ' About 45 rows of 21.5 fit under a page's heading. A short list and the totals share
+        ' one page. With the check column: page 1 holds 45 of the long list's 80 rows, page 2
+        ' the other 35 under a continued heading and the 5 of the next list, page 3 the empty
+        ' list (a heading, its table header and three rows no longer fit on page 2) with the
+        ' totals and the signature lines. A page per group gives 2 pages to the long list and
+        ' one to each other.
+        Assert.Equal({1, 1}, ReportPages(New List(Of App.Playlist) From {StockList("short", 3)}, True, False))
+        Assert.Equal({3, 3}, ReportPages(New List(Of App.Playlist) From {StockList("long", 80), StockList("next", 5), StockList("empty", 0)}, True, False))
+        Assert.Equal({4, 4}, ReportPages(New List(Of App.Playlist) From {StockList("long", 80), StockList("next", 5), StockList("empty", 0)}, False, True))
+    End Sub
 End Class
