@@ -33,13 +33,15 @@ Public Class PrintingTests
     ''' Starts a print job on document and raises its pages on a bitmap until the handler says
     ''' there are no more (at most 30); returns the number of pages.
     ''' </summary>
-    Private Shared Function PrintedPages(beginPrint As Action, printPage As Action(Of PrintPageEventArgs)) As Integer
-        Using page As New Bitmap(PageBounds.Width, PageBounds.Height), g = Graphics.FromImage(page)
+    Private Shared Function PrintedPages(beginPrint As Action, printPage As Action(Of PrintPageEventArgs), Optional landscape As Boolean = False) As Integer
+        Dim bounds = If(landscape, New Rectangle(0, 0, PageBounds.Height, PageBounds.Width), PageBounds)
+        Dim margins = If(landscape, New Rectangle(40, 40, bounds.Width - 80, bounds.Height - 80), PrintingTests.Margins)
+        Using page As New Bitmap(bounds.Width, bounds.Height), g = Graphics.FromImage(page)
             page.SetResolution(100, 100)
             beginPrint()
             For count = 1 To 30
                 g.Clear(Color.White)
-                Dim e As New PrintPageEventArgs(g, Margins, PageBounds, Nothing)
+                Dim e As New PrintPageEventArgs(g, margins, bounds, Nothing)
                 printPage(e)
                 If Not e.HasMorePages Then Return count
             Next
@@ -123,5 +125,15 @@ Public Class PrintingTests
         Assert.Equal({1, 1}, ReportPages(New List(Of App.Playlist) From {StockList("short", 3)}, True, False))
         Assert.Equal({3, 3}, ReportPages(New List(Of App.Playlist) From {StockList("long", 80), StockList("next", 5), StockList("empty", 0)}, True, False))
         Assert.Equal({4, 4}, ReportPages(New List(Of App.Playlist) From {StockList("long", 80), StockList("next", 5), StockList("empty", 0)}, False, True))
+    End Sub
+
+    <Fact>
+    Public Sub TheCuttingDiagramOfFortyBarsPrintsOnThreePages()
+        Using form = PlanWindow(40), chart As New App.ChartForm(DirectCast([Call](form, "ReadRows"), List(Of App.Record)), 6, 6000, "40", 0, "39760", "0.00", "order", 0, "notes", 0, "", "", False)
+            ' Landscape A4 with margins of 40. Page 1: title and description, three lines of 41
+            ' length chips, 16 bars of 36. Page 2: 18 bars. Page 3: 6 bars and the notes.
+            Assert.Equal(3, PrintedPages(Sub()
+                                         End Sub, Sub(e) [Call](chart, "PrintChartPage", Nothing, e), True))
+        End Using
     End Sub
 End Class
