@@ -136,4 +136,12 @@ Public Class PrintingTests
                                          End Sub, Sub(e) [Call](chart, "PrintChartPage", Nothing, e), True))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub PrintAllToPdfShowsItsMessageWhereThePdfPrinterIsMissing()
+        Using form = PlanWindow(3)
+            Assert.False(App.PdfPrinting.IsPdfPrinterInstalled())
+            Assert.Equal(1, Dismissing(Sub() [Call](form, "Print", True)))
+        End Using
+    End Sub
 End Class
