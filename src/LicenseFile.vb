@@ -6,7 +6,7 @@ Imports System.Text.Json
 Imports App.Text
 
 Module LicenseFile
-    Private Const DefaultPublicKey As String = "MFkwEwYHKoZIzj0CAQYIKoZIzj0DAQcDQgAE7iofouqFyMssFd0goFZ8RvDVaEpMinYSuHbFK4dm0UD4V1GHDkE3qrF4JtR18yHb9kFmLTtfH+e6xrg+4c3qag=="
+    Friend Const DefaultPublicKey As String = "MFkwEwYHKoZIzj0CAQYIKoZIzj0DAQcDQgAE7iofouqFyMssFd0goFZ8RvDVaEpMinYSuHbFK4dm0UD4V1GHDkE3qrF4JtR18yHb9kFmLTtfH+e6xrg+4c3qag=="
     Friend PublicKeyOverride As String = Nothing
     ' ECDSA over SHA-256 with a DER signature, through BouncyCastle because Mono has no ECDsa.
     Private Const SignatureAlgorithm As String = "SHA-256withECDSA"

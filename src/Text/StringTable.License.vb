@@ -161,7 +161,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function CachedString1135() As String
-        Return "MFkwEwYHKoZIzj0CAQYIKoZIzj0DAQcDQgAE7iofouqFyMssFd0goFZ8RvDVaEpMinYSuHbFK4dm0UD4V1GHDkE3qrF4JtR18yHb9kFmLTtfH+e6xrg+4c3qag=="
+        Return LicenseFile.DefaultPublicKey
     End Function
 
     Public Shared Function CachedString1136() As String
