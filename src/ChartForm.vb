@@ -522,6 +522,8 @@ Friend Class ChartForm
                 ' printing at once.
                 If dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
             End Using
+            ' Mono's print dialog leaves its own print controller on the document (see MainForm.Print).
+            doc.PrintController = Nothing
 
             Using pv As New PrintPreviewDialog With {.Document = doc,
                                                     .WindowState = FormWindowState.Maximized,

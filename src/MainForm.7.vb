@@ -542,6 +542,9 @@ Partial Public Class MainForm
                 printDialog.UseEXDialog = True
                 If printDialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
             End Using
+            ' Mono's print dialog leaves its own print controller on the document, which keeps the
+            ' preview blank; the default controller lets the preview draw the pages.
+            document.PrintController = Nothing
 
             Using setupDialog As New PageSetupDialog()
                 setupDialog.Document = document

@@ -217,6 +217,8 @@ Friend NotInheritable Class PrintSelectionForm
             Using dialog As PrintDialog = printerDialog
                 If dialog.ShowDialog(Me) <> DialogResult.OK Then Return
             End Using
+            ' Mono's print dialog leaves its own print controller on the document (see MainForm.Print).
+            document.PrintController = Nothing
 
             Dim previewSettings As PrintPreviewDialog = New PrintPreviewDialog() With {
                 .Document = document,
