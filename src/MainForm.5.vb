@@ -315,7 +315,7 @@ Partial Public Class MainForm
     Private Sub ConfigureDataGrid()
         Me.GridInput.Dock = DockStyle.None
         Me.GridInput.AllowUserToAddRows = False
-        Me.GridInput.AllowUserToDeleteRows = True
+        Me.GridInput.AllowUserToDeleteRows = False
         Me.GridInput.MultiSelect = False
         Me.GridInput.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         Me.GridInput.RowHeadersVisible = False

@@ -37,7 +37,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub DeleteSelectedRows(be As Object, bf As EventArgs)
+    Private Sub DeleteSelectedRows(be As Object, bf As EventArgs) Handles BtnRemove.Click
         If _isBusy OrElse GridInput.SelectedRows.Count = 0 Then Exit Sub
         For Each bh As DataGridViewRow In GridInput.SelectedRows
             ' The uncommitted new row cannot be removed from a DataGridView, so it is skipped.
@@ -47,7 +47,7 @@ Partial Public Class MainForm
         UpdateDeleteButtonState(Nothing, EventArgs.Empty)
     End Sub
 
-    Private Sub MoveRowUp(be As Object, bf As EventArgs)
+    Private Sub MoveRowUp(be As Object, bf As EventArgs) Handles BtnUp.Click
         If _isBusy OrElse GridInput.SelectedRows.Count = 0 Then Exit Sub
 
         Dim bg = GridInput.SelectedRows(0)
@@ -68,7 +68,7 @@ Partial Public Class MainForm
         MarkDirty()
     End Sub
 
-    Private Sub MoveRowDown(be As Object, bf As EventArgs)
+    Private Sub MoveRowDown(be As Object, bf As EventArgs) Handles BtnDown.Click
         If _isBusy OrElse GridInput.SelectedRows.Count = 0 Then Exit Sub
 
         Dim bg = GridInput.SelectedRows(0)
@@ -117,7 +117,7 @@ Partial Public Class MainForm
         Me.AddEntryFromInputs(Me.BtnAdd, EventArgs.Empty)
     End Sub
 
-    Private Sub AddEntryFromInputs(be As Object, bf As EventArgs)
+    Private Sub AddEntryFromInputs(be As Object, bf As EventArgs) Handles BtnAdd.Click
         If _isBusy Then Exit Sub
 
         Dim bg As Integer

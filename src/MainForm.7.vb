@@ -323,6 +323,10 @@ Partial Public Class MainForm
             caption.TextAlign = ContentAlignment.MiddleLeft
             caption.Height = LblBarCount.Height
         Next
+        ' The value labels show results, so a language switch leaves their text as it is.
+        For Each value As Label In {LblBarCount, LblWaste, LblWasteCount, LblYield, GetCalculationsLabel()}
+            value.Tag = StringTable.GetCachedString4119()
+        Next
 
         ' Placed 38 scaled units below the calc caption, copying its size, font and colour.
         _infoLabel = New Label() With {

@@ -91,6 +91,75 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    Private Shared Sub Click(target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Lengths(form As App.MainForm) As Integer()
+        Return form.GridInput.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells(0).Value)).ToArray()
+    End Function
+
+    Private Shared Sub SelectRow(form As App.MainForm, index As Integer)
+        form.GridInput.ClearSelection()
+        form.GridInput.Rows(index).Selected = True
+    End Sub
+
+    <Fact>
+    Public Sub TheInputButtonsAndTheDeleteKeyAddRemoveAndMoveTheSelectedRow()
+        Using form = Create()
+            Assert.NotEqual(IntPtr.Zero, form.GridInput.Handle)
+            For Each length In {1200, 800, 650}
+                form.TxtDimension.Text = length.ToString()
+                form.TxtQuantity.Text = "2"
+                Click(form.BtnAdd)
+            Next
+            Assert.Equal({1200, 800, 650}, Lengths(form))
+            Assert.Equal(2, CInt(form.GridInput.Rows(2).Cells(1).Value))
+
+            SelectRow(form, 2)
+            Click(form.BtnUp)
+            Assert.Equal({1200, 650, 800}, Lengths(form))
+            SelectRow(form, 0)
+            Click(form.BtnDown)
+            Assert.Equal({650, 1200, 800}, Lengths(form))
+            SelectRow(form, 1)
+            Click(form.BtnRemove)
+            Assert.Equal({650, 800}, Lengths(form))
+            ' The Delete key in the grid removes the selected row and no other.
+            SelectRow(form, 0)
+            form.GridInput.CurrentCell = form.GridInput.Rows(0).Cells(0)
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form.GridInput, {New KeyEventArgs(Keys.Delete)})
+            Assert.Equal({800}, Lengths(form))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ALanguageSwitchAfterARunKeepsTheFigures()
+        Using form = Create()
+            Assert.NotEqual(IntPtr.Zero, form.Handle)
+            For Each entry In {(2000, 3), (1500, 4), (700, 6)}
+                [Call](form, "AddRow", entry.Item1, entry.Item2)
+            Next
+            Dim run = form.SetBusyStateAsync(False, False, False)
+            Dim watch = Diagnostics.Stopwatch.StartNew()
+            While Not run.IsCompleted AndAlso watch.ElapsedMilliseconds < 30000
+                Pump(50)
+            End While
+            Dim labels = {form.LblBarCount, form.LblWaste, form.LblWasteCount, form.LblYield, form.GetCalculationsLabel()}
+            Dim figures = labels.Select(Function(l) l.Text).ToArray()
+            Assert.DoesNotContain(StringTable.GetCachedString1032(), figures)
+
+            Dim saved = App.RegistrySettings.LanguageCode
+            Try
+                App.RegistrySettings.LanguageCode = StringTable.ah2()
+                App.Translation.TranslateControl(form)
+            Finally
+                App.RegistrySettings.LanguageCode = saved
+            End Try
+            Assert.Equal(figures, labels.Select(Function(l) l.Text))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TextBoxesAndTheGridsNamedColumnsTakeDigitsOnly()
         Dim box As New TextBox()
@@ -123,6 +192,27 @@ Public Class MainWindowTests
             App.RegistrySettings.StartMinimized = before
             App.RegistrySettings.LoadSettings()
             Assert.Equal(Not before, App.RegistrySettings.StartMinimized)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheOlderVersionsSettingsAreReadWhenOnlyTheirKeyExists()
+        Dim saved = (App.RegistrySettings.TotalCapacity, App.RegistrySettings.MinimumGap)
+        Dim legacyPath = CStr(GetType(App.RegistrySettings).GetField("LegacyKeyPath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
+        Using snapshot As New SettingsSnapshot()
+            Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(StringTable.aC(), False)
+            Using legacy = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(legacyPath)
+                legacy.SetValue(StringTable.al2(), 7000)
+                legacy.SetValue(StringTable.aL(), 5)
+            End Using
+            Try
+                App.RegistrySettings.LoadSettings()
+                Assert.Equal((7000, 5), (App.RegistrySettings.TotalCapacity, App.RegistrySettings.MinimumGap))
+            Finally
+                Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(legacyPath, False)
+                App.RegistrySettings.TotalCapacity = saved.Item1
+                App.RegistrySettings.MinimumGap = saved.Item2
+            End Try
         End Using
     End Sub
 
