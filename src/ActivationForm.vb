@@ -52,7 +52,7 @@ Friend Class ActivationForm
         registerGroup.Margin = New Padding(16, 12, 16, 0)
         registerGroup.Padding = New Padding(10, 6, 10, 10)
         ' ContentWidth - 20 leaves room for the group's 10 + 10 horizontal padding.
-        Dim registerFlow As FlowLayoutPanel = New FlowLayoutPanel() With {.AutoSize = True, .WrapContents = True, .Dock = DockStyle.Fill, .MaximumSize = New Size(ContentWidth - 20, 0)}
+        Dim registerFlow As FlowLayoutPanel = New FlowLayoutPanel() With {.AutoSize = True, .WrapContents = True, .Location = registerGroup.DisplayRectangle.Location, .MaximumSize = New Size(ContentWidth - 20, 0)}
         Dim registerLabel As Label = New Label() With {.AutoSize = True, .MaximumSize = New Size(ContentWidth - 20, 0), .Text = Translation.Translate(StringTable.GetRegisterHelpText()), .Margin = New Padding(0, 4, 0, 8)}
         ' The flow break puts the key box and the Activate button on the line below the help text.
         registerFlow.SetFlowBreak(registerLabel, True)
@@ -80,7 +80,7 @@ Friend Class ActivationForm
         offlineGroup.AutoSizeMode = AutoSizeMode.GrowAndShrink
         offlineGroup.Margin = New Padding(16, 12, 16, 0)
         offlineGroup.Padding = New Padding(10, 6, 10, 10)
-        Dim offlineFlow As FlowLayoutPanel = New FlowLayoutPanel() With {.AutoSize = True, .WrapContents = True, .Dock = DockStyle.Fill, .MaximumSize = New Size(ContentWidth - 20, 0)}
+        Dim offlineFlow As FlowLayoutPanel = New FlowLayoutPanel() With {.AutoSize = True, .WrapContents = True, .Location = offlineGroup.DisplayRectangle.Location, .MaximumSize = New Size(ContentWidth - 20, 0)}
         Dim offlineLabel As Label = New Label() With {.AutoSize = True, .MaximumSize = New Size(ContentWidth - 20, 0), .Text = Translation.Translate(StringTable.GetOfflineHelpText()), .Margin = New Padding(0, 4, 0, 4)}
         offlineFlow.Controls.Add(offlineLabel)
         offlineFlow.SetFlowBreak(offlineLabel, True)

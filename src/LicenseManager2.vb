@@ -39,8 +39,8 @@ Friend Module LicenseManager2
             ' Before the first run has stored it, the trial starts today.
             If text Is Nothing Then Return GetToday()
             Dim value As DateTime
-            ' An unreadable start counts as a trial long over.
-            If Not DateTime.TryParseExact(text, StringTable.LicenseDateFormat(), CultureInfo.InvariantCulture, DateTimeStyles.None, value) Then Return Date.MinValue
+            ' An unreadable start, or one later than today, counts as a trial long over.
+            If Not DateTime.TryParseExact(text, StringTable.LicenseDateFormat(), CultureInfo.InvariantCulture, DateTimeStyles.None, value) OrElse value > GetToday() Then Return Date.MinValue
             Return value
         End Using
     End Function

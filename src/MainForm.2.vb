@@ -494,9 +494,7 @@ Partial Public Class MainForm
     Private Sub AddMenuItems()
         Dim syncItem = New ToolStripMenuItem(Translation.Translate(StringTable.GetCachedString950()), Nothing, Sub(sender, e) SyncDataAsync(False)) With {.Tag = StringTable.GetCachedString4158()}
         Dim refreshItem = New ToolStripMenuItem(Translation.Translate(StringTable.GetCachedString951())) With {.Tag = StringTable.GetCachedString4159()}
-        AddHandler refreshItem.Click, Async Sub(sender, e)
-
-                                      End Sub
+        AddHandler refreshItem.Click, AddressOf OnRefreshStateClick
         Dim helpItem = New ToolStripMenuItem(Translation.Translate(StringTable.GetCachedString953())) With {.Tag = StringTable.GetCachedString4160(), .ShortcutKeys = Keys.F1}
         AddHandler helpItem.Click, AddressOf ShowAboutBox
         ' Fixed indices put help, sync and refresh at the top, in front of anything already in the

@@ -3,7 +3,7 @@ Friend Module StockPlanner
     ''' One request per bar pattern with an offcut: Limit is the offcut length (the bar's leftover
     ''' less start, the kerf of the cut that frees it, or 0 where the leftover already has it taken
     ''' off, as in the result grid), Count the number of such bars, Enabled whether the offcut is
-    ''' long enough to keep (at least chunkSize) and Name the label it gets in a stock list. An
+    ''' long enough to keep (longer than chunkSize) and Name the label it gets in a stock list. An
     ''' offcut of 0 or less is none, and one as long as a whole bar (limit) is no offcut.
     ''' </summary>
     Friend Function BuildRequests(ByVal root As Node, ByVal start As Integer, ByVal limit As Integer, ByVal chunkSize As Integer, ByVal name As String) As List(Of Options)
@@ -11,7 +11,7 @@ Friend Module StockPlanner
         For Each bar As Record In root.GetChildren()
             Dim length As Integer = bar.GetOrdinal() - start
             If length > 0 AndAlso length < limit Then
-                requests.Add(New Options With {.Limit = length, .Count = bar.GetRank(), .Enabled = length >= chunkSize, .Name = name})
+                requests.Add(New Options With {.Limit = length, .Count = bar.GetRank(), .Enabled = length > chunkSize, .Name = name})
             End If
         Next
         Return requests

@@ -89,9 +89,9 @@ Friend Class WindowPlacement
 
         ' The chosen list is the one the optimiser cuts from first; None clears the choice.
         Dim choicePanel As New FlowLayoutPanel() With {.Anchor = AnchorStyles.Left Or AnchorStyles.Right, .AutoSize = True}
-        _listButtons.Add(NewButton(StringTable.GetLibraryUseButton(), Sub(s, e) ChooseList(SelectedList())))
+        _listButtons.Add(NewButton(StringTable.GetLibraryUseButton(), Sub(s, e) ChooseAndShow(SelectedList())))
         choicePanel.Controls.Add(_listButtons.Last())
-        choicePanel.Controls.Add(NewButton(StringTable.GetLibraryUseNoneButton(), Sub(s, e) ChooseList(Nothing)))
+        choicePanel.Controls.Add(NewButton(StringTable.GetLibraryUseNoneButton(), Sub(s, e) ChooseAndShow(Nothing)))
         table.Controls.Add(choicePanel, 0, 4)
         _chosenLabel.Dock = DockStyle.Fill
         _chosenLabel.TextAlign = ContentAlignment.MiddleLeft
@@ -160,6 +160,11 @@ Friend Class WindowPlacement
     ''' </summary>
     Friend Shared Sub ChooseList(ByVal stock As Playlist)
         RegistrySettings.PendingUpdate = If(stock Is Nothing, StringTable.u(), stock.FilePath)
+    End Sub
+
+    Private Sub ChooseAndShow(ByVal stock As Playlist)
+        ChooseList(stock)
+        ShowItems()
     End Sub
 
     Private Function NewButton(ByVal text As String, ByVal handler As EventHandler) As Button

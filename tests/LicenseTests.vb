@@ -93,6 +93,11 @@ Public Class LicenseTests
                 Assert.Equal(MachineStatus.TrialEnded, state.Status)
                 Assert.Equal(Date.Today, state.Details.GetExpiryDate())
                 Assert.True(LicenseManager2.NeedsActivation())
+
+                ' A start stored in the future counts as a trial long over.
+                key.SetValue(name, LicenseInfo.FormatDate(Date.Today.AddDays(5)))
+                state = LicenseManager2.GetCurrentLicense()
+                Assert.Equal((MachineStatus.TrialEnded, 0), (state.Status, state.DaysRemaining))
             Finally
                 If saved Is Nothing Then key.DeleteValue(name, False) Else key.SetValue(name, saved)
             End Try

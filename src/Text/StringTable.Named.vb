@@ -149,7 +149,7 @@ Partial Friend Class StringTable
     End Function
 
     Public Shared Function aQ2() As String
-        Return "Software\DRARILIX\pipe-tunes\nastavenia"
+        Return "Software\VB and VBA Program Settings\Optimalizacia\nastavenia"
     End Function
 
     Public Shared Function aR() As String
