@@ -22,13 +22,13 @@ Friend Module PdfPrinting
     ' Vervangt ongeldige bestandsnaamtekens door '_' en gebruikt de
     ' programmatitel wanneer er geen bruikbare titel overblijft.
     Private Function SanitizeFileName(ByVal title As String) As String
-        ' A Nothing title falls back to the default title. Example: "Plan: A/B" becomes "Plan_
-        ' A_B".
+        ' A Nothing, empty or blank title falls back to the program title. Example: "Plan: A/B"
+        ' becomes "Plan_ A_B".
         Dim result = If(title, StringTable.GetDefaultFileTitle()).Trim()
         For Each invalidChar As Char In Path.GetInvalidFileNameChars()
             result = result.Replace(invalidChar, "_"c)
         Next
-        If result = StringTable.GetDefaultFileTitle() Then result = StringTable.GetAppTitle()
+        If result.Length = 0 OrElse result = StringTable.GetDefaultFileTitle() Then result = StringTable.GetAppTitle()
         Return result
     End Function
 

@@ -323,9 +323,13 @@ Friend Class ChartForm
         Dim cardTextSize = F.BarTitleFont.Size
         ' The badge text shrinks in 0.5 pt steps, but not below 5.5 pt, until it fits the badge
         ' width less 4 px.
-        While cardTextSize > 5.5F AndAlso g.MeasureString(cardText, New Font(StringTable.FontName(), cardTextSize, FontStyle.Bold)).Width > yellowRect.Width - 4.0F
+        ' Each trial font is disposed once measured.
+        Do While cardTextSize > 5.5F
+            Using trialFont As New Font(StringTable.FontName(), cardTextSize, FontStyle.Bold)
+                If g.MeasureString(cardText, trialFont).Width <= yellowRect.Width - 4.0F Then Exit Do
+            End Using
             cardTextSize -= 0.5F
-        End While
+        Loop
         ' If no shrinking was needed, the shared font is reused instead of creating one.
         If cardTextSize = F.BarTitleFont.Size Then
             g.DrawString(cardText, F.BarTitleFont, Brushes.White, yellowRect, F.CenteredFormat)

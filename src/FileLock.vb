@@ -238,7 +238,7 @@ Friend NotInheritable Class FileLock
       ' Releases should usually succeed.  The short retry handles a transient reader
       ' that has the lock file open while finishing a nonblocking refresh.
       Dim ownedNow As Boolean = Me.IsOwnedByUs()
-      If Not ownedNow AndAlso Not IO.File.Exists(Me.LockPath) Then
+      If Not ownedNow AndAlso IO.File.Exists(Me.LockPath) Then
         Threading.Thread.Sleep(150)
         ownedNow = Me.IsOwnedByUs()
       End If

@@ -196,9 +196,8 @@ Partial Public Class MainForm
         If IsRegistryFlagSet(seenFlag) Then Exit Sub
         BeginInvoke(New MethodInvoker(Sub()
                                           Using dialog As New ConfirmDialog2(Me, True)
-                                              ' Read while the dialog is still shown: a hidden box never counts.
-                                              AddHandler dialog.FormClosing, Sub() If dialog.DoNotShowAgain Then SetRegistryFlag(seenFlag)
                                               dialog.ShowDialog(Me)
+                                              If dialog.DoNotShowAgain Then SetRegistryFlag(seenFlag)
                                               If dialog.IsOptionSet Then StartTutorial(True)
                                           End Using
                                       End Sub))

@@ -538,13 +538,13 @@ Partial Public Class MainForm
             End If
 
             ' The order is printer choice, then page setup, then a maximised preview. Cancelling
-            ' either of the first two ends printing.
+            ' either of the first two ends printing and clears _printDocument.
             Using printDialog As New PrintDialog()
                 printDialog.Document = document
                 printDialog.AllowSelection = False
                 printDialog.AllowSomePages = False
                 printDialog.UseEXDialog = True
-                If printDialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+                If printDialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then _printDocument = Nothing : Exit Sub
             End Using
             ' Mono's print dialog leaves its own print controller on the document, which keeps the
             ' preview blank; the default controller lets the preview draw the pages.
@@ -556,7 +556,7 @@ Partial Public Class MainForm
                 setupDialog.AllowOrientation = True
                 setupDialog.AllowPaper = True
                 setupDialog.AllowPrinter = True
-                If setupDialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+                If setupDialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then _printDocument = Nothing : Exit Sub
             End Using
 
             Using previewDialog As New PrintPreviewDialog()

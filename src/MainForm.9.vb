@@ -10,11 +10,13 @@ Partial Public Class MainForm
 
 #Region "Declarations"
         Private ReadOnly _dontShowCheckBox As CheckBox
+        Private ReadOnly _checkBoxShown As Boolean
 #End Region
 
         Public Sub New(parentForm As MainForm, showCheckBox As Boolean)
             ' --- External Data --- '
             Text = StringTable.GetAppTitle()
+            _checkBoxShown = showCheckBox
 
 
             ' --- Form Properties --- '
@@ -128,8 +130,9 @@ Partial Public Class MainForm
         Public ReadOnly Property DoNotShowAgain As Boolean
             Get
                 ' A hidden checkbox never counts, so a checked state left over while the box is
-                ' hidden cannot suppress the dialog.
-                Return _dontShowCheckBox.Visible AndAlso _dontShowCheckBox.Checked
+                ' hidden cannot suppress the dialog. The flag, not Visible, tells this, so it still
+                ' holds after the dialog has closed.
+                Return _checkBoxShown AndAlso _dontShowCheckBox.Checked
             End Get
         End Property
 

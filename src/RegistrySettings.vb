@@ -23,7 +23,8 @@ Module RegistrySettings
         Text.StringTable.aJ(), Text.StringTable.aj2()}
 
     Friend Sub LoadSettings()
-        Using Optimalizacia As RegistryKey = Registry.CurrentUser.OpenSubKey(Text.StringTable.aC())
+        ' Opened writable, so the pending-update value below can be deleted.
+        Using Optimalizacia As RegistryKey = Registry.CurrentUser.OpenSubKey(Text.StringTable.aC(), True)
             If Optimalizacia Is Nothing Then
                 LoadLegacySettings()
                 Return

@@ -66,7 +66,7 @@ Module Translation
 
     ''' <summary>
     ''' Tries, in this order: the compound rule for CachedString162, ControlTranslations,
-    ''' LookupTranslation, the shortTexts block (CachedString69 and CachedString70 only), the
+    ''' LookupTranslation, the shortTexts block (the CachedString69 and CachedString70 pairs only), the
     ''' four-column texts table, and then the pattern fallback. The first result that is not Nothing
     ''' is returned. When none applies, text comes back unchanged, so the caller shows the original
     ''' wording.
@@ -86,10 +86,9 @@ Module Translation
         ' from LookupTranslation.
         Dim tableText As String = LookupTranslation(language, text)
         If tableText IsNot Nothing Then Return tableText
-        ' Only the exact codes CachedString69 and CachedString70 enter this block. Their paired
-        ' codes CachedString1071 and CachedString1070 skip it and go on to the texts table. There
-        ' SelectForLanguage gives them the first column, the same wording as CachedString66.
-        If language = StringTable.CachedString69 OrElse language = StringTable.CachedString70 Then
+        ' The CachedString69 and CachedString70 pairs enter this block, each code with its paired
+        ' code CachedString1071 or CachedString1070.
+        If language = StringTable.CachedString69 OrElse language = StringTable.CachedString1071 OrElse language = StringTable.CachedString70 OrElse language = StringTable.CachedString1070 Then
             ' Keys are matched ordinally and case-sensitively, so a text that differs only in case
             ' or in surrounding spaces misses. The collection initializer calls Add, so a
             ' duplicate key throws on every call that reaches here. Each value is already resolved
@@ -175,7 +174,7 @@ Module Translation
             If shortTexts.ContainsKey(text) Then Return shortTexts(text)
             Dim shortMatch = System.Text.RegularExpressions.Regex.Match(text, StringTable.CachedString1953,
                                                                  System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-            ' The captured group goes on opposite sides for the two codes. CachedString69 puts
+            ' The captured group goes on opposite sides for the two pairs. CachedString69 puts
             ' group 1 first, followed by CachedString2097. CachedString70 puts CachedString2098
             ' first, followed by group 1. Example: a captured "3" becomes "3" & CachedString2097,
             ' or CachedString2098 & "3". Text around the match is not kept.
@@ -277,8 +276,8 @@ Module Translation
         ' found is Nothing when SelectForLanguage had no column for the code. That counts as a
         ' miss, the same as an absent key.
         If texts.TryGetValue(text, found) AndAlso found IsNot Nothing Then Return found
-        ' This uses the same pattern and options as the shortTexts block. When CachedString69 or
-        ' CachedString70 gets here, the match already failed above, so it fails again. A
+        ' This uses the same pattern and options as the shortTexts block. When the CachedString69
+        ' or CachedString70 pair gets here, the match already failed above, so it fails again. A
         ' successful match here only serves the other supported codes.
         Dim fallbackMatch = System.Text.RegularExpressions.Regex.Match(text, StringTable.CachedString1953,
                                                                  System.Text.RegularExpressions.RegexOptions.IgnoreCase)
@@ -640,13 +639,14 @@ Module Translation
     End Function
 
     ''' <summary>
-    ''' Returns primary only for the exact code CachedString69. Every other code gets alternative,
-    ''' and within this module that code can only be CachedString70. Unlike SelectForLanguage, it
-    ''' does not lower-case the code. Rows that pass the key itself as alternative, such as
-    ''' CachedString242 and CachedString109, leave that text unchanged for CachedString70.
+    ''' Returns primary for CachedString69 and its paired code CachedString1071. Every other code
+    ''' gets alternative, and within this module that can only be the CachedString70 pair. Unlike
+    ''' SelectForLanguage, it does not lower-case the code. Rows that pass the key itself as
+    ''' alternative, such as CachedString242 and CachedString109, leave that text unchanged for
+    ''' the CachedString70 pair.
     ''' </summary>
     Private Function SelectByLanguage(ByVal language As String, ByVal primary As String, ByVal alternative As String) As String
-        If language = StringTable.CachedString69 Then Return primary
+        If language = StringTable.CachedString69 OrElse language = StringTable.CachedString1071 Then Return primary
         Return alternative
     End Function
 
@@ -676,11 +676,12 @@ Module Translation
     ''' </summary>
     Friend Function AdjustInitialCase(ByVal text As String) As String
         If Not String.IsNullOrEmpty(text) AndAlso Char.IsLetter(text(0)) Then
-            ' The setting is compared case-insensitively, but without the Trim that Translate
-            ' applies, and only against CachedString67, not its pair CachedString1069. A padded
-            ' value, the code CachedString1069, or a Nothing setting all lead to the lower-case
-            ' branch.
-            If String.Equals(RegistrySettings.LanguageCode, StringTable.CachedString67, System.StringComparison.OrdinalIgnoreCase) Then
+            ' The setting is trimmed and compared case-insensitively, as Translate reads it, against
+            ' CachedString67 and its pair CachedString1069. A Nothing setting leads to the
+            ' lower-case branch.
+            Dim language As String = If(RegistrySettings.LanguageCode, StringTable.CachedStringU).Trim()
+            If String.Equals(language, StringTable.CachedString67, System.StringComparison.OrdinalIgnoreCase) OrElse
+               String.Equals(language, StringTable.CachedString1069, System.StringComparison.OrdinalIgnoreCase) Then
                 ' Char.ToUpper and Char.ToLower follow the current culture. The rest of the string
                 ' is kept as is.
                 Return Char.ToUpper(text(0)) & text.Substring(1)

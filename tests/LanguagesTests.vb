@@ -59,6 +59,15 @@ Public Class LanguagesTests
     End Sub
 
     <Fact>
+    Public Sub APairedCodeGetsItsPairsShortTextsAndPattern()
+        For Each pair In {(StringTable.CachedString69(), StringTable.CachedString1071()), (StringTable.CachedString70(), StringTable.CachedString1070())}
+            For Each sample In {StringTable.CachedString137(), Header}
+                Assert.Equal(InLanguage(pair.Item1, sample), InLanguage(pair.Item2, sample))
+            Next
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ResourceMappingIsAskedFirstForItsLanguageOnly()
         ' GetCachedString711 is in both ResourceMapping and the six-column table.
         Assert.Equal(StringTable.GetCachedString712(), InLanguage(StringTable.aj2(), StringTable.GetCachedString711()))

@@ -246,6 +246,27 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TickingDoNotShowAgainKeepsTheReleaseNotesHidden()
+        Using snapshot As New SettingsSnapshot(), form = Create()
+            Dim flag = StringTable.ReleaseNotesSeenFlag() & StringTable.GetCachedString4121()
+            Microsoft.Win32.Registry.CurrentUser.CreateSubKey(StringTable.aC()).DeleteValue(flag, False)
+            Dim created = form.Handle
+            Using timer As New Timer With {.Interval = 200}
+                AddHandler timer.Tick, Sub()
+                                           For Each notes In Application.OpenForms.OfType(Of App.MainForm.ConfirmDialog2)().ToList()
+                                               DirectCast(Field(notes, "_dontShowCheckBox"), CheckBox).Checked = True
+                                               notes.Close()
+                                           Next
+                                       End Sub
+                timer.Start()
+                [Call](form, "ShowReleaseNotes", Nothing, EventArgs.Empty)
+                Pump(1500)
+            End Using
+            Assert.True(CBool([Call](form, "IsRegistryFlagSet", flag)))
+        End Using
+    End Sub
+
     Private Shared Sub Pump(milliseconds As Integer)
         Dim watch = Diagnostics.Stopwatch.StartNew()
         While watch.ElapsedMilliseconds < milliseconds
