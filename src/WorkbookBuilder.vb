@@ -123,7 +123,7 @@ Friend Module WorkbookBuilder
 
     Private Function BuildSummarySheet(ByVal entry As RecordEntry, ByVal styles As StyleSheet) As SheetBuilder
         Dim sheet As New SheetBuilder(SanitizeSheetName(Localize(StringTable.SummarySheetKey())))
-        sheet.Notes = entry.Name
+        sheet.FooterText = entry.Name
 
         Dim records As List(Of Record) = entry.Items
         Dim minimumMembers As Integer = 1
@@ -217,8 +217,8 @@ Friend Module WorkbookBuilder
             sheet.SetStyleRange(cardRow, cardColumn, cardEnd - 1, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, cardFill, StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
             sheet.SetStyleRange(cardRow + 1, cardColumn, cardEnd - 1, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, cardFill, StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
             ' Only the last column of each card gets the border style.
-            sheet.SetNumber(cardRow, cardEnd, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, cardFill, cardBorder, StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
-            sheet.SetNumber(cardRow + 1, cardEnd, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, cardFill, cardBorder, StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
+            sheet.SetStyle(cardRow, cardEnd, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, cardFill, cardBorder, StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
+            sheet.SetStyle(cardRow + 1, cardEnd, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, cardFill, cardBorder, StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
             sheet.SetText(cardRow, cardColumn, card.Item1, styles.GetStyleIndex(9.0, False, If(card.Item3, StringTable.GetCachedString1024(), StringTable.GetCachedString1021()), False, cardFill, StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, True, StringTable.GetCachedString1023()))
             sheet.SetText(cardRow + 1, cardColumn, card.Item2, styles.GetStyleIndex(16.0, True, If(card.Item3, StringTable.GetCachedString1024(), StringTable.GetCachedString1025()), False, cardFill, StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, True, StringTable.GetCachedString1023()))
             sheet.AddMergeRange(cardRow, cardColumn, cardRow, cardEnd)
@@ -284,7 +284,7 @@ Friend Module WorkbookBuilder
                 Else
                     ' Unused member columns are still styled so the borders and stripes run
                     ' across the whole row.
-                    sheet.SetNumber(row, column, cellStyle)
+                    sheet.SetStyle(row, column, cellStyle)
                 End If
             Next
 
@@ -301,9 +301,9 @@ Friend Module WorkbookBuilder
         sheet.SetText(row, 7, requiredTotal.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.GetCachedString808()) & StringTable.GetCachedString1042() & entry.Tag, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1021(), False, StringTable.GetCachedString1037(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
         sheet.SetRowHeight(row, 18.0)
         ' Two blank rows come before the tables heading. The row just above it goes into
-        ' GroupedRows, which ToWorksheetXml writes as a break entry.
+        ' RowBreaks, which ToWorksheetXml writes as a break entry.
         row += 3
-        sheet.GroupedRows.Add(row - 1)
+        sheet.RowBreaks.Add(row - 1)
         sheet.SetText(row, 2, Localize(StringTable.GetCachedString786()), styles.GetStyleIndex(13.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
         row += 1
         Dim tables() As (String, List(Of KeyValuePair(Of Integer, Integer)), Boolean) = {
@@ -438,7 +438,7 @@ Friend Module WorkbookBuilder
     End Function
     Private Function BuildChartSheet(ByVal entry As RecordEntry, ByVal styles As StyleSheet) As SheetBuilder
         Dim sheet As New SheetBuilder(SanitizeSheetName(Localize(StringTable.GetCachedString788())))
-        sheet.Notes = entry.Name
+        sheet.FooterText = entry.Name
 
         Dim records As List(Of Record) = entry.Items
         Dim firstBarColumn As Integer = 3
@@ -610,7 +610,7 @@ Friend Module WorkbookBuilder
                     End Select
 
                     For cell As Integer = nextColumn To segmentEnd
-                        sheet.SetNumber(row, cell, segmentStyle)
+                        sheet.SetStyle(row, cell, segmentStyle)
                     Next
 
                     If labels(segment) <> StringTable.EmptyText() Then
@@ -875,8 +875,8 @@ Friend Module WorkbookBuilder
         Private ReadOnly RowHeights As New Dictionary(Of Integer, Double)
         Public ReadOnly ColumnWidths As New SortedDictionary(Of Integer, Double)
         Public ReadOnly MergeRanges As New List(Of String)
-        Public ReadOnly GroupedRows As New List(Of Integer)
-        Public Notes As String = StringTable.EmptyText()
+        Public ReadOnly RowBreaks As New List(Of Integer)
+        Public FooterText As String = StringTable.EmptyText()
         Public LastColumn As Integer = 1
         Public LastRow As Integer = 1
 
@@ -911,7 +911,7 @@ Friend Module WorkbookBuilder
         ''' Only sets the style, so any value already in the cell stays. Callers style a range
         ''' before writing text, because a later call would replace the text cell's style.
         ''' </summary>
-        Public Sub SetNumber(ByVal row As Integer, ByVal column As Integer, ByVal style As Integer)
+        Public Sub SetStyle(ByVal row As Integer, ByVal column As Integer, ByVal style As Integer)
             GetCell(row, column).SetAttributeValue(StringTable.GetCachedString4401(), style.ToString(Invariant))
         End Sub
         Public Sub SetText(ByVal row As Integer, ByVal column As Integer, ByVal text As String, ByVal style As Integer)
@@ -941,7 +941,7 @@ Friend Module WorkbookBuilder
                 ' Columns below 1 are skipped, and a range that ends before it starts writes
                 ' nothing.
                 If column >= 1 Then
-                    SetNumber(row, column, style)
+                    SetStyle(row, column, style)
                 End If
             Next
         End Sub
@@ -1009,12 +1009,12 @@ Friend Module WorkbookBuilder
 
             root.Add(New XElement(SpreadsheetNamespace + StringTable.GetCachedString4429(), New XAttribute(StringTable.GetCachedString1022(), StringTable.GetCachedString4430()), New XAttribute(StringTable.GetCachedString1027(), StringTable.GetCachedString4430()), New XAttribute(StringTable.GetCachedString4383(), StringTable.GetCachedString4431()), New XAttribute(StringTable.GetCachedString4384(), StringTable.GetCachedString4431()), New XAttribute(StringTable.GetCachedString4167(), StringTable.GetCachedString4432()), New XAttribute(StringTable.GetCachedString4433(), StringTable.GetCachedString4432())))
             root.Add(New XElement(SpreadsheetNamespace + StringTable.GetCachedString4434(), New XAttribute(StringTable.GetCachedString4435(), StringTable.GetCachedString4436()), New XAttribute(StringTable.GetCachedString4437(), If(landscape, StringTable.GetCachedString4439(), StringTable.GetCachedString4438())), New XAttribute(StringTable.GetCachedString4440(), StringTable.CachedString1068), New XAttribute(StringTable.GetCachedString4441(), StringTable.GetCachedString4155())))
-            root.Add(New XElement(SpreadsheetNamespace + StringTable.GetCachedString4442(), New XElement(SpreadsheetNamespace + StringTable.GetCachedString4443(), StringTable.GetCachedString4444() & Notes.Replace(StringTable.GetCachedString4260(), StringTable.GetCachedString4445()) & StringTable.GetCachedString4446())))
+            root.Add(New XElement(SpreadsheetNamespace + StringTable.GetCachedString4442(), New XElement(SpreadsheetNamespace + StringTable.GetCachedString4443(), StringTable.GetCachedString4444() & FooterText.Replace(StringTable.GetCachedString4260(), StringTable.GetCachedString4445()) & StringTable.GetCachedString4446())))
 
-            If GroupedRows.Count > 0 Then
-                Dim breaks As New XElement(SpreadsheetNamespace + StringTable.GetCachedString4447(), New XAttribute(StringTable.CachedString2318, GroupedRows.Count), New XAttribute(StringTable.GetCachedString4448(), GroupedRows.Count))
+            If RowBreaks.Count > 0 Then
+                Dim breaks As New XElement(SpreadsheetNamespace + StringTable.GetCachedString4447(), New XAttribute(StringTable.CachedString2318, RowBreaks.Count), New XAttribute(StringTable.GetCachedString4448(), RowBreaks.Count))
 
-                For Each breakRow As Integer In GroupedRows
+                For Each breakRow As Integer In RowBreaks
                     breaks.Add(New XElement(SpreadsheetNamespace + StringTable.GetCachedString4449(), New XAttribute(StringTable.GetCachedString4450(), breakRow), New XAttribute(StringTable.GetCachedString4182(), StringTable.GetCachedString4451()), New XAttribute(StringTable.GetCachedString4452(), StringTable.CachedString1068)))
                 Next
 
