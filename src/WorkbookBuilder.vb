@@ -32,7 +32,7 @@ Friend Module WorkbookBuilder
             ' Subtracting 1 first makes 26 map to Z instead of carrying. Example: 28 gives
             ' remainder 1 (B) and n becomes 1, then remainder 0 (A), so the result is AB.
             Dim remainder As Integer = (n - 1) Mod 26
-            result = CStr(ChrW(65 + remainder)) & result
+            result = ChrW(65 + remainder) & result
             n = (n - remainder - 1) \ 26
         Loop
 
@@ -164,9 +164,9 @@ Friend Module WorkbookBuilder
         }
 
         Dim figureRows() As (String, String) = {
-            (Localize(StringTable.CountCaptionKey()), FormatAmount(CLng(entry.Count))),
-            (Localize(StringTable.IndexCaptionKey()), FormatAmount(CLng(entry.Index))),
-            (Localize(StringTable.TotalCaptionKey()), StringTable.GetCachedString1029() & FormatAmount(CLng(entry.Total)))
+            (Localize(StringTable.CountCaptionKey()), FormatAmount(entry.Count)),
+            (Localize(StringTable.IndexCaptionKey()), FormatAmount(entry.Index)),
+            (Localize(StringTable.TotalCaptionKey()), StringTable.GetCachedString1029() & FormatAmount(entry.Total))
         }
 
         ' Rows 5 to 7 pair an info line on the left with a figure on the right. With 18
@@ -259,10 +259,10 @@ Friend Module WorkbookBuilder
             Dim stripe As String = If(index Mod 2 = 1, StringTable.GetCachedString1040(), StringTable.EmptyText())
             Dim cellStyle As Integer = styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023())
             Dim amountStyle As Integer = styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, stripe, cellBorder, StringTable.GetCachedString1038(), 3, False, StringTable.GetCachedString1023())
-            sheet.SetDecimal(row, 2, CDbl(index + 1), cellStyle)
-            sheet.SetDecimal(row, 3, CDbl(current.GetRank()), styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
+            sheet.SetDecimal(row, 2, index + 1, cellStyle)
+            sheet.SetDecimal(row, 3, current.GetRank(), styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
             ' Records without a depth show entry.Count, the same fallback the chart uses.
-            sheet.SetDecimal(row, 4, CDbl(If(current.GetDepth() > 0, current.GetDepth(), entry.Count)), amountStyle)
+            sheet.SetDecimal(row, 4, If(current.GetDepth() > 0, current.GetDepth(), entry.Count), amountStyle)
 
             If current.IsActive() Then
                 sheet.SetText(row, 5, Localize(StringTable.GetCachedString814()), styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1024(), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
@@ -274,13 +274,13 @@ Friend Module WorkbookBuilder
             ' GetOrdinal unchanged. The chart uses the same comparison with entry.Total for
             ' its remainder kind and caption colour.
             Dim remainder As Integer = Math.Max(0, current.GetOrdinal())
-            sheet.SetDecimal(row, 6, CDbl(current.GetOrdinal()), styles.GetStyleIndex(10.0, False, If(remainder > entry.Total, StringTable.GetCachedString1024(), StringTable.GetCachedString1021()), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
+            sheet.SetDecimal(row, 6, current.GetOrdinal(), styles.GetStyleIndex(10.0, False, If(remainder > entry.Total, StringTable.GetCachedString1024(), StringTable.GetCachedString1021()), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
 
             For column As Integer = 7 To totalColumn - 1
                 Dim member As Integer = column - 7
 
                 If member < current.GetMembers().Count Then
-                    sheet.SetDecimal(row, column, CDbl(current.GetMembers()(member)), cellStyle)
+                    sheet.SetDecimal(row, column, current.GetMembers()(member), cellStyle)
                 Else
                     ' Unused member columns are still styled so the borders and stripes run
                     ' across the whole row.
@@ -296,7 +296,7 @@ Friend Module WorkbookBuilder
         Dim totalStyle As Integer = styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1025(), False, StringTable.GetCachedString1037(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023())
         sheet.SetStyleRange(row, 2, lastColumn, totalStyle)
         sheet.SetText(row, 2, Localize(StringTable.GetCachedString794()), totalStyle)
-        sheet.SetDecimal(row, 3, CDbl(records.Sum(Function(rec) rec.GetRank())), styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, StringTable.GetCachedString1037(), StringTable.EmptyText(), StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
+        sheet.SetDecimal(row, 3, records.Sum(Function(rec) rec.GetRank()), styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, StringTable.GetCachedString1037(), StringTable.EmptyText(), StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
         Dim requiredTotal As Integer = entry.Ranges.Sum(Function(range) range.Value)
         sheet.SetText(row, 7, requiredTotal.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.GetCachedString808()) & StringTable.GetCachedString1042() & entry.Tag, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1021(), False, StringTable.GetCachedString1037(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
         sheet.SetRowHeight(row, 18.0)
@@ -340,16 +340,16 @@ Friend Module WorkbookBuilder
             For pairIndex As Integer = 0 To pairs.Count - 1
                 Dim pairRow As Integer = row + 2 + pairIndex
                 sheet.SetStyleRange(pairRow, tableColumn, tableColumn + 4, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), cellBorder, StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
-                sheet.SetDecimal(pairRow, tableColumn, CDbl(pairs(pairIndex).Key), styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), cellBorder, StringTable.GetCachedString1022(), 3, False, StringTable.GetCachedString1023()))
+                sheet.SetDecimal(pairRow, tableColumn, pairs(pairIndex).Key, styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), cellBorder, StringTable.GetCachedString1022(), 3, False, StringTable.GetCachedString1023()))
                 sheet.AddMergeRange(pairRow, tableColumn, pairRow, tableColumn + 1)
-                sheet.SetDecimal(pairRow, tableColumn + 4, CDbl(pairs(pairIndex).Value), styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), cellBorder, StringTable.GetCachedString1027(), 0, False, StringTable.GetCachedString1023()))
+                sheet.SetDecimal(pairRow, tableColumn + 4, pairs(pairIndex).Value, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), cellBorder, StringTable.GetCachedString1027(), 0, False, StringTable.GetCachedString1023()))
             Next
 
             Dim sumRow As Integer = row + 2 + tableRows
             Dim sumStyle As Integer = styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.GetCachedString1045(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023())
             sheet.SetStyleRange(sumRow, tableColumn, tableColumn + 4, sumStyle)
             sheet.SetText(sumRow, tableColumn, Localize(StringTable.SumCaptionKey()), sumStyle)
-            sheet.SetDecimal(sumRow, tableColumn + 4, CDbl(pairs.Sum(Function(pair) pair.Value)), styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.GetCachedString1045(), StringTable.GetCachedString1027(), 0, False, StringTable.GetCachedString1023()))
+            sheet.SetDecimal(sumRow, tableColumn + 4, pairs.Sum(Function(pair) pair.Value), styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.GetCachedString1045(), StringTable.GetCachedString1027(), 0, False, StringTable.GetCachedString1023()))
         Next
 
         ' Skips the title and subheader rows, the table rows, the sum row and two blank rows.
@@ -388,9 +388,9 @@ Friend Module WorkbookBuilder
             Dim covered As Integer = 0
             produced.TryGetValue(range.Key, covered)
             sheet.SetStyleRange(row, 2, 7, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), cellBorder, StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
-            sheet.SetDecimal(row, 2, CDbl(range.Key), styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), cellBorder, StringTable.GetCachedString1038(), 3, False, StringTable.GetCachedString1023()))
+            sheet.SetDecimal(row, 2, range.Key, styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), cellBorder, StringTable.GetCachedString1038(), 3, False, StringTable.GetCachedString1023()))
             sheet.AddMergeRange(row, 2, row, 3)
-            sheet.SetDecimal(row, 4, CDbl(range.Value), styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
+            sheet.SetDecimal(row, 4, range.Value, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
             sheet.AddMergeRange(row, 4, row, 5)
 
             ' Full coverage shows a fixed mark, and a shortfall shows the produced count in
@@ -444,7 +444,7 @@ Friend Module WorkbookBuilder
         Dim firstBarColumn As Integer = 3
         ' There are 100 bar columns, each 1.4 wide, followed by one narrow gap column and then
         ' the caption column.
-        Dim lastBarColumn As Integer = (firstBarColumn + 100) - 1
+        Dim lastBarColumn As Integer = firstBarColumn + BarColumns - 1
         Dim labelColumn As Integer = lastBarColumn + 2
         Dim lastColumn As Integer = labelColumn + 6
         sheet.ColumnWidths(1) = 2.0
@@ -458,7 +458,7 @@ Friend Module WorkbookBuilder
         sheet.ColumnWidths(labelColumn) = 10.0
         sheet.SetRowHeight(2, 28.0)
         sheet.SetText(2, 2, StringTable.ReportTitle(), styles.GetStyleIndex(16.0, True, StringTable.GetCachedString1024(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
-        sheet.SetText(2, 14, Localize(StringTable.GetCachedString777()) & StringTable.GetCachedString1042() & entry.Name & StringTable.GetCachedString1042() & Localize(StringTable.TotalCountCaptionKey()) & StringTable.SpaceText() & FormatAmount(CLng(entry.Count)), styles.GetStyleIndex(11.0, False, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
+        sheet.SetText(2, 14, Localize(StringTable.GetCachedString777()) & StringTable.GetCachedString1042() & entry.Name & StringTable.GetCachedString1042() & Localize(StringTable.TotalCountCaptionKey()) & StringTable.SpaceText() & FormatAmount(entry.Count), styles.GetStyleIndex(11.0, False, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
         sheet.SetRowHeight(3, 2.0)
         sheet.SetStyleRange(3, 2, lastColumn, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, StringTable.GetCachedString1028(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
 
@@ -475,7 +475,7 @@ Friend Module WorkbookBuilder
         ' The longest length maps to 100 columns. Records without a depth use entry.Count, the
         ' same fallback as the bar loop and the summary table. Example: a longest length of
         ' 6000 gives scale 60, so a 3000 bar gets 50 columns.
-        Dim scale As Double = records.Max(Function(rec) If(rec.GetDepth() > 0, rec.GetDepth(), entry.Count)) / 100.0
+        Dim scale As Double = records.Max(Function(rec) If(rec.GetDepth() > 0, rec.GetDepth(), entry.Count)) / BarColumns
         ' Colours follow the distinct member values sorted largest first, so a value has the
         ' same colour on every bar. After 12 values the palette repeats, and the 13th value
         ' shares the first colour.
@@ -493,7 +493,7 @@ Friend Module WorkbookBuilder
             Dim length As Integer = If(current.GetDepth() > 0, current.GetDepth(), entry.Count)
             ' CInt rounds to nearest with ties to even. Clamping to 1..100 gives every record
             ' a visible bar that stays within the bar columns.
-            Dim barWidth As Integer = Math.Min(100, Math.Max(1, CInt(length / scale)))
+            Dim barWidth As Integer = Math.Min(BarColumns, Math.Max(1, CInt(length / scale)))
             Dim remainder As Integer = Math.Max(0, current.GetOrdinal())
             Dim weights As New List(Of Double)
             Dim minimums As New List(Of Integer)
@@ -627,7 +627,7 @@ Friend Module WorkbookBuilder
             Dim caption As String
 
             If remainder > 0 Then
-                caption = Localize(StringTable.GetCachedString818()) & StringTable.SpaceText() & FormatAmount(CLng(remainder))
+                caption = Localize(StringTable.GetCachedString818()) & StringTable.SpaceText() & FormatAmount(remainder)
             Else
                 caption = Localize(StringTable.GetCachedString806())
             End If
@@ -774,7 +774,7 @@ Friend Module WorkbookBuilder
             Return items.Count - 1
         End Function
 
-        Public Function GetStyleIndex(Optional ByVal size As Double = 10.0, Optional ByVal bold As Boolean = False, Optional ByVal color As String = "0F1A24", Optional ByVal italic As Boolean = False,
+        Public Function GetStyleIndex(Optional ByVal size As Double = 10.0, Optional ByVal bold As Boolean = False, Optional ByVal color As String = TextColor, Optional ByVal italic As Boolean = False,
                      Optional ByVal fill As String = "", Optional ByVal border As String = "", Optional ByVal alignment As String = "left", Optional ByVal numberFormat As Integer = 0, Optional ByVal wrap As Boolean = False,
                      Optional ByVal pattern As String = "solid") As Integer
 
