@@ -18,7 +18,7 @@ Partial Public Class MainForm
             result.Add({StringTable.GetCachedString4162(), FormatCountText()})
         End If
         If _discountAmount > 0 Then
-            result.Add({StringTable.GetCachedString576(), FormatDiscount()})
+            result.Add({StringTable.GetCachedString576(), FormatEndTrimText()})
         End If
         Return result
     End Function
@@ -222,7 +222,7 @@ Partial Public Class MainForm
 
     Private Function ParseColumnNumber(col As DataGridViewColumn) As Integer
         Dim number As Integer
-        If Not IsSpecialColumn(col) Then Return 0
+        If Not IsPieceColumn(col) Then Return 0
         ' A name with no match leaves number at 0, since TryParse fails on an empty match.
         Integer.TryParse(Regex.Match(col.Name, StringTable.GetCachedString4170()).Value, number)
         Return number
@@ -235,7 +235,7 @@ Partial Public Class MainForm
     End Function
 
     Private Function CountDataColumns() As Integer
-        Return GridResult.Columns.Cast(Of DataGridViewColumn)().Count(Function(c) IsSpecialColumn(c))
+        Return GridResult.Columns.Cast(Of DataGridViewColumn)().Count(Function(c) IsPieceColumn(c))
     End Function
 
     Private Function MeasureColumnWidth(col As DataGridViewColumn) As Integer
@@ -258,7 +258,7 @@ Partial Public Class MainForm
             ' the width.
             If maxNumber > 0 Then
                 For Each col As DataGridViewColumn In GridResult.Columns
-                    If IsSpecialColumn(col) Then col.Width = MeasureColumnWidth(col)
+                    If IsPieceColumn(col) Then col.Width = MeasureColumnWidth(col)
                 Next
                 ' Remove the numbered columns beyond the highest number in use, then add the missing ones.
                 For n = CountDataColumns() To maxNumber + 1 Step -1
@@ -272,7 +272,7 @@ Partial Public Class MainForm
                 ' the width.
                 Translation.TranslateControl(GridResult)
                 For Each col As DataGridViewColumn In GridResult.Columns
-                    If IsSpecialColumn(col) Then col.Width = MeasureColumnWidth(col)
+                    If IsPieceColumn(col) Then col.Width = MeasureColumnWidth(col)
                 Next
                 Exit Sub
             End If
@@ -283,7 +283,7 @@ Partial Public Class MainForm
             ' A visible vertical scroll bar takes width from the columns.
             availableWidth -= If(GridResult.Controls.OfType(Of VScrollBar)().Any(Function(v) v.Visible), SystemInformation.VerticalScrollBarWidth, 0)
             For Each col As DataGridViewColumn In GridResult.Columns
-                If IsSpecialColumn(col) Then col.Width = MeasureColumnWidth(col)
+                If IsPieceColumn(col) Then col.Width = MeasureColumnWidth(col)
             Next
             Dim calcVisibleWidth As Func(Of Integer) = Function() GridResult.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).Sum(Function(c) c.Width)
             Const maxColumnCount As Integer = 200

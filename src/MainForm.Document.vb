@@ -13,7 +13,7 @@ Partial Public Class MainForm
     Private Sub OnGridRowsChanged()
         ' Same follow-up as the delete button: mark the list changed, drop a stale result and
         ' update the delete buttons for the new selection.
-        RefreshStatus()
+        MarkListChanged()
         UpdateDeleteButtonState(Nothing, EventArgs.Empty)
     End Sub
 
@@ -82,7 +82,7 @@ Partial Public Class MainForm
                 skipped.Add(line.Trim())
             End If
         Next
-        If added > 0 Then RefreshStatus()
+        If added > 0 Then MarkListChanged()
         If skipped.Count > 0 Then
             Dim shown As List(Of String) = skipped.Take(12).ToList()
             MessageBox.Show(Me, Translation.Translate(StringTable.SkippedLinesMessage()) & Environment.NewLine & Environment.NewLine & String.Join(Environment.NewLine, shown) & If(skipped.Count > shown.Count, Environment.NewLine & StringTable.GetCachedString4226(), StringTable.EmptyText()), StringTable.MessageCaption(), MessageBoxButtons.OK, MessageBoxIcon.Warning)

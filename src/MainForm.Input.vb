@@ -43,7 +43,7 @@ Partial Public Class MainForm
             ' The uncommitted new row cannot be removed from a DataGridView, so it is skipped.
             If Not row.IsNewRow Then GridInput.Rows.Remove(row)
         Next
-        RefreshStatus()
+        MarkListChanged()
         UpdateDeleteButtonState(Nothing, EventArgs.Empty)
     End Sub
 
@@ -146,7 +146,7 @@ Partial Public Class MainForm
         TxtQuantity.Clear()
         TxtDimension.Focus()
 
-        RefreshStatus()
+        MarkListChanged()
     End Sub
 
     Private Sub CheckCellChanged(sender As Object, e As DataGridViewCellEventArgs)
@@ -159,20 +159,20 @@ Partial Public Class MainForm
         ' Results are discarded only when the text actually differs from the remembered cell
         ' value, by ordinal comparison.
         If Not String.Equals(cellText, _lastCellValue, StringComparison.Ordinal) Then
-            ResetIfEmpty()
+            DiscardResults()
         End If
     End Sub
 
-    Private Sub RefreshStatus()
+    Private Sub MarkListChanged()
         MarkDirty()
-        ResetIfEmpty()
+        DiscardResults()
     End Sub
 
-    Private Sub ResetIfEmpty()
+    Private Sub DiscardResults()
         ' And binds tighter than Or, so this exits when busy, or when there is neither an answer
         ' nor any result rows to discard.
         If _isBusy OrElse Not _hasAnswer AndAlso GridResult.Rows.Count = 0 Then Exit Sub
-        ResetState()
+        ClearResults()
         GetElapsedLabel().Text = StringTable.GetCachedString4146()
     End Sub
 
@@ -190,7 +190,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' True means busy: editing and file controls are disabled, and the grid becomes read-only.
     ''' </summary>
-    Private Sub SetControlsEnabled(busy As Boolean)
+    Private Sub SetControlsBusy(busy As Boolean)
         Dim enabled As Boolean = Not busy
         Dim fileItems As ToolStripItem() = {GetNewMenuItem(), GetNewToolButton(), GetOpenMenuItem(), GetOpenToolButton(), GetParametersMenuItem(), GetParamsButton(), _mnuLastItem}
         For Each item As ToolStripItem In fileItems
@@ -218,14 +218,14 @@ Partial Public Class MainForm
         If Not busy Then UpdateDeleteButtonState(Nothing, EventArgs.Empty)
     End Sub
 
-    Private Function GetFirstLimit() As Integer
-        ' While a result is shown, the limits stored with it are used instead of the current
-        ' settings.
+    Private Function GetKerf() As Integer
+        ' While a result is shown, the kerf and bar length stored with it are used instead of the
+        ' current settings.
         If _hasAnswer Then Return _overrideFirstLimit
         Return RegistrySettings.MinimumGap
     End Function
 
-    Private Function GetSecondLimit() As Integer
+    Private Function GetBarLength() As Integer
         If _hasAnswer Then Return _overrideSecondLimit
         Return RegistrySettings.TotalCapacity
     End Function
@@ -236,7 +236,7 @@ Partial Public Class MainForm
         GridInput.Rows(rowIndex).Cells(StringTable.GetCachedString4196()).Value = quantity
     End Sub
 
-    Private Sub AddRangeSection(values As List(Of Object))
+    Private Sub AddResultRow(values As List(Of Object))
         Dim rowIndex As Integer = GridResult.Rows.Add
         ' Values beyond the column count are dropped, and a shorter list leaves the remaining
         ' cells unset.
@@ -296,7 +296,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Unlike ClearAll, this keeps the input rows and order fields and discards only results.
     ''' </summary>
-    Private Sub ResetState()
+    Private Sub ClearResults()
 
         ClearDocument()
 
@@ -330,10 +330,10 @@ Partial Public Class MainForm
 
         Dim barCount As Integer = 0
         For Each bar As Record In result.GetChildren()
-            Dim length As Integer = If(bar.IsActive(), bar.GetDepth(), GetSecondLimit())
-            ' Row layout is rank, length (the second limit for standard bars), kind, difference,
+            Dim length As Integer = If(bar.IsActive(), bar.GetDepth(), GetBarLength())
+            ' Row layout is rank, length (the bar length for standard bars), kind, waste,
             ' member count, then one member value per column.
-            Dim values As New List(Of Object) From {bar.GetRank(), length, If(bar.IsActive(), StringTable.ActiveKindText(), StringTable.StandardKindText()), Me.ComputeDifference(bar.GetOrdinal()), bar.GetMembers().Count}
+            Dim values As New List(Of Object) From {bar.GetRank(), length, If(bar.IsActive(), StringTable.ActiveKindText(), StringTable.StandardKindText()), Me.ComputeWaste(bar.GetOrdinal()), bar.GetMembers().Count}
 
             For Each piece As Integer In bar.GetMembers()
                 values.Add(piece)
@@ -349,7 +349,7 @@ Partial Public Class MainForm
             ' Only the displayed kind is translated. The row Tag keeps the untranslated kind, so
             ' comparisons do not depend on the interface language.
             values(2) = Translation.Translate(CStr(values(2)))
-            AddRangeSection(values)
+            AddResultRow(values)
             Dim row As DataGridViewRow = GridResult.Rows(GridResult.Rows.Count - 1)
             row.Tag = If(bar.IsActive(), StringTable.ActiveKindText(), StringTable.StandardKindText())
 
@@ -379,9 +379,9 @@ Partial Public Class MainForm
 
         ' Negative differences are clamped to 0, so short pieces never reduce the waste total.
         ' CLng before multiplying by the rank keeps large totals from overflowing Integer.
-        LblWaste.Text = (From bar In result.GetChildren() Select CLng(Math.Max(0, Me.ComputeDifference(bar.GetOrdinal()))) * bar.GetRank()).Sum.ToString
+        LblWaste.Text = (From bar In result.GetChildren() Select CLng(Math.Max(0, Me.ComputeWaste(bar.GetOrdinal()))) * bar.GetRank()).Sum.ToString
         ' Only bars with a positive difference count toward the waste count.
-        LblWasteCount.Text = (From bar In result.GetChildren() Where Me.ComputeDifference(bar.GetOrdinal()) > 0 Select bar.GetRank()).Sum.ToString
+        LblWasteCount.Text = (From bar In result.GetChildren() Where Me.ComputeWaste(bar.GetOrdinal()) > 0 Select bar.GetRank()).Sum.ToString
 
         LblYield.Text = result.GetWeight().ToString(StringTable.GetCachedString4221())
         GetCalculationsLabel().Text = result.GetTimestamp().ToString(StringTable.GetCachedString4222())
@@ -394,10 +394,10 @@ Partial Public Class MainForm
         Me.SetTextProvider(Function() subtitle)
     End Sub
 
-    Private Function ComputeDifference(remainder As Integer) As Integer
-        Dim kerf As Integer = GetFirstLimit()
-        ' Positive result is the excess over the first limit, and negative marks a nonzero piece
-        ' below it. With a limit of 5, 12 gives 7, 3 gives -3, and 0 or 5 give 0.
+    Private Function ComputeWaste(remainder As Integer) As Integer
+        Dim kerf As Integer = GetKerf()
+        ' Positive result is the excess over the kerf, and negative marks a nonzero remainder
+        ' below it. With a kerf of 5, 12 gives 7, 3 gives -3, and 0 or 5 give 0.
         If remainder > kerf Then
             Return remainder - kerf
         ElseIf remainder > 0 AndAlso remainder < kerf Then

@@ -4,53 +4,53 @@ Imports App.Text
 Partial Public Class MainForm
     Inherits Form
 
-    Private Async Sub OnRunSearchClick(ByVal sender As Object, ByVal e As EventArgs) Handles MaxToolButton.Click, OptimizeMaxMenuItem.Click
-        Await SetBusyStateAsync(False, False, True)
+    Private Async Sub OnMaxOptimisationClick(ByVal sender As Object, ByVal e As EventArgs) Handles MaxToolButton.Click, OptimizeMaxMenuItem.Click
+        Await RunOptimisationAsync(False, False, True)
     End Sub
 
-    Private Async Sub OnRunPlainSearchClick(ByVal sender As Object, ByVal e As EventArgs) Handles OptToolButton.Click
-        Await SetBusyStateAsync(False, False, False)
+    Private Async Sub OnOptimisationClick(ByVal sender As Object, ByVal e As EventArgs) Handles OptToolButton.Click
+        Await RunOptimisationAsync(False, False, False)
     End Sub
 
-    Private Async Sub OnRunCompactSearchClick(ByVal sender As Object, ByVal e As EventArgs) Handles AI2ToolButton.Click
-        Await SetBusyStateAsync(False, True, False)
+    Private Async Sub OnCompactOptimisationClick(ByVal sender As Object, ByVal e As EventArgs) Handles AI2ToolButton.Click
+        Await RunOptimisationAsync(False, True, False)
     End Sub
 
     ''' <summary>
     ''' This returns without doing anything if a run is already going or the grid edit cannot be
     ''' committed.
     ''' </summary>
-    Public Async Function SetBusyStateAsync(ByVal isPreview As Boolean, ByVal isExporting As Boolean, ByVal isSaving As Boolean) As Task
+    Public Async Function RunOptimisationAsync(ByVal isPreview As Boolean, ByVal isCompact As Boolean, ByVal isMax As Boolean) As Task
 
         Dim state As New SearchState()
         state.IsPreview = isPreview
-        state.IsExporting = isExporting
-        state.IsSaving = isSaving
+        state.IsExporting = isCompact
+        state.IsSaving = isMax
 
         If _isBusy OrElse Not TryCommitEdit() Then Return
 
         state.SelectedIds = New List(Of Integer)
         For Each row As DataGridViewRow In GridInput.Rows
             If row.IsNewRow Then Continue For
-            Dim number As Integer, quantity As Integer
+            Dim length As Integer, quantity As Integer
             ' Rows whose values do not parse, or are not positive, are skipped without a message.
-            If Not Integer.TryParse(Convert.ToString(row.Cells(StringTable.GetCachedString287()).Value), number) Then Continue For
+            If Not Integer.TryParse(Convert.ToString(row.Cells(StringTable.GetCachedString287()).Value), length) Then Continue For
             If Not Integer.TryParse(Convert.ToString(row.Cells(StringTable.GetCachedString4196()).Value), quantity) Then Continue For
-            If number <= 0 OrElse quantity <= 0 Then Continue For
+            If length <= 0 OrElse quantity <= 0 Then Continue For
 
             ' Adding in Long keeps a large quantity from overflowing Integer. Going past 200000
             ' expanded pieces aborts the whole run, not just this row.
             If CLng(state.SelectedIds.Count) + quantity > 200000 Then
                 MessageBox.Show(String.Format(Translation.Translate(StringTable.GetCachedString613()), 200000), StringTable.GetCachedString55(), MessageBoxButtons.OK, MessageBoxIcon.Warning) : Return
-            ElseIf number >= RegistrySettings.GetAvailableSize() Then
-                MessageBox.Show(Translation.Translate(StringTable.GetCachedString287()) & StringTable.GetCachedString21() & number & StringTable.GetCachedString4468() & Translation.Translate(StringTable.GetCachedString468()), StringTable.GetCachedString55(),
+            ElseIf length >= RegistrySettings.GetAvailableSize() Then
+                MessageBox.Show(Translation.Translate(StringTable.GetCachedString287()) & StringTable.GetCachedString21() & length & StringTable.GetCachedString4468() & Translation.Translate(StringTable.GetCachedString468()), StringTable.GetCachedString55(),
                                 MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Continue For
             End If
 
-            ' Each row becomes one entry per piece, so number 1200 with quantity 3 adds 1200 three
+            ' Each row becomes one entry per piece, so length 1200 with quantity 3 adds 1200 three
             ' times.
-            For i = 1 To quantity : state.SelectedIds.Add(number) : Next
+            For i = 1 To quantity : state.SelectedIds.Add(length) : Next
         Next
         If state.SelectedIds.Count = 0 Then
             MessageBox.Show(Translation.Translate(StringTable.GetCachedString446()), StringTable.GetCachedString55(), MessageBoxButtons.OK, MessageBoxIcon.Information) : Return
@@ -65,13 +65,13 @@ Partial Public Class MainForm
 
         ' The busy flag is set only after every check has passed, so the early returns above need
         ' no cleanup.
-        _isBusy = True : SetControlsEnabled(True) : _cancelRequested = False : ClearDocument()
+        _isBusy = True : SetControlsBusy(True) : _cancelRequested = False : ClearDocument()
         _loadedRecords = Nothing
         Dim sourceKey = StringTable.GetCachedString41(), sourceName = StringTable.GetCachedString41()
 
         state.Offset = RegistrySettings.MinimumGap
         state.TotalCount = RegistrySettings.TotalCapacity
-        Dim mode = RegistrySettings.ExtraSlots
+        Dim endTrim = RegistrySettings.ExtraSlots
         state.SkippedCount = RegistrySettings.GetReservedSize()
 
         Dim isLive = LicenseManager2.NeedsActivation()
@@ -118,8 +118,7 @@ Partial Public Class MainForm
                 request.Level = If(request.State.IsSaving, 3, If(request.State.IsExporting, 2, If(request.State.IsPreview, 1, 0)))
 
                 ' The build runs on a worker thread, and the Await resumes on the UI thread.
-                Dim runTask As Task(Of Node) = Task.Run(Of Node)(AddressOf request.Build)
-                result = Await runTask
+                result = Await Task.Run(Of Node)(AddressOf request.Build)
             Catch ex As OperationCanceledException
                 ' Cancellation is only recorded here and acted on after the Finally block.
                 _cancelRequested = True
@@ -134,7 +133,7 @@ Partial Public Class MainForm
             ' Nothing so a later run does not dispose it twice.
             If _elapsedTimer IsNot Nothing Then _elapsedTimer.Stop()
             If _stopwatch IsNot Nothing Then _stopwatch.Stop()
-            _isBusy = False : SetControlsEnabled(False)
+            _isBusy = False : SetControlsBusy(False)
             If _cancellationSource IsNot Nothing Then _cancellationSource.Dispose() : _cancellationSource = Nothing
             BtnOptimize.Enabled = True : BtnOptimize.Text = Translation.Translate(StringTable.GetCachedString191())
             If BtnCancelOptimization IsNot Nothing Then BtnCancelOptimization.Enabled = False
@@ -143,14 +142,14 @@ Partial Public Class MainForm
         ' Cancellation takes priority. After any other exception the result stays Nothing, so
         ' nothing is shown.
         If _cancelRequested Then
-            ResetState() : SetTextProvider(Function() String.Empty)
+            ClearResults() : SetTextProvider(Function() String.Empty)
         ElseIf result IsNot Nothing Then
             Dim subtitle = If(state.IsSaving, StringTable.GetCachedString619(), If(state.IsExporting, StringTable.GetCachedString197(), If(state.IsPreview, StringTable.GetCachedString195(), StringTable.GetCachedString297())))
 
             _overrideFirstLimit = state.Offset
             _overrideSecondLimit = state.TotalCount
             _highlightedBars = state.SkippedCount
-            _discountAmount = mode
+            _discountAmount = endTrim
             _hasAnswer = True
             _hasResults = isLive
 

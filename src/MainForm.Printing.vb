@@ -94,7 +94,7 @@ Partial Public Class MainForm
             Dim orderLine = Translation.Translate(StringTable.Cd()) & StringTable.au() & Me.TxtOrderNumber.Text.Trim() & StringTable.av() & Translation.Translate(StringTable.Ce()) & StringTable.au() & Me.TxtName.Text.Trim() & StringTable.av() & Translation.Translate(StringTable.Cf()) & StringTable.au() & Me.TxtColor.Text.Trim()
             g.DrawString(orderLine, textFont, textBrush, New RectangleF(leftX, y, area.Width, 18), leftFormat)
             y += 20
-            Dim limitsLine = Translation.Translate(StringTable.BU()) & StringTable.au() & GetSecondLimit() & StringTable.aX() & Translation.Translate(StringTable.ay()) & StringTable.au() & GetFirstLimit() & StringTable.aZ()
+            Dim limitsLine = Translation.Translate(StringTable.BU()) & StringTable.au() & GetBarLength() & StringTable.aX() & Translation.Translate(StringTable.ay()) & StringTable.au() & GetKerf() & StringTable.aZ()
 
             If _customFilter <> StringTable.u() Then
                 limitsLine &= StringTable.av() & Translation.Translate(StringTable.eE()) & StringTable.au() & _customFilter
@@ -116,8 +116,8 @@ Partial Public Class MainForm
                 Dim baseWidths As New List(Of Single)()
 
                 For Each column In columns
-                    ' Special columns get a fixed base width of 44; others get at least 35.
-                    If Me.IsSpecialColumn(column) Then
+                    ' Piece columns get a fixed base width of 44; others get at least 35.
+                    If Me.IsPieceColumn(column) Then
                         baseWidths.Add(44)
                     Else
                         baseWidths.Add(Math.Max(35, column.Width))
@@ -197,7 +197,7 @@ Partial Public Class MainForm
                 y += 10
                 g.DrawString(Translation.Translate(StringTable.Cz()), headerFont, textBrush, leftX, y)
                 y += 19
-                Dim summaryLines As String() = {GetPaymentStatus() & StringTable.au() & Me.LblBarCount.Text & StringTable.k() & Translation.Translate(StringTable.aV2()) & GetRemainingText(), Translation.Translate(StringTable.cb()) & StringTable.au() & Me.LblWaste.Text & StringTable.aX() & Translation.Translate(StringTable.cc()) & StringTable.au() & Me.LblWasteCount.Text & StringTable.k() & Translation.Translate(StringTable.aV2()), Translation.Translate(StringTable.cd2()) & StringTable.au() & Me.LblYield.Text & StringTable.aY2() & Translation.Translate(StringTable.Cc2()) & StringTable.au() & Me.GetCalculationsLabel().Text, FormatTotalSummary()}
+                Dim summaryLines As String() = {GetBarCountCaption() & StringTable.au() & Me.LblBarCount.Text & StringTable.k() & Translation.Translate(StringTable.aV2()) & GetRemainingText(), Translation.Translate(StringTable.cb()) & StringTable.au() & Me.LblWaste.Text & StringTable.aX() & Translation.Translate(StringTable.cc()) & StringTable.au() & Me.LblWasteCount.Text & StringTable.k() & Translation.Translate(StringTable.aV2()), Translation.Translate(StringTable.cd2()) & StringTable.au() & Me.LblYield.Text & StringTable.aY2() & Translation.Translate(StringTable.Cc2()) & StringTable.au() & Me.GetCalculationsLabel().Text, FormatTotalSummary()}
 
                 For Each line In summaryLines
                     g.DrawString(line, textFont, textBrush, New RectangleF(leftX, y, area.Width, 16), leftFormat)
@@ -276,8 +276,8 @@ Partial Public Class MainForm
                 y += 18
                 g.DrawString(Translation.Translate(StringTable.GD()), smallFont, Brushes.DimGray, New RectangleF(leftX, y, area.Width, 14), leftFormat)
                 y += 20
-                Dim firstLimit = GetFirstLimit()
-                Dim fallbackLength = GetSecondLimit()
+                Dim kerf = GetKerf()
+                Dim fallbackLength = GetBarLength()
                 ' The list is non-empty here because of the check above, so Max always has an
                 ' element. The longest bar sets the scale, so it spans exactly the width between
                 ' the label column and the legend.
@@ -311,7 +311,7 @@ Partial Public Class MainForm
                         End If
 
                         Dim bar = _resultBars(_resultIndex)
-                        ' A depth of zero or less falls back to the second limit, the same rule
+                        ' A depth of zero or less falls back to the bar length, the same rule
                         ' used for the scale and labels.
                         Dim barLength As Integer = If(bar.GetDepth() > 0, bar.GetDepth(), fallbackLength)
                         Dim state = Translation.Translate(If(bar.IsActive(), StringTable.Bg(), StringTable.BG2()))
@@ -344,12 +344,12 @@ Partial Public Class MainForm
 
                             offsetX += pieceWidth
 
-                            ' A cut gap of firstLimit is added after every piece except the last.
+                            ' A cut gap of one kerf is added after every piece except the last.
                             ' When GetOrdinal() is above 0, a gap follows the last piece too,
                             ' which separates it from the hatched remainder. The cut line is drawn
                             ' in the middle of the gap.
                             If pieceIndex < bar.GetMembers().Count - 1 OrElse bar.GetOrdinal() > 0 Then
-                                Dim gap = firstLimit * unit
+                                Dim gap = kerf * unit
                                 g.DrawLine(Pens.Black, offsetX + (gap / 2), y, offsetX + (gap / 2), y + barHeight)
                                 offsetX += gap
                             End If
@@ -405,7 +405,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Function IsSpecialColumn(column As System.Windows.Forms.DataGridViewColumn) As Boolean
+    Private Function IsPieceColumn(column As System.Windows.Forms.DataGridViewColumn) As Boolean
         If column Is Nothing OrElse String.IsNullOrEmpty(column.Name) Then
             Return False
         End If
@@ -414,11 +414,11 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' Non-special columns, or names the pattern does not match, keep their header text. Otherwise
+    ''' Non-piece columns, or names the pattern does not match, keep their header text. Otherwise
     ''' the title is a language-dependent prefix plus the matched part of the name.
     ''' </summary>
     Private Function GetColumnTitle(column As System.Windows.Forms.DataGridViewColumn) As String
-        If Not Me.IsSpecialColumn(column) Then
+        If Not Me.IsPieceColumn(column) Then
             Return column.HeaderText
         End If
 
@@ -468,7 +468,7 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Loaded records take precedence over the grid. Otherwise the rows are read again and requests
-    ''' are built with the second limit and the configured chunk size.
+    ''' are built with the bar length and the configured chunk size.
     ''' </summary>
     Private Function BuildReportData() As AllocationResult
         If _loadedRecords IsNot Nothing Then
@@ -477,8 +477,7 @@ Partial Public Class MainForm
 
         Dim root As New Node()
         root.GetChildren().AddRange(Me.ReadRows())
-        Dim limit = GetSecondLimit()
-        Return AllocationResult.Allocate(StockPlanner.BuildRequests(root, 0, limit, RegistrySettings.ChunkSize, StringTable.u()), False)
+        Return AllocationResult.Allocate(StockPlanner.BuildRequests(root, 0, GetBarLength(), RegistrySettings.ChunkSize, StringTable.u()), False)
     End Function
 
     ''' <summary>

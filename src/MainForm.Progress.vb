@@ -18,13 +18,13 @@ Partial Public Class MainForm
     ''' offers.
     ''' </summary>
     Private Async Sub OnStartAsync(ByVal sender As Object, ByVal e As EventArgs)
-        Await SetBusyStateAsync(True, False, False)
+        Await RunOptimisationAsync(True, False, False)
     End Sub
 
     ''' <summary>
     ''' The AI2 item of the Optimise menu runs the compact mode, like the AI2 tool button.
     ''' </summary>
     Private Async Sub OnRefreshAsync2(ByVal sender As Object, ByVal e As EventArgs)
-        Await SetBusyStateAsync(False, True, False)
+        Await RunOptimisationAsync(False, True, False)
     End Sub
 End Class

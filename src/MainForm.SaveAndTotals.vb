@@ -62,18 +62,18 @@ Partial Public Class MainForm
         If _isBusy Then Return
 
         ' Keep the old values so the dialog's changes can be detected after it closes.
-        Dim previousCapacity As Integer = RegistrySettings.TotalCapacity
-        Dim previousGap As Integer = RegistrySettings.MinimumGap
-        Dim previousSlots As Integer = RegistrySettings.ExtraSlots
+        Dim previousBarLength As Integer = RegistrySettings.TotalCapacity
+        Dim previousKerf As Integer = RegistrySettings.MinimumGap
+        Dim previousEndTrim As Integer = RegistrySettings.ExtraSlots
 
         Using dialog As New OptionsForm()
             If dialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Return
             RegistrySettings.SaveSettings()
             RefreshCaptions()
-            ' ResetIfEmpty runs only when capacity, gap or extra slots changed. Caption-only
+            ' DiscardResults runs only when bar length, kerf or end trim changed. Caption-only
             ' changes just refresh the text.
-            If previousCapacity <> RegistrySettings.TotalCapacity OrElse previousGap <> RegistrySettings.MinimumGap OrElse previousSlots <> RegistrySettings.ExtraSlots Then
-                ResetIfEmpty()
+            If previousBarLength <> RegistrySettings.TotalCapacity OrElse previousKerf <> RegistrySettings.MinimumGap OrElse previousEndTrim <> RegistrySettings.ExtraSlots Then
+                DiscardResults()
             End If
         End Using
     End Sub
@@ -293,10 +293,10 @@ Partial Public Class MainForm
         entry.Title = TxtName.Text.Trim()
         entry.Label = TxtColor.Text.Trim()
         entry.Date = Date.Today
-        entry.Count = GetSecondLimit()
-        entry.Index = GetFirstLimit()
+        entry.Count = GetBarLength()
+        entry.Index = GetKerf()
         entry.Level = _highlightedBars
-        entry.Code = If(_discountAmount > 0, FormatDiscount(), StringTable.EmptyValue())
+        entry.Code = If(_discountAmount > 0, FormatEndTrimText(), StringTable.EmptyValue())
         entry.Total = RegistrySettings.ChunkSize
         entry.Items = rows
         entry.Ratio = ParseDouble(LblYield.Text)
@@ -358,34 +358,34 @@ Partial Public Class MainForm
         GetEvaluationGroup().Controls.Add(_lblHoverTarget)
     End Sub
 
-    Private Function ComputeTotals() As (Balance As Long, MediaTime As Long)
-        Dim limit As Integer = GetSecondLimit()
-        Dim balance As Long = 0
-        Dim mediaTime As Long = 0
+    Private Function ComputeTotals() As (UsedLength As Long, StartedMetres As Long)
+        Dim barLength As Integer = GetBarLength()
+        Dim usedLength As Long = 0
+        Dim startedMetres As Long = 0
 
-        For Each item As Record In ReadRows()
-            ' A row's own depth is used if positive, otherwise the second limit. Negative ordinals
-            ' count as 0. For example, depth 0, limit 6000, ordinal 1200, rank 3 gives remaining
-            ' 4800, balance += 14400 and mediaTime += ceil(4.8)·3 = 15.
-            Dim remaining As Long = If(item.GetDepth() > 0, item.GetDepth(), limit) - Math.Max(0, item.GetOrdinal())
-            ' Rows with nothing remaining add to neither total.
-            If remaining > 0 Then
-                balance += remaining * item.GetRank()
-                mediaTime += CLng(Math.Ceiling(remaining / 1000)) * item.GetRank()
+        For Each bar As Record In ReadRows()
+            ' A row's own depth is used if positive, otherwise the bar length. Negative ordinals
+            ' count as 0. For example, depth 0, bar length 6000, ordinal 1200, rank 3 gives used
+            ' 4800, usedLength += 14400 and startedMetres += ceil(4.8)·3 = 15.
+            Dim used As Long = If(bar.GetDepth() > 0, bar.GetDepth(), barLength) - Math.Max(0, bar.GetOrdinal())
+            ' Rows with nothing used add to neither total.
+            If used > 0 Then
+                usedLength += used * bar.GetRank()
+                startedMetres += CLng(Math.Ceiling(used / 1000)) * bar.GetRank()
             End If
         Next
 
-        Return (balance, mediaTime)
+        Return (usedLength, startedMetres)
     End Function
 
     ''' <summary>นำ ComputeTotals() มาใส่ข้อความ.</summary>
     Private Function FormatTotalText() As String
         Dim totals = ComputeTotals()
 
-        ' Balance is divided by 1000 for display, so 14400 shows as 14.4 in the given format.
-        Dim result As String = (totals.Balance / 1000).ToString(StringTable.GetCachedString4221()) & StringTable.GetCachedString4237()
-        ' The time part is added only when UseDarkTheme is set.
-        If RegistrySettings.UseDarkTheme Then result &= StringTable.GetCachedString4168() & totals.MediaTime.ToString() & StringTable.GetCachedString4238()
+        ' The used length is divided by 1000 for display, so 14400 shows as 14.4 in the given format.
+        Dim result As String = (totals.UsedLength / 1000).ToString(StringTable.GetCachedString4221()) & StringTable.GetCachedString4237()
+        ' The started metres are added only when UseDarkTheme is set.
+        If RegistrySettings.UseDarkTheme Then result &= StringTable.GetCachedString4168() & totals.StartedMetres.ToString() & StringTable.GetCachedString4238()
 
         Return result
     End Function
@@ -394,34 +394,34 @@ Partial Public Class MainForm
     Private Function FormatTotalSummary() As String
         Dim totals = ComputeTotals()
 
-        Dim balanceText As String = (totals.Balance / 1000).ToString(StringTable.GetCachedString4221())
-        If RegistrySettings.UseDarkTheme Then Return String.Format(Translation.Translate(StringTable.TotalWithTimeFormatKey()), balanceText, totals.MediaTime)
-        Return String.Format(Translation.Translate(StringTable.TotalFormatKey()), balanceText)
+        Dim usedLengthText As String = (totals.UsedLength / 1000).ToString(StringTable.GetCachedString4221())
+        If RegistrySettings.UseDarkTheme Then Return String.Format(Translation.Translate(StringTable.TotalWithTimeFormatKey()), usedLengthText, totals.StartedMetres)
+        Return String.Format(Translation.Translate(StringTable.TotalFormatKey()), usedLengthText)
     End Function
 
     Private Function FormatCountText() As String
         Return String.Format(Translation.Translate(StringTable.GetCachedString711()), _bottomCount, LblBarCount.Text)
     End Function
 
-    Private Function FormatDiscount() As String
-        Return Translation.Translate(StringTable.DiscountCaptionKey()) & StringTable.DiscountSeparator() & _discountAmount.ToString() & StringTable.GetCachedString4239() & Translation.Translate(StringTable.LimitCaptionKey()) & StringTable.Separator() & GetFirstLimit().ToString() & StringTable.GetCachedString4220()
+    Private Function FormatEndTrimText() As String
+        Return Translation.Translate(StringTable.DiscountCaptionKey()) & StringTable.DiscountSeparator() & _discountAmount.ToString() & StringTable.GetCachedString4239() & Translation.Translate(StringTable.LimitCaptionKey()) & StringTable.Separator() & GetKerf().ToString() & StringTable.GetCachedString4220()
     End Function
 
-    Private Sub UpdateActionButtons(ByVal enabled As Boolean)
+    Private Sub UpdateActionButtons(ByVal usesLeftovers As Boolean)
         If GetEvalTyceCaptionLabel() Is Nothing Then Exit Sub
 
-        Dim key As String = If(enabled, StringTable.FilterOnKey(), StringTable.FilterOffKey())
+        Dim key As String = If(usesLeftovers, StringTable.FilterOnKey(), StringTable.FilterOffKey())
         GetEvalTyceCaptionLabel().Tag = StringTable.GetCachedString4120() & key
         GetEvalTyceCaptionLabel().Text = Translation.Translate(key)
 
-        ' Buttons are enabled when the grid holds a result row (tagged with its kind); enabled
-        ' only chooses the caption.
-        Dim hasActive As Boolean = GridResult.Rows.Cast(Of DataGridViewRow).Any(Function(row As DataGridViewRow) row.Tag IsNot Nothing)
+        ' Buttons are enabled when the grid holds a result row (tagged with its kind);
+        ' usesLeftovers only chooses the caption.
+        Dim hasResult As Boolean = GridResult.Rows.Cast(Of DataGridViewRow).Any(Function(row As DataGridViewRow) row.Tag IsNot Nothing)
 
         For Each item As ToolStripItem In New ToolStripItem() {_nextButton, _nextMenuItem, GetExcelToolButton(), GetExcelMenuItem(), GetPrintButton(), GetPrintMenuItem()}
             ' Items not yet created are skipped.
             If item Is Nothing Then Continue For
-            item.Enabled = hasActive
+            item.Enabled = hasResult
         Next
     End Sub
 
@@ -432,25 +432,25 @@ Partial Public Class MainForm
         If rows.Count = 0 Then Return
 
         ' The dialog gets the sum of ordinals over active rows only.
-        Dim selectedTotal As Integer = rows.Where(Function(item As Record) item.IsActive()).Sum(Function(item As Record) item.GetOrdinal())
-        Using dialog As New ChartForm(rows, GetFirstLimit(), GetSecondLimit(), LblBarCount.Text, selectedTotal, LblWaste.Text, LblYield.Text, TxtOrderNumber.Text, _highlightedBars, If(_discountAmount > 0, FormatDiscount(), StringTable.EmptyValue()), _bottomCount, FormatTotalSummary(), FormatTotalText(), _hasResults)
+        Dim leftoverRemainder As Integer = rows.Where(Function(item As Record) item.IsActive()).Sum(Function(item As Record) item.GetOrdinal())
+        Using dialog As New ChartForm(rows, GetKerf(), GetBarLength(), LblBarCount.Text, leftoverRemainder, LblWaste.Text, LblYield.Text, TxtOrderNumber.Text, _highlightedBars, If(_discountAmount > 0, FormatEndTrimText(), StringTable.EmptyValue()), _bottomCount, FormatTotalSummary(), FormatTotalText(), _hasResults)
 
             dialog.ShowDialog(Me)
 
         End Using
     End Sub
 
-    Private Function GetPaymentStatus() As String
+    Private Function GetBarCountCaption() As String
         Dim rows = ReadRows()
         If rows.Any(Function(item As Record) item.IsActive()) Then Return Translation.Translate(StringTable.SelectedStatusKey())
         Return Translation.Translate(StringTable.DefaultStatusKey())
     End Function
 
     Private Function GetRemainingText() As String
-        Dim total As Integer = ReadRows().Where(Function(item As Record) item.IsActive()).Sum(Function(item As Record) item.GetOrdinal())
+        Dim leftoverRemainder As Integer = ReadRows().Where(Function(item As Record) item.IsActive()).Sum(Function(item As Record) item.GetOrdinal())
         ' Nothing is shown when no active row has a positive ordinal.
-        If total <= 0 Then Return StringTable.EmptyValue()
-        Return StringTable.GetCachedString4240() & total.ToString() & StringTable.Separator() & Translation.Translate(StringTable.GetCachedString715()) & StringTable.CachedString1067()
+        If leftoverRemainder <= 0 Then Return StringTable.EmptyValue()
+        Return StringTable.GetCachedString4240() & leftoverRemainder.ToString() & StringTable.Separator() & Translation.Translate(StringTable.GetCachedString715()) & StringTable.CachedString1067()
     End Function
 
     ''' <summary>อ่าน Datagridview Row แล้ว กลายมาเป็น List.</summary>

@@ -155,7 +155,7 @@ Friend Class WindowPlacement
     End Function
 
     ''' <summary>
-    ''' Keeps the path exactly as LoadAll gives it, since SetBusyStateAsync looks the list up by an
+    ''' Keeps the path exactly as LoadAll gives it, since RunOptimisationAsync looks the list up by an
     ''' exact comparison. Nothing chooses none.
     ''' </summary>
     Friend Shared Sub ChooseList(ByVal stock As Playlist)

@@ -140,7 +140,7 @@ Public Class MainWindowTests
             For Each entry In {(2000, 3), (1500, 4), (700, 6)}
                 [Call](form, "AddRow", entry.Item1, entry.Item2)
             Next
-            Dim run = form.SetBusyStateAsync(False, False, False)
+            Dim run = form.RunOptimisationAsync(False, False, False)
             Dim watch = Diagnostics.Stopwatch.StartNew()
             While Not run.IsCompleted AndAlso watch.ElapsedMilliseconds < 30000
                 Pump(50)

@@ -1,7 +1,7 @@
 Imports System.Threading
 
 Public Class OptimisationTests
-    ' The state as SetBusyStateAsync builds it: one entry per piece, kerf, bar length, end trim.
+    ' The state as RunOptimisationAsync builds it: one entry per piece, kerf, bar length, end trim.
     Private Shared Function NewRequest(level As Integer, skipped As Integer) As App.ProcessingRequest
         Dim state As New App.SearchState With {.SelectedIds = New List(Of Integer), .Offset = 6, .TotalCount = 6000, .SkippedCount = skipped,
             .CancelSource = New CancellationTokenSource, .IsPreview = level = 1, .IsExporting = level = 2, .IsSaving = level = 3}
