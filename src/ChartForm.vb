@@ -18,14 +18,14 @@ Friend Class ChartForm
     Private Const INFO_W As Integer = 170
     Private Const EDGE_PADDING As Integer = 12
 
-    Private ReadOnly matches As List(Of Record)
-    Private ReadOnly yellowCardMinute As Integer
-    Private ReadOnly yellowCardDuration As Integer
-    Private ReadOnly redCardMinute As Integer
+    Private ReadOnly bars As List(Of Record)
+    Private ReadOnly kerf As Integer
+    Private ReadOnly standardBarLength As Integer
+    Private ReadOnly trimLength As Integer
     Private ReadOnly description As String
-    Private ReadOnly matchOverview As String = StringTable.String_Empty()
-    Private ShouldBePrinted As Boolean
-    Private ReadOnly playerColors As New Dictionary(Of Integer, Color)
+    Private ReadOnly notes As String = StringTable.String_Empty()
+    Private notesPrinted As Boolean
+    Private ReadOnly pieceColors As New Dictionary(Of Integer, Color)
 
     Private Shared ReadOnly Palette() As Color = {
         Color.FromArgb(79, 129, 189),
@@ -48,34 +48,34 @@ Friend Class ChartForm
     Private hoverText As String = StringTable.String_Empty()
     Private ReadOnly stripRegions As New List(Of Tuple(Of RectangleF, String))
     Private ReadOnly checkboxRegions As New Dictionary(Of Integer, RectangleF)
-    Private ReadOnly checkedPlayers As New HashSet(Of Integer)
+    Private ReadOnly checkedRows As New HashSet(Of Integer)
 
 #End Region
 
-    Public Sub New(ByVal matches As List(Of Record),
-            ByVal yellowCardMinute As Integer,
-            ByVal yellowCardDuration As Integer,
-            ByVal periodLabel As String,
-            ByVal blockCount As Integer,
-            ByVal blockLength As String,
-            ByVal breakLength As String,
-            ByVal tournamentName As String,
-            Optional ByVal redCardMinute As Integer = 0,
+    Public Sub New(ByVal bars As List(Of Record),
+            ByVal kerf As Integer,
+            ByVal standardBarLength As Integer,
+            ByVal barCountText As String,
+            ByVal leftoverOffcutTotal As Integer,
+            ByVal wasteText As String,
+            ByVal yieldText As String,
+            ByVal orderNumber As String,
+            Optional ByVal trimLength As Integer = 0,
             Optional ByVal notesAppendix As String = "",
-            Optional ByVal halfLength As Integer = 0,
-            Optional ByVal coachName As String = "",
-            Optional ByVal venue As String = "",
+            Optional ByVal minimumBarCount As Integer = 0,
+            Optional ByVal totalSummary As String = "",
+            Optional ByVal totalText As String = "",
             Optional ByVal isFullScreen As Boolean = False)
 
         MyBase.New()
 
-        Me.matches = matches
-        Me.yellowCardMinute = yellowCardMinute
-        Me.yellowCardDuration = yellowCardDuration
-        Me.redCardMinute = redCardMinute
+        Me.bars = bars
+        Me.kerf = kerf
+        Me.standardBarLength = standardBarLength
+        Me.trimLength = trimLength
 
         Me.Text = Translation.Translate(StringTable.Networkoverview()) &
-                  (If(String.IsNullOrWhiteSpace(tournamentName), StringTable.String_Empty(), StringTable.NextLevel() & tournamentName.Trim))
+                  (If(String.IsNullOrWhiteSpace(orderNumber), StringTable.String_Empty(), StringTable.NextLevel() & orderNumber.Trim))
         If isFullScreen Then Me.Text &= StringTable.HideWebLinks() & Translation.Translate(StringTable.FullScreen()) & StringTable.ShowWebLinks()
         Me.StartPosition = FormStartPosition.CenterParent
         Me.Size = New Size(1280, 820)
@@ -89,23 +89,24 @@ Friend Class ChartForm
                                    If e.KeyCode = Keys.Escape Then Me.Close()
                                End Sub
 
-        ' Colours are given out by position in the descending id list and wrap every 12 entries.
-        ' With 14 distinct ids, the 13th and 14th reuse the first two palette colours.
-        Dim playerIds As List(Of Integer) = Me.matches.SelectMany(Function(bank) bank.GetMembers).Distinct.OrderByDescending(Function(id) id).ToList
-        For index As Integer = 0 To playerIds.Count - 1
-            Me.playerColors(playerIds(index)) = Palette(index Mod Palette.Length)
+        ' Colours are given out by position in the descending list of piece lengths and wrap
+        ' every 12 entries. With 14 distinct lengths, the 13th and 14th reuse the first two
+        ' palette colours.
+        Dim pieceLengths As List(Of Integer) = Me.bars.SelectMany(Function(bar) bar.GetMembers).Distinct.OrderByDescending(Function(length) length).ToList
+        For index As Integer = 0 To pieceLengths.Count - 1
+            Me.pieceColors(pieceLengths(index)) = Palette(index Mod Palette.Length)
         Next index
 
         ' This one-line summary of the settings is used only as the print header under the title.
-        Me.description = (If(blockCount > 0, Translation.Translate(StringTable.HalfScreen()), Translation.Translate(StringTable.TitleOne()))) &
-            StringTable.Colon() & periodLabel & StringTable.SpaceString() & Translation.Translate(StringTable.Period()) &
-            If(blockCount > 0, StringTable.Separator() & Translation.Translate(StringTable.BlocksInGame()) & StringTable.Colon() & blockCount.ToString & StringTable.SpaceString() & Translation.Translate(StringTable.Period()), StringTable.String_Empty()) &
-            StringTable.Separator() & Translation.Translate(StringTable.TitleTwo()) & StringTable.Colon() & blockLength &
-            StringTable.UnitSeparator() & Translation.Translate(StringTable.TitleThree()) & StringTable.Colon() & breakLength &
-            StringTable.UnitSeparatorTwo() & Translation.Translate(StringTable.TitleFour()) & StringTable.Colon() & yellowCardMinute.ToString &
-            StringTable.Minutes() & If(coachName <> StringTable.String_Empty(), StringTable.Separator() & coachName, StringTable.String_Empty())
+        Me.description = (If(leftoverOffcutTotal > 0, Translation.Translate(StringTable.HalfScreen()), Translation.Translate(StringTable.TitleOne()))) &
+            StringTable.Colon() & barCountText & StringTable.SpaceString() & Translation.Translate(StringTable.Period()) &
+            If(leftoverOffcutTotal > 0, StringTable.Separator() & Translation.Translate(StringTable.BlocksInGame()) & StringTable.Colon() & leftoverOffcutTotal.ToString & StringTable.SpaceString() & Translation.Translate(StringTable.Period()), StringTable.String_Empty()) &
+            StringTable.Separator() & Translation.Translate(StringTable.TitleTwo()) & StringTable.Colon() & wasteText &
+            StringTable.UnitSeparator() & Translation.Translate(StringTable.TitleThree()) & StringTable.Colon() & yieldText &
+            StringTable.UnitSeparatorTwo() & Translation.Translate(StringTable.TitleFour()) & StringTable.Colon() & kerf.ToString &
+            StringTable.Minutes() & If(totalSummary <> StringTable.String_Empty(), StringTable.Separator() & totalSummary, StringTable.String_Empty())
 
-        Me.matchOverview = notesAppendix
+        Me.notes = notesAppendix
 
         Dim header As New FlowLayoutPanel With {
             .Dock = DockStyle.Top,
@@ -115,13 +116,13 @@ Friend Class ChartForm
             .WrapContents = True,
             .BackColor = Me.BackColor
         }
-        header.Controls.Add(Me.MakeStatTile(If(blockCount > 0, Translation.Translate(StringTable.HalfScreen()), Translation.Translate(StringTable.TitleOne())), periodLabel & StringTable.SpaceString() & Translation.Translate(StringTable.Period()), Color.FromArgb(79, 129, 189)))
-        If blockCount > 0 Then header.Controls.Add(Me.MakeStatTile(Translation.Translate(StringTable.BlocksInGame()), blockCount.ToString & StringTable.SpaceString() & Translation.Translate(StringTable.Period()), Color.FromArgb(37, 99, 235)))
-        header.Controls.Add(Me.MakeStatTile(Translation.Translate(StringTable.TitleTwo()), blockLength & StringTable.Minutes(), Color.FromArgb(150, 150, 150)))
-        header.Controls.Add(Me.MakeStatTile(Translation.Translate(StringTable.TitleThree()), breakLength & StringTable.MinutesSuffix(), Color.FromArgb(46, 139, 87)))
-        header.Controls.Add(Me.MakeStatTile(Translation.Translate(StringTable.CountTitle()), Me.matches.Count.ToString, Color.FromArgb(128, 100, 162)))
-        If venue <> StringTable.String_Empty() Then header.Controls.Add(Me.MakeStatTile(Translation.Translate(StringTable.TitleWithUnderline()), venue, Color.FromArgb(0, 150, 136)))
-        If halfLength > 0 Then header.Controls.Add(Me.MakeStatTile(Translation.Translate(StringTable.HalfLengthTitle()), halfLength.ToString & StringTable.SpaceString() & Translation.Translate(StringTable.Period()), Color.FromArgb(242, 150, 50)))
+        header.Controls.Add(Me.MakeStatTile(If(leftoverOffcutTotal > 0, Translation.Translate(StringTable.HalfScreen()), Translation.Translate(StringTable.TitleOne())), barCountText & StringTable.SpaceString() & Translation.Translate(StringTable.Period()), Color.FromArgb(79, 129, 189)))
+        If leftoverOffcutTotal > 0 Then header.Controls.Add(Me.MakeStatTile(Translation.Translate(StringTable.BlocksInGame()), leftoverOffcutTotal.ToString & StringTable.SpaceString() & Translation.Translate(StringTable.Period()), Color.FromArgb(37, 99, 235)))
+        header.Controls.Add(Me.MakeStatTile(Translation.Translate(StringTable.TitleTwo()), wasteText & StringTable.Minutes(), Color.FromArgb(150, 150, 150)))
+        header.Controls.Add(Me.MakeStatTile(Translation.Translate(StringTable.TitleThree()), yieldText & StringTable.MinutesSuffix(), Color.FromArgb(46, 139, 87)))
+        header.Controls.Add(Me.MakeStatTile(Translation.Translate(StringTable.CountTitle()), Me.bars.Count.ToString, Color.FromArgb(128, 100, 162)))
+        If totalText <> StringTable.String_Empty() Then header.Controls.Add(Me.MakeStatTile(Translation.Translate(StringTable.TitleWithUnderline()), totalText, Color.FromArgb(0, 150, 136)))
+        If minimumBarCount > 0 Then header.Controls.Add(Me.MakeStatTile(Translation.Translate(StringTable.HalfLengthTitle()), minimumBarCount.ToString & StringTable.SpaceString() & Translation.Translate(StringTable.Period()), Color.FromArgb(242, 150, 50)))
 
         ' The window widens so all tiles fit on one line. It never shrinks, and it is capped at
         ' the working area of the screen under the cursor.
@@ -143,20 +144,20 @@ Friend Class ChartForm
             .Margin = New Padding(0, 5, 8, 0),
             .Font = New Font(Me.Font, FontStyle.Bold)
         })
-        For Each pid In playerIds
+        For Each pieceLength In pieceLengths
             Dim swatch As New Label With {
-                .Text = pid.ToString,
+                .Text = pieceLength.ToString,
                 .AutoSize = False,
                 .Size = New Size(58, 22),
                 .TextAlign = ContentAlignment.MiddleCenter,
-                .BackColor = playerColors(pid),
-                .ForeColor = Brightness(playerColors(pid)),
+                .BackColor = pieceColors(pieceLength),
+                .ForeColor = ContrastTextColor(pieceColors(pieceLength)),
                 .Margin = New Padding(0, 2, 6, 2),
                 .Font = New Font(Me.Font, FontStyle.Bold)
             }
             legend.Controls.Add(swatch)
-        Next pid
-        Dim statsSwatch As New Label With {
+        Next pieceLength
+        Dim offcutSwatch As New Label With {
             .Text = Translation.Translate(StringTable.TitleSix()),
             .AutoSize = False,
             .Size = New Size(70, 22),
@@ -165,8 +166,8 @@ Friend Class ChartForm
             .Margin = New Padding(10, 2, 6, 2)
         }
         ' The label grows to fit its translated text but is never narrower than 70 px.
-        statsSwatch.Width = Math.Max(70, TextRenderer.MeasureText(statsSwatch.Text, statsSwatch.Font).Width + 16)
-        legend.Controls.Add(statsSwatch)
+        offcutSwatch.Width = Math.Max(70, TextRenderer.MeasureText(offcutSwatch.Text, offcutSwatch.Font).Width + 16)
+        legend.Controls.Add(offcutSwatch)
 
         Dim foot As New FlowLayoutPanel With {
             .Dock = DockStyle.Bottom,
@@ -267,7 +268,7 @@ Friend Class ChartForm
 
     End Function
 
-    Private Shared Function Brightness(ByVal c As Color) As Color
+    Private Shared Function ContrastTextColor(ByVal c As Color) As Color
         ' This uses the Rec. 601 luma weights. A background above 160 gets dark text, otherwise
         ' white. For (242,195,50): 72.4 + 114.5 + 5.7 ≈ 192.6, giving dark text. For (79,129,189):
         ' ≈ 120.9, giving white.
@@ -276,7 +277,7 @@ Friend Class ChartForm
 
     Private Sub UpdateCanvasScroll()
         canvas.AutoScrollMinSize =
-            New Size(0, EDGE_PADDING * 2 + matches.Count * ROW_H)
+            New Size(0, EDGE_PADDING * 2 + bars.Count * ROW_H)
         canvas.Invalidate()
     End Sub
 
@@ -292,12 +293,12 @@ Friend Class ChartForm
                             ByVal scale As Single,
                             ByVal interactive As Boolean)
 
-        Dim m As Record = matches(idx)
+        Dim bar As Record = bars(idx)
         Dim barY As Single = y + (rowH - barH) / 2
 
         ' Check marks only colour rows on screen. Printing passes interactive False, so printed
         ' rows never show the lightened colours or ticks.
-        Dim selected As Boolean = interactive AndAlso checkedPlayers.Contains(idx)
+        Dim selected As Boolean = interactive AndAlso checkedRows.Contains(idx)
 
         If idx Mod 2 = 1 Then
             Using stripe As New SolidBrush(Color.FromArgb(248, 249, 252))
@@ -305,42 +306,42 @@ Friend Class ChartForm
             End Using
         End If
 
-        ' A depth that is not positive falls back to yellowCardDuration. MaximalSegmentLength uses
+        ' A depth that is not positive falls back to standardBarLength. LongestBarLength uses
         ' the same rule, so the scale and the strip lengths agree.
-        Dim blockLength As Integer = If(m.GetDepth > 0, m.GetDepth, yellowCardDuration)
+        Dim barLength As Integer = If(bar.GetDepth > 0, bar.GetDepth, standardBarLength)
         g.DrawString((idx + 1).ToString & StringTable.Dot(), F.NumberFont, F.MutedBrush, New RectangleF(left + 10, y, 34, rowH), F.EllipsisFormat)
-        g.DrawString(m.GetRank.ToString & StringTable.Jersey(), F.NumberFont, F.TextBrush, New RectangleF(left + 44, y, 50, rowH), F.EllipsisFormat)
-        g.DrawString(blockLength.ToString & StringTable.Minutes(), F.LabelFont, F.TextBrush, New RectangleF(left + 92, y, 80, rowH), F.EllipsisFormat)
+        g.DrawString(bar.GetRank.ToString & StringTable.Jersey(), F.NumberFont, F.TextBrush, New RectangleF(left + 44, y, 50, rowH), F.EllipsisFormat)
+        g.DrawString(barLength.ToString & StringTable.Minutes(), F.LabelFont, F.TextBrush, New RectangleF(left + 92, y, 80, rowH), F.EllipsisFormat)
 
-        Dim yellowColor As Color = If(m.IsActive, Color.FromArgb(37, 99, 235), Color.FromArgb(100, 116, 139))
-        Dim yellowRect As New RectangleF(left + 166, y + rowH / 2 - 9, 60, 18)
-        Using cardBrush As New SolidBrush(yellowColor)
-            Using yellowPath As GraphicsPath = RoundedRect(yellowRect, 9)
-                g.FillPath(cardBrush, yellowPath)
+        Dim badgeColor As Color = If(bar.IsActive, Color.FromArgb(37, 99, 235), Color.FromArgb(100, 116, 139))
+        Dim badgeRect As New RectangleF(left + 166, y + rowH / 2 - 9, 60, 18)
+        Using badgeBrush As New SolidBrush(badgeColor)
+            Using badgePath As GraphicsPath = RoundedRect(badgeRect, 9)
+                g.FillPath(badgeBrush, badgePath)
             End Using
         End Using
-        Dim cardText As String = Translation.Translate(If(m.IsActive, StringTable.YellowCard(), StringTable.NoYellowCard()))
-        Dim cardTextSize = F.BarTitleFont.Size
+        Dim badgeText As String = Translation.Translate(If(bar.IsActive, StringTable.YellowCard(), StringTable.NoYellowCard()))
+        Dim badgeFontSize = F.BarTitleFont.Size
         ' The badge text shrinks in 0.5 pt steps, but not below 5.5 pt, until it fits the badge
         ' width less 4 px.
         ' Each trial font is disposed once measured.
-        Do While cardTextSize > 5.5F
-            Using trialFont As New Font(StringTable.FontName(), cardTextSize, FontStyle.Bold)
-                If g.MeasureString(cardText, trialFont).Width <= yellowRect.Width - 4.0F Then Exit Do
+        Do While badgeFontSize > 5.5F
+            Using trialFont As New Font(StringTable.FontName(), badgeFontSize, FontStyle.Bold)
+                If g.MeasureString(badgeText, trialFont).Width <= badgeRect.Width - 4.0F Then Exit Do
             End Using
-            cardTextSize -= 0.5F
+            badgeFontSize -= 0.5F
         Loop
         ' If no shrinking was needed, the shared font is reused instead of creating one.
-        If cardTextSize = F.BarTitleFont.Size Then
-            g.DrawString(cardText, F.BarTitleFont, Brushes.White, yellowRect, F.CenteredFormat)
+        If badgeFontSize = F.BarTitleFont.Size Then
+            g.DrawString(badgeText, F.BarTitleFont, Brushes.White, badgeRect, F.CenteredFormat)
         Else
-            Using resizedFont As New Font(StringTable.FontName(), cardTextSize, FontStyle.Bold)
-                g.DrawString(cardText, resizedFont, Brushes.White, yellowRect, F.CenteredFormat)
+            Using resizedFont As New Font(StringTable.FontName(), badgeFontSize, FontStyle.Bold)
+                g.DrawString(badgeText, resizedFont, Brushes.White, badgeRect, F.CenteredFormat)
             End Using
         End If
 
         Dim stripX As Single = left + LABEL_W
-        Dim stripRect As New RectangleF(stripX, barY, blockLength * scale, barH)
+        Dim stripRect As New RectangleF(stripX, barY, barLength * scale, barH)
         Using stripBrush As New LinearGradientBrush(stripRect, Color.FromArgb(235, 237, 242), Color.FromArgb(190, 195, 205), LinearGradientMode.Vertical)
             Using stripPath As GraphicsPath = RoundedRect(stripRect, 5)
                 g.FillPath(stripBrush, stripPath)
@@ -348,28 +349,28 @@ Friend Class ChartForm
         End Using
 
         Dim cursor As Single = stripX
-        ' Inactive records get a dark leading block of redCardMinute length, and the member
+        ' Inactive records get a dark leading block trimLength long, and the member
         ' segments start after it. Its hover region is at least 4 px wide so a very short block
         ' can still be pointed at.
-        If Not m.IsActive AndAlso redCardMinute > 0 Then
-            Dim penalty As Single = redCardMinute * scale
-            Using pen As New SolidBrush(Color.FromArgb(90, 95, 105))
-                g.FillRectangle(pen, stripX, barY + 4, Math.Max(2, penalty), barH - 8)
+        If Not bar.IsActive AndAlso trimLength > 0 Then
+            Dim trimWidth As Single = trimLength * scale
+            Using trimBrush As New SolidBrush(Color.FromArgb(90, 95, 105))
+                g.FillRectangle(trimBrush, stripX, barY + 4, Math.Max(2, trimWidth), barH - 8)
             End Using
             If interactive Then
-                stripRegions.Add(Tuple.Create(New RectangleF(stripX, barY, Math.Max(4, penalty), barH),
-                                              Translation.Translate(StringTable.BrakeStrip()) & StringTable.Colon() & redCardMinute.ToString & StringTable.Minutes()))
+                stripRegions.Add(Tuple.Create(New RectangleF(stripX, barY, Math.Max(4, trimWidth), barH),
+                                              Translation.Translate(StringTable.BrakeStrip()) & StringTable.Colon() & trimLength.ToString & StringTable.Minutes()))
             End If
-            cursor += penalty
+            cursor += trimWidth
         End If
 
-        For blkIdx As Integer = 0 To m.GetMembers.Count - 1
-            Dim pid As Integer = m.GetMembers(blkIdx)
+        For pieceIdx As Integer = 0 To bar.GetMembers.Count - 1
+            Dim pieceLength As Integer = bar.GetMembers(pieceIdx)
             ' Each member's value is also its length, so the segment width is that value times the
             ' scale. With a member of 15 at a scale of 4, the segment is drawn 60 px wide.
-            Dim segPx As Single = pid * scale
+            Dim segPx As Single = pieceLength * scale
             Dim segRect As New RectangleF(cursor, barY, segPx, barH)
-            Dim baseColor As Color = playerColors(pid)
+            Dim baseColor As Color = pieceColors(pieceLength)
             Dim fillColor As Color = If(selected, Mix(baseColor, Color.White, 0.65), baseColor)
             Using segBrush As New LinearGradientBrush(segRect, Mix(fillColor, Color.White, 0.25), fillColor, LinearGradientMode.Vertical)
                 Using segPath As GraphicsPath = RoundedRect(segRect, 4)
@@ -380,49 +381,49 @@ Friend Class ChartForm
                 End Using
             End Using
 
-            Dim txt As String = pid.ToString
-            ' The id is drawn only when it fits inside the segment with 4 px to spare. Narrow
+            Dim txt As String = pieceLength.ToString
+            ' The length is drawn only when it fits inside the segment with 4 px to spare. Narrow
             ' segments stay unlabelled and can be read from the hover tip.
             If g.MeasureString(txt, F.SegmentFont).Width + 4 <= segPx Then
-                Using textBrush As New SolidBrush(Brightness(fillColor))
+                Using textBrush As New SolidBrush(ContrastTextColor(fillColor))
                     g.DrawString(txt, F.SegmentFont, textBrush, segRect, F.CenteredFormat)
                 End Using
             End If
 
-            If interactive Then stripRegions.Add(Tuple.Create(segRect, String.Format(Translation.Translate(StringTable.PlayerSegment()), blkIdx + 1, m.GetMembers.Count, pid)))
+            If interactive Then stripRegions.Add(Tuple.Create(segRect, String.Format(Translation.Translate(StringTable.PlayerSegment()), pieceIdx + 1, bar.GetMembers.Count, pieceLength)))
             cursor += segPx
 
-            ' A break gap follows every segment except the last. When GetOrdinal is positive, a
+            ' A kerf gap follows every segment except the last. When GetOrdinal is positive, a
             ' gap follows the last segment as well, before the hatched remainder. The marker line
-            ' sits in the middle of the gap, which is yellowCardMinute * scale wide.
-            If blkIdx < m.GetMembers.Count - 1 OrElse m.GetOrdinal > 0 Then
-                Dim breakPx As Single = yellowCardMinute * scale
+            ' sits in the middle of the gap, which is kerf * scale wide.
+            If pieceIdx < bar.GetMembers.Count - 1 OrElse bar.GetOrdinal > 0 Then
+                Dim kerfWidth As Single = kerf * scale
                 Using pen As New Pen(Color.FromArgb(200, 40, 40, 40), 1.5!)
-                    g.DrawLine(pen, cursor + breakPx / 2, barY - 3, cursor + breakPx / 2, barY + barH + 3)
+                    g.DrawLine(pen, cursor + kerfWidth / 2, barY - 3, cursor + kerfWidth / 2, barY + barH + 3)
                 End Using
-                cursor += breakPx
+                cursor += kerfWidth
             End If
-        Next blkIdx
+        Next pieceIdx
 
-        Dim stripEnd As Single = stripX + blockLength * scale
+        Dim stripEnd As Single = stripX + barLength * scale
 
         ' The hatched remainder covers whatever is left between the last gap and the strip end. It
         ' is drawn only when GetOrdinal is positive and more than 1 px remains.
-        If m.GetOrdinal > 0 AndAlso (stripEnd - cursor) > 1 Then
-            Dim halftimeRect As New RectangleF(cursor, barY + 3, stripEnd - cursor, barH - 6)
-            Using ht As New HatchBrush(HatchStyle.WideDownwardDiagonal, Color.FromArgb(150, 150, 150), Color.FromArgb(235, 235, 235))
-                Using p As GraphicsPath = RoundedRect(halftimeRect, 3)
-                    g.FillPath(ht, p)
+        If bar.GetOrdinal > 0 AndAlso (stripEnd - cursor) > 1 Then
+            Dim offcutRect As New RectangleF(cursor, barY + 3, stripEnd - cursor, barH - 6)
+            Using offcutBrush As New HatchBrush(HatchStyle.WideDownwardDiagonal, Color.FromArgb(150, 150, 150), Color.FromArgb(235, 235, 235))
+                Using p As GraphicsPath = RoundedRect(offcutRect, 3)
+                    g.FillPath(offcutBrush, p)
                 End Using
             End Using
-            Dim hlfText As String = m.GetOrdinal.ToString
-            Dim sz = g.MeasureString(hlfText, F.SummaryFont)
-            If sz.Width + 6 <= halftimeRect.Width Then
-                Dim bg As New RectangleF(halftimeRect.X + (halftimeRect.Width - sz.Width - 4) / 2, halftimeRect.Y + (halftimeRect.Height - sz.Height) / 2, sz.Width + 4, sz.Height)
+            Dim offcutText As String = bar.GetOrdinal.ToString
+            Dim sz = g.MeasureString(offcutText, F.SummaryFont)
+            If sz.Width + 6 <= offcutRect.Width Then
+                Dim bg As New RectangleF(offcutRect.X + (offcutRect.Width - sz.Width - 4) / 2, offcutRect.Y + (offcutRect.Height - sz.Height) / 2, sz.Width + 4, sz.Height)
                 g.FillRectangle(Brushes.White, bg)
-                g.DrawString(hlfText, F.SummaryFont, F.TextBrush, bg, F.CenteredFormat)
+                g.DrawString(offcutText, F.SummaryFont, F.TextBrush, bg, F.CenteredFormat)
             End If
-            If interactive Then stripRegions.Add(Tuple.Create(halftimeRect, Translation.Translate(StringTable.TitleTwo()) & StringTable.Colon() & hlfText & StringTable.Minutes()))
+            If interactive Then stripRegions.Add(Tuple.Create(offcutRect, Translation.Translate(StringTable.TitleTwo()) & StringTable.Colon() & offcutText & StringTable.Minutes()))
         End If
 
         ' The summary column starts INFO_W from the right edge, and the checkbox sits 34 px from
@@ -432,11 +433,11 @@ Friend Class ChartForm
         Dim balanceBrush As Brush = F.MutedBrush
         ' A negative GetOrdinal is shown as a count of missing periods, negated to a positive
         ' number, in red. Zero or more shows the ordinary summary.
-        If m.GetOrdinal < 0 Then
-            balanceTxt = String.Format(Translation.Translate(StringTable.PeriodsMissing()), 0 - m.GetOrdinal)
+        If bar.GetOrdinal < 0 Then
+            balanceTxt = String.Format(Translation.Translate(StringTable.PeriodsMissing()), 0 - bar.GetOrdinal)
             balanceBrush = Brushes.Firebrick
         Else
-            balanceTxt = Translation.Translate(StringTable.TitleSix()) & StringTable.SpaceString() & m.GetOrdinal.ToString & StringTable.Minutes()
+            balanceTxt = Translation.Translate(StringTable.TitleSix()) & StringTable.SpaceString() & bar.GetOrdinal.ToString & StringTable.Minutes()
         End If
         g.DrawString(balanceTxt, F.SummaryFont, balanceBrush, New RectangleF(infoX, y, 130, rowH), F.EllipsisFormat)
 
@@ -480,13 +481,13 @@ Friend Class ChartForm
         ' Horizontal scale in pixels per unit, chosen so the longest strip fills the free width.
         ' With a canvas 1000 px wide: (1000 - 230 - 170 - 20) / 90 ≈ 6.44 px per unit for a
         ' longest length of 90. The free width never drops below 200 px.
-        Dim scale As Single = Math.Max(200.0F, canvasWidth - LABEL_W - INFO_W - 20) / MaximalSegmentLength()
+        Dim scale As Single = Math.Max(200.0F, canvasWidth - LABEL_W - INFO_W - 20) / LongestBarLength()
         ' AutoScrollPosition.Y is negative while scrolled, so it is negated. Painting starts one
         ' row above the first visible row. At a scroll of 420: (420 - 12) \ 42 - 1 = 8.
         Dim firstIdx As Integer = Math.Max(0, (-canvas.AutoScrollPosition.Y - EDGE_PADDING) \ ROW_H - 1)
         ' Two extra rows past the visible height cover partly visible rows. The result is clamped
         ' to the last record.
-        Dim lastIdx As Integer = Math.Min(matches.Count - 1, firstIdx + canvas.ClientSize.Height \ ROW_H + 2)
+        Dim lastIdx As Integer = Math.Min(bars.Count - 1, firstIdx + canvas.ClientSize.Height \ ROW_H + 2)
 
         Using F As New PaintResources
             For i As Integer = firstIdx To lastIdx
@@ -506,7 +507,7 @@ Friend Class ChartForm
             AddHandler doc.BeginPrint, Sub(s, e)
                                            printedRows = 0
                                            pageNumber = 0
-                                           ShouldBePrinted = False
+                                           notesPrinted = False
                                        End Sub
             AddHandler doc.PrintPage, AddressOf PrintChartPage
 
@@ -549,7 +550,7 @@ Friend Class ChartForm
         Dim area As Rectangle = e.MarginBounds
         Dim cursorY As Single = area.Top
 
-        Using titleFont As New Font(StringTable.VisualizationFontName(), 15), descFont As New Font(StringTable.FontName(), 9), brakeFont As New Font(StringTable.FontName(), 8, FontStyle.Bold)
+        Using titleFont As New Font(StringTable.VisualizationFontName(), 15), descFont As New Font(StringTable.FontName(), 9), chipFont As New Font(StringTable.FontName(), 8, FontStyle.Bold)
             Using dark As New SolidBrush(Color.FromArgb(30, 35, 50)),
                 gray As New SolidBrush(Color.FromArgb(110, 115, 130)), F As New PaintResources
                 g.DrawString(Text, titleFont, dark, area.Left, cursorY)
@@ -561,7 +562,7 @@ Friend Class ChartForm
                 ' right margin. Every page repeats the title and description.
                 If pageNumber = 1 Then
                     Dim px As Single = area.Left
-                    For Each kv In playerColors
+                    For Each kv In pieceColors
                         Dim chip As New RectangleF(px, cursorY, 52, 18)
                         If chip.Right > area.Right Then
                             px = area.Left
@@ -569,22 +570,22 @@ Friend Class ChartForm
                             chip = New RectangleF(px, cursorY, 52, 18)
                         End If
                         Using chipBrush As New SolidBrush(kv.Value), chipPath As GraphicsPath = RoundedRect(chip, 4),
-                            chipText As New SolidBrush(Brightness(kv.Value))
+                            chipText As New SolidBrush(ContrastTextColor(kv.Value))
                             g.FillPath(chipBrush, chipPath)
-                            g.DrawString(kv.Key.ToString, brakeFont, chipText, chip, F.CenteredFormat)
+                            g.DrawString(kv.Key.ToString, chipFont, chipText, chip, F.CenteredFormat)
                         End Using
                         px += 58
                     Next kv
                     cursorY += 30
                 End If
 
-                Dim scale As Single = Math.Max(100.0F, area.Width - LABEL_W - INFO_W - 20) / MaximalSegmentLength()
+                Dim scale As Single = Math.Max(100.0F, area.Width - LABEL_W - INFO_W - 20) / LongestBarLength()
                 Dim newPageStarted As Boolean = False
 
                 ' At least one row is printed per page, whatever space is left, so a page too
                 ' short for a row cannot loop forever. Each printed row is 36 px high, and 20 px
                 ' above the bottom margin is kept for the page number.
-                While printedRows < matches.Count
+                While printedRows < bars.Count
                     If cursorY + 36 > area.Bottom - 20 AndAlso newPageStarted Then
                         e.HasMorePages = True
                         Exit While
@@ -602,20 +603,20 @@ Friend Class ChartForm
                 ' The notes go under the last row, and only once. If they do not fit, another page
                 ' is requested. On that page no rows are drawn, so newPageStarted is False and the
                 ' notes are printed regardless of space.
-                If printedRows >= matches.Count AndAlso Not ShouldBePrinted AndAlso Not String.IsNullOrEmpty(matchOverview) Then
+                If printedRows >= bars.Count AndAlso Not notesPrinted AndAlso Not String.IsNullOrEmpty(notes) Then
                     If cursorY + 26 <= area.Bottom - 20 OrElse Not newPageStarted Then
-                        Using overviewFont As New Font(StringTable.FontName(), 10, FontStyle.Bold)
-                            g.DrawString(matchOverview, overviewFont, dark, area.Left, cursorY + 8)
+                        Using notesFont As New Font(StringTable.FontName(), 10, FontStyle.Bold)
+                            g.DrawString(notes, notesFont, dark, area.Left, cursorY + 8)
                         End Using
-                        ShouldBePrinted = True
+                        notesPrinted = True
                     Else
                         e.HasMorePages = True
                     End If
                 End If
 
                 ' Printing stops once all rows are out and the notes are either printed or empty.
-                If printedRows >= matches.Count Then
-                    If ShouldBePrinted OrElse String.IsNullOrEmpty(matchOverview) Then e.HasMorePages = False
+                If printedRows >= bars.Count Then
+                    If notesPrinted OrElse String.IsNullOrEmpty(notes) Then e.HasMorePages = False
                 End If
             End Using
 
@@ -627,12 +628,12 @@ Friend Class ChartForm
         Dim pt As New PointF(e.X - canvas.AutoScrollPosition.X, e.Y - canvas.AutoScrollPosition.Y)
         Dim text As String = StringTable.String_Empty()
         ' The first matching region wins. Regions are added in drawing order, row by row.
-        For Each tg In stripRegions
-            If tg.Item1.Contains(pt) Then
-                text = tg.Item2
+        For Each hitRegion In stripRegions
+            If hitRegion.Item1.Contains(pt) Then
+                text = hitRegion.Item2
                 Exit For
             End If
-        Next tg
+        Next hitRegion
         canvas.Cursor = If(checkboxRegions.Values.Any(Function(r) r.Contains(pt)), Cursors.Hand, Cursors.Default)
         ' The tip is only updated when the text changes, so moving within one region does not
         ' re-show it. Tip coordinates are client coordinates, not content coordinates.
@@ -652,7 +653,7 @@ Friend Class ChartForm
             If kv.Value.Contains(pt) Then
                 ' A click toggles the mark. Remove returns False when the row was not marked, and
                 ' the row is then added. Marks are keyed by row index.
-                If Not checkedPlayers.Remove(kv.Key) Then checkedPlayers.Add(kv.Key)
+                If Not checkedRows.Remove(kv.Key) Then checkedRows.Add(kv.Key)
                 canvas.Invalidate()
                 Exit For
             End If
@@ -694,11 +695,11 @@ Friend Class ChartForm
 
     ''' <summary>
     ''' Returns the longest strip length using the depth fallback. For an empty list it returns
-    ''' yellowCardDuration.
+    ''' standardBarLength.
     ''' </summary>
-    Private Function MaximalSegmentLength() As Integer
-        Return (From m In matches Select If(m.GetDepth > 0, m.GetDepth,
-                                            yellowCardDuration)).DefaultIfEmpty(yellowCardDuration).Max()
+    Private Function LongestBarLength() As Integer
+        Return (From bar In bars Select If(bar.GetDepth > 0, bar.GetDepth,
+                                            standardBarLength)).DefaultIfEmpty(standardBarLength).Max()
     End Function
 
 #End Region
