@@ -10,13 +10,13 @@ Friend NotInheritable Class ReportPrinter
     Private Shared ReadOnly accentColor As Color = Color.FromArgb(77, 124, 15)
 
     Private ReadOnly playlists As List(Of Playlist)
-    Private ReadOnly useBleeding As Boolean
-    Private ReadOnly compactMode As Boolean
-    Private pageIndex As Integer
+    Private ReadOnly showCheckColumn As Boolean
+    Private ReadOnly newPageForEachGroup As Boolean
+    Private groupIndex As Integer
     Private itemIndex As Integer
     Private inGroupHeader As Boolean
     Private SummaryPrinted As Boolean
-    Private printedDocCount As Integer
+    Private pageNumber As Integer
     Private ReadOnly createdAt As Date
 
     Friend Sub New(ByVal source As List(Of Playlist), ByVal showCheckColumn As Boolean, ByVal newPageForEachGroup As Boolean)
@@ -26,8 +26,8 @@ Friend NotInheritable Class ReportPrinter
         ' Keeps a reference to the caller's list. Groups added or changed between pages appear
         ' in the output of the pages that follow.
         playlists = source
-        useBleeding = showCheckColumn
-        compactMode = newPageForEachGroup
+        Me.showCheckColumn = showCheckColumn
+        Me.newPageForEachGroup = newPageForEachGroup
     End Sub
 
     ''' <summary>
@@ -56,11 +56,11 @@ Friend NotInheritable Class ReportPrinter
         ' print each run the same document from the start, and without this reset the second
         ' run would begin after the last group.
         AddHandler doc.BeginPrint, Sub(sender, args)
-                                       pageIndex = 0
+                                       groupIndex = 0
                                        itemIndex = 0
                                        inGroupHeader = False
                                        SummaryPrinted = False
-                                       printedDocCount = 0
+                                       pageNumber = 0
                                    End Sub
 
         AddHandler doc.PrintPage, AddressOf OnPrintPage
@@ -211,7 +211,7 @@ Friend NotInheritable Class ReportPrinter
         PrintHelper.TranslateForHardMargins(sender, e)
         ' This counter is reset in BeginPrint and incremented once per page, so footer
         ' numbering starts at 1 in every run.
-        printedDocCount += 1
+        pageNumber += 1
 
         ' Максимальна площа для друку
         Dim bounds As Rectangle = e.MarginBounds
@@ -250,13 +250,13 @@ Friend NotInheritable Class ReportPrinter
                                             ' With no check column the width is 0, so checkLeft
                                             ' equals bounds.Right and the label column takes the
                                             ' whole remaining width.
-                                            Dim checkWidth As Single = If(useBleeding, 110, 0)
+                                            Dim checkWidth As Single = If(showCheckColumn, 110, 0)
 
                                             ' Додатково враховуємо розміри заголовків таблиць
                                             col1Width = Math.Max(col1Width, g.MeasureString(Translation.AdjustInitialCase(Localize(StringTable.NumberColumnText())), headerFont).Width + 14)
                                             col2Width = Math.Max(col2Width, g.MeasureString(Translation.AdjustInitialCase(Localize(StringTable.QuantityColumnText())), headerFont).Width + 14)
                                             col3Width = Math.Max(col3Width, g.MeasureString(Translation.AdjustInitialCase(Localize(StringTable.GetCachedString837())), headerFont).Width + 14)
-                                            If useBleeding Then
+                                            If showCheckColumn Then
                                                 checkWidth = Math.Max(checkWidth, g.MeasureString(Translation.AdjustInitialCase(Localize(StringTable.GetCachedString835())), headerFont).Width + 16)
                                             End If
 
@@ -296,7 +296,7 @@ Friend NotInheritable Class ReportPrinter
                                                                                  g.DrawString(Translation.AdjustInitialCase(Localize(StringTable.QuantityColumnText())), headerFont, Brushes.Black, New RectangleF(col2Left, rowTop, col2Width - 8, rowHeight), rightFormat)
                                                                                  g.DrawString(Translation.AdjustInitialCase(Localize(StringTable.GetCachedString837())), headerFont, Brushes.Black, New RectangleF(col3Left, rowTop, col3Width - 8, rowHeight), rightFormat)
                                                                                  g.DrawString(Translation.AdjustInitialCase(Localize(StringTable.LabelColumnText())), headerFont, Brushes.Black, New RectangleF(col4Left + 8, rowTop, col4Width - 12, rowHeight), leftFormat)
-                                                                                 If Me.useBleeding Then
+                                                                                 If Me.showCheckColumn Then
                                                                                      g.DrawString(Translation.AdjustInitialCase(Localize(StringTable.GetCachedString835())), headerFont, Brushes.Black, New RectangleF(checkLeft + 6, rowTop, checkWidth - 8, rowHeight), leftFormat)
                                                                                  End If
 
@@ -306,17 +306,17 @@ Friend NotInheritable Class ReportPrinter
 
                                                 Dim isFirst As Boolean = True
 
-                                                ' pageIndex counts groups, not pages. A single page
+                                                ' groupIndex counts groups, not pages. A single page
                                                 ' can finish several groups, and a single group can
                                                 ' span several pages.
-                                                Do While pageIndex < playlists.Count
+                                                Do While groupIndex < playlists.Count
 
-                                                    ' 4. Основний цикл виведення
+                                                    ' Основний цикл виведення
                                                     ' Беремо поточну групу та її впорядковані рядки
-                                                    Dim playlist As Playlist = (playlists(pageIndex))
-                                                    Dim items As List(Of StockItem) = (GetSortedItems(playlist))
+                                                    Dim playlist As Playlist = playlists(groupIndex)
+                                                    Dim items As List(Of StockItem) = GetSortedItems(playlist)
 
-                                                    ' 5.1. Вставляємо заголовок для чергової групи
+                                                    ' Вставляємо заголовок для чергової групи
                                                     If Not inGroupHeader Then
                                                         ' Starts a new page before a group heading when this
                                                         ' is not the first block on the page and either each
@@ -327,7 +327,7 @@ Friend NotInheritable Class ReportPrinter
                                                         ' isFirst check lets the first group on a page start
                                                         ' even when it does not fit, so an oversized heading
                                                         ' cannot produce endless empty pages.
-                                                        If Not isFirst AndAlso (compactMode OrElse rowTop + 70 + rowHeight * 3 > bottomLimit) Then
+                                                        If Not isFirst AndAlso (newPageForEachGroup OrElse rowTop + 70 + rowHeight * 3 > bottomLimit) Then
                                                             e.HasMorePages = True
                                                             Exit Do
                                                         End If
@@ -372,29 +372,29 @@ Friend NotInheritable Class ReportPrinter
                                                         If items.Count = 0 Then
                                                             g.DrawString(Localize(StringTable.GetCachedString843()), normalFont, textBrush, bounds.Left, rowTop)
                                                             rowTop += rowHeight
-                                                            pageIndex += 1
+                                                            groupIndex += 1
                                                             inGroupHeader = False
                                                             isFirst = False
                                                             Continue Do
                                                         End If
 
-                                                        ' 5.2. Вставляємо заголовок таблиці
+                                                        ' Вставляємо заголовок таблиці
                                                         drawHeader()
                                                     ElseIf isFirst Then
-                                                        ' 5.3. При продовженні друку із нової сторінки вставляємо заголовок наявної групи
+                                                        ' При продовженні друку із нової сторінки вставляємо заголовок наявної групи
                                                         g.DrawString(playlist.DisplayName & StringTable.GetCachedString4168() & Localize(StringTable.GetCachedString845()) & StringTable.CachedString1067(), headerFont, textBrush, bounds.Left, rowTop)
                                                         rowTop += rowHeight
 
-                                                        ' 5.4. Вставляємо заголовок таблиці
+                                                        ' Вставляємо заголовок таблиці
                                                         drawHeader()
                                                     End If
 
                                                     isFirst = False
 
-                                                    ' 5.5. Друкуємо рядки таблиці
+                                                    ' Друкуємо рядки таблиці
                                                     Do While itemIndex < items.Count
 
-                                                        ' 5.5.1. Переходимо до нової сторінки, коли рядок не поміщається
+                                                        ' Переходимо до нової сторінки, коли рядок не поміщається
                                                         If rowTop + rowHeight > bottomLimit Then
                                                             ' Signals another page before leaving. The row at
                                                             ' itemIndex has not been drawn yet and will be the
@@ -403,7 +403,7 @@ Friend NotInheritable Class ReportPrinter
                                                             Exit Do
                                                         End If
 
-                                                        ' 5.5.2. Друкуємо рядок
+                                                        ' Друкуємо рядок
                                                         Dim item As StockItem = items(itemIndex)
                                                         g.DrawString(item.Number.ToString(StringTable.GetCachedString4222(), Globalization.CultureInfo.CurrentCulture), normalFont, Brushes.Black, New RectangleF(col1Left, rowTop, col1Width - 8, rowHeight), rightFormat)
                                                         g.DrawString(item.Quantity.ToString(Globalization.CultureInfo.CurrentCulture), normalFont, Brushes.Black, New RectangleF(col2Left, rowTop, col2Width - 8, rowHeight), rightFormat)
@@ -411,7 +411,7 @@ Friend NotInheritable Class ReportPrinter
                                                         g.DrawString(If(item.Label, StringTable.FallbackText()), normalFont, Brushes.Black, New RectangleF(col4Left + 8, rowTop, col4Width - 12, rowHeight), leftFormat)
 
                                                         ' Рамка для позначки
-                                                        If useBleeding Then
+                                                        If showCheckColumn Then
                                                             g.DrawRectangle(gridPen, checkLeft + 6, rowTop + 3, checkWidth - 12, rowHeight - 6)
                                                         End If
 
@@ -428,13 +428,13 @@ Friend NotInheritable Class ReportPrinter
 
                                                     ' The group is complete, so the next pass starts the
                                                     ' following group with its full heading.
-                                                    pageIndex += 1
+                                                    groupIndex += 1
                                                     inGroupHeader = False
                                                 Loop
 
                                                 'Перевіряємо, чи всі групи надруковано
-                                                If pageIndex >= playlists.Count Then
-                                                    ' 5.6. При нестачі місця, блок із сумами переносимо на наступну сторінку
+                                                If groupIndex >= playlists.Count Then
+                                                    ' При нестачі місця, блок із сумами переносимо на наступну сторінку
                                                     Dim needed As Single = 0
 
                                                     ' Лише якщо груп більше однієї, виводимо підсумок
@@ -443,7 +443,7 @@ Friend NotInheritable Class ReportPrinter
                                                     End If
 
                                                     ' Блок ліній із підписами
-                                                    If useBleeding Then
+                                                    If showCheckColumn Then
                                                         needed += rowHeight * 2 + 30
                                                     End If
 
@@ -461,8 +461,8 @@ Friend NotInheritable Class ReportPrinter
                                                         ' totals block.
                                                         rowTop += 14
 
-                                                        ' 5.7. Друкуємо підсумки
-                                                        ' 5.7.1. Загальний підсумок за всіма групами
+                                                        ' Друкуємо підсумки
+                                                        ' Загальний підсумок за всіма групами
                                                         If playlists.Count > 1 Then
                                                             ' These totals are recomputed from the unsorted
                                                             ' source lists. Sums do not depend on order, so they
@@ -475,8 +475,8 @@ Friend NotInheritable Class ReportPrinter
                                                             rowTop += rowHeight + 10
                                                         End If
 
-                                                        ' 5.7.2. Блок ліній із підписами
-                                                        If useBleeding Then
+                                                        ' Блок ліній із підписами
+                                                        If showCheckColumn Then
                                                             rowTop += 16
                                                             ' Splits the width into three equal signature areas.
                                                             ' Each line ends 20 units short so neighbouring
@@ -499,7 +499,7 @@ Friend NotInheritable Class ReportPrinter
                                                 End If
 
                                                 ' Нижній колонтитул із номером сторінки
-                                                Dim footer As String = StringTable.GetCachedString4340() & Localize(StringTable.PageText()) & StringTable.SpaceText() & printedDocCount.ToString(Globalization.CultureInfo.CurrentCulture)
+                                                Dim footer As String = StringTable.GetCachedString4340() & Localize(StringTable.PageText()) & StringTable.SpaceText() & pageNumber.ToString(Globalization.CultureInfo.CurrentCulture)
                                                 Dim footerWidth As Single = g.MeasureString(footer, fontSmall).Width
 
                                                 g.DrawLine(gridPen, bounds.Left, bounds.Bottom - 14, bounds.Right, bounds.Bottom - 14)
