@@ -1,7 +1,7 @@
 Partial Class PrintSelectionForm
 
     Private ReadOnly playlistList As CheckedListBox = New CheckedListBox()
-    Private ReadOnly firstOptionCheckBox As CheckBox = New CheckBox()
-    Private ReadOnly secondOptionCheckBox As CheckBox = New CheckBox()
+    Private ReadOnly checkColumnCheckBox As CheckBox = New CheckBox()
+    Private ReadOnly newPageForEachGroupCheckBox As CheckBox = New CheckBox()
 
 End Class

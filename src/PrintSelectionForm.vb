@@ -56,11 +56,10 @@ Friend NotInheritable Class PrintSelectionForm
         playlistList.IntegralHeight = False
 
         For Each entry As Playlist In playlists
-            Dim entryItems As List(Of StockItem) = entry.Items
             ' This is the sum of quantities, not the number of entries. For example, two items
             ' with quantities 2 and 3 show 5.
-            Dim trackCount As Integer = entryItems.Sum(Function(item) item.Quantity)
-            Dim index As Integer = playlistList.Items.Add(entry.DisplayName & StringTable.CachedString1066() & trackCount.ToString(CultureInfo.CurrentCulture) & StringTable.GetSeparator() & Translate(StringTable.GetItemCountLabel()) & StringTable.CachedString1067())
+            Dim unitCount As Integer = entry.Items.Sum(Function(item) item.Quantity)
+            Dim index As Integer = playlistList.Items.Add(entry.DisplayName & StringTable.CachedString1066() & unitCount.ToString(CultureInfo.CurrentCulture) & StringTable.GetSeparator() & Translate(StringTable.GetItemCountLabel()) & StringTable.CachedString1067())
             ' A null or empty path ticks every playlist. Otherwise only entries whose path
             ' matches case-insensitively are ticked, which may be none.
             Dim isChecked As Boolean = String.IsNullOrEmpty(selectedFilePath) OrElse String.Equals(entry.FilePath, selectedFilePath, StringComparison.OrdinalIgnoreCase)
@@ -93,18 +92,18 @@ Friend NotInheritable Class PrintSelectionForm
         selectionPanel.Controls.AddRange(New Control() {selectAllButton, selectNoneButton})
         layout.Controls.Add(selectionPanel, 0, 2)
 
-        firstOptionCheckBox.Text = Translate(StringTable.GetCachedString830())
-        firstOptionCheckBox.Checked = True
-        firstOptionCheckBox.AutoSize = True
-        firstOptionCheckBox.Dock = DockStyle.Fill
+        checkColumnCheckBox.Text = Translate(StringTable.GetCachedString830())
+        checkColumnCheckBox.Checked = True
+        checkColumnCheckBox.AutoSize = True
+        checkColumnCheckBox.Dock = DockStyle.Fill
 
-        secondOptionCheckBox.Text = Translate(StringTable.GetCachedString832())
-        secondOptionCheckBox.Checked = False
-        secondOptionCheckBox.AutoSize = True
-        secondOptionCheckBox.Dock = DockStyle.Fill
+        newPageForEachGroupCheckBox.Text = Translate(StringTable.GetCachedString832())
+        newPageForEachGroupCheckBox.Checked = False
+        newPageForEachGroupCheckBox.AutoSize = True
+        newPageForEachGroupCheckBox.Dock = DockStyle.Fill
 
-        layout.Controls.Add(firstOptionCheckBox, 0, 3)
-        layout.Controls.Add(secondOptionCheckBox, 0, 4)
+        layout.Controls.Add(checkColumnCheckBox, 0, 3)
+        layout.Controls.Add(newPageForEachGroupCheckBox, 0, 4)
 
         Dim buttonPanel As FlowLayoutPanel = New FlowLayoutPanel() With {
             .Dock = DockStyle.Fill,
@@ -183,7 +182,7 @@ Friend NotInheritable Class PrintSelectionForm
             Return
         End If
 
-        Dim printer As ReportPrinter = New ReportPrinter(selected, firstOptionCheckBox.Checked, secondOptionCheckBox.Checked)
+        Dim printer As ReportPrinter = New ReportPrinter(selected, checkColumnCheckBox.Checked, newPageForEachGroupCheckBox.Checked)
 
         ' The document stays alive until the modal preview closes, and is disposed on every
         ' return path, including the early returns.
@@ -205,28 +204,24 @@ Friend NotInheritable Class PrintSelectionForm
                 Return
             End If
 
-            Dim printerDialog As PrintDialog = New PrintDialog() With {
+            ' Leaving the print dialog without OK ends here, and no preview is shown. The
+            ' chosen printer settings stay on the shared document.
+            Using dialog As PrintDialog = New PrintDialog() With {
                 .Document = document,
                 .UseEXDialog = True,
                 .AllowSomePages = False,
                 .AllowSelection = False
             }
-
-            ' Leaving the print dialog without OK ends here, and no preview is shown. The
-            ' chosen printer settings stay on the shared document.
-            Using dialog As PrintDialog = printerDialog
                 If dialog.ShowDialog(Me) <> DialogResult.OK Then Return
             End Using
             ' Mono's print dialog leaves its own print controller on the document (see MainForm.Print).
             document.PrintController = Nothing
 
-            Dim previewSettings As PrintPreviewDialog = New PrintPreviewDialog() With {
+            Using preview As PrintPreviewDialog = New PrintPreviewDialog() With {
                 .Document = document,
                 .WindowState = FormWindowState.Maximized,
                 .Text = Translate(StringTable.GetPreviewText()) & StringTable.GetTitleSeparator() & Translate(StringTable.GetCachedString826())
             }
-
-            Using preview As PrintPreviewDialog = previewSettings
                 preview.ShowDialog(Me)
             End Using
         End Using

@@ -52,9 +52,9 @@ Friend Module PdfPrinting
         dialog.Title = Translation.Translate(StringTable.GetExportTitle()).TrimEnd("."c)
 
         Dim filePath As String
-        Using saveDialog = dialog
-            If saveDialog.ShowDialog(owner) <> DialogResult.OK Then Return False
-            filePath = saveDialog.FileName
+        Using dialog
+            If dialog.ShowDialog(owner) <> DialogResult.OK Then Return False
+            filePath = dialog.FileName
         End Using
 
         Try
