@@ -5,13 +5,13 @@ Partial Public Class MainForm
     Inherits Form
 
     Private Function BuildDetailRows() As List(Of String())
-        Dim report As AllocationResult = BuildReportData()
+        Dim report As AllocationResult = BuildOffcutAllocation()
         Dim result As New List(Of String())
-        result.Add({StringTable.GetCachedString576(), GetSummaryLine(report)})
+        result.Add({StringTable.GetCachedString576(), GetOffcutSummaryLine(report)})
         ' The filter line is added only when its text differs from the default string; the count
         ' and discount lines only when positive.
-        If GetFilterText(report) <> StringTable.GetCachedString41() Then
-            result.Add({StringTable.GetCachedString4162(), GetFilterText(report)})
+        If GetOffcutNote(report) <> StringTable.GetCachedString41() Then
+            result.Add({StringTable.GetCachedString4162(), GetOffcutNote(report)})
         End If
         result.Add({StringTable.GetCachedString4162(), Translation.Translate(StringTable.GetCachedString581())})
         If _bottomCount > 0 Then

@@ -197,7 +197,7 @@ Partial Public Class MainForm
             If item IsNot Nothing Then item.Enabled = enabled
         Next
 
-        For Each item As ToolStripItem In CType(GetSettingsMenuItem(), ToolStripDropDownItem).DropDownItems
+        For Each item As ToolStripItem In GetSettingsMenuItem().DropDownItems
             If TypeOf item.Tag Is String AndAlso CType(item.Tag, String) = StringTable.GetCachedString4198() Then item.Enabled = enabled
         Next
 

@@ -314,8 +314,8 @@ Partial Public Class MainForm
                         ' A depth of zero or less falls back to the bar length, the same rule
                         ' used for the scale and labels.
                         Dim barLength As Integer = If(bar.GetDepth() > 0, bar.GetDepth(), fallbackLength)
-                        Dim state = Translation.Translate(If(bar.IsActive(), StringTable.Bg(), StringTable.BG2()))
-                        Dim caption = String.Concat((_resultIndex + 1).ToString(), StringTable.GetCachedString4245(), bar.GetRank().ToString(), StringTable.GetCachedString4246(), barLength.ToString(), StringTable.GetCachedString4247(), state)
+                        Dim kindText = Translation.Translate(If(bar.IsActive(), StringTable.Bg(), StringTable.BG2()))
+                        Dim caption = String.Concat((_resultIndex + 1).ToString(), StringTable.GetCachedString4245(), bar.GetRank().ToString(), StringTable.GetCachedString4246(), barLength.ToString(), StringTable.GetCachedString4247(), kindText)
                         g.DrawString(caption, If(bar.IsActive(), boldFont, textFont), textBrush, New RectangleF(leftX, y, labelWidth - 6, barHeight), leftFormat)
 
                         Dim offsetX = barLeft
@@ -470,7 +470,7 @@ Partial Public Class MainForm
     ''' Loaded records take precedence over the grid. Otherwise the rows are read again and requests
     ''' are built with the bar length and the configured chunk size.
     ''' </summary>
-    Private Function BuildReportData() As AllocationResult
+    Private Function BuildOffcutAllocation() As AllocationResult
         If _loadedRecords IsNot Nothing Then
             Return AllocationResult.Allocate(_loadedRecords, True)
         End If
@@ -488,8 +488,8 @@ Partial Public Class MainForm
         Return Not result.IsPartial AndAlso Not _hasResults AndAlso String.IsNullOrEmpty(_filterText)
     End Function
 
-    Private Function GetFilterText(result As AllocationResult) As String
-        ' The filter note appears only on a plain report that fulfilled something.
+    Private Function GetOffcutNote(result As AllocationResult) As String
+        ' The note appears only on a plain report that keeps some offcuts.
         If Not Me.IsPlainReport(result) OrElse result.FulfilledTotal = 0 Then
             Return StringTable.u()
         End If
@@ -497,7 +497,7 @@ Partial Public Class MainForm
         Return Translation.Translate(StringTable.DT())
     End Function
 
-    Private Function GetSubtitle(result As AllocationResult) As String
+    Private Function GetKeptOffcutsTitle(result As AllocationResult) As String
         ' A partial result is checked first, so its subtitle wins even when the other conditions
         ' also hold.
         If result.IsPartial Then
@@ -511,7 +511,7 @@ Partial Public Class MainForm
         Return Translation.Translate(StringTable.Fu()) & StringTable.GetCachedString4168() & Translation.Translate(StringTable.fa()) & StringTable.GetCachedString4254() & RegistrySettings.ChunkSize.ToString() & StringTable.GetCachedString4220()
     End Function
 
-    Private Function GetSummaryLine(result As AllocationResult) As String
+    Private Function GetOffcutSummaryLine(result As AllocationResult) As String
         ' The first total is the sum of fulfilled and unfulfilled, so the three figures always add
         ' up.
         Return Translation.Translate(StringTable.Fw()) & StringTable.au() & (result.FulfilledTotal + result.UnfulfilledTotal).ToString() & StringTable.k() & Translation.Translate(StringTable.aV2()) & StringTable.CachedString1066 & Translation.Translate(StringTable.Fx()) & StringTable.k() & result.FulfilledTotal.ToString() & StringTable.k() & Translation.Translate(StringTable.aV2()) & StringTable.GetCachedString4255() & Translation.Translate(StringTable.Fy()) & StringTable.k() & result.UnfulfilledTotal.ToString() & StringTable.k() & Translation.Translate(StringTable.aV2()) & StringTable.CachedString1067

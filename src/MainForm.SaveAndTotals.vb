@@ -272,22 +272,22 @@ Partial Public Class MainForm
         ' error.
         If rows.Count = 0 Then Throw New InvalidDataException(Translation.Translate(StringTable.NoRowsMessageKey()))
 
-        ' Input rows with the same length are merged by summing their amounts. Rows whose length
-        ' or amount is zero, negative or not a number are left out.
+        ' Input rows with the same length are merged by summing their quantities. Rows whose length
+        ' or quantity is zero, negative or not a number are left out.
         Dim counts As New Dictionary(Of Integer, Integer)()
         For Each row As DataGridViewRow In GridInput.Rows
             If row.IsNewRow Then Continue For
-            Dim key As Integer = ToInt(row.Cells(StringTable.ColumnNamePrefix()).Value)
-            Dim amount As Integer = ToInt(row.Cells(StringTable.GetCachedString4196()).Value)
-            If key <= 0 OrElse amount <= 0 Then Continue For
-            If counts.ContainsKey(key) Then
-                counts(key) += amount
+            Dim length As Integer = ToInt(row.Cells(StringTable.ColumnNamePrefix()).Value)
+            Dim quantity As Integer = ToInt(row.Cells(StringTable.GetCachedString4196()).Value)
+            If length <= 0 OrElse quantity <= 0 Then Continue For
+            If counts.ContainsKey(length) Then
+                counts(length) += quantity
             Else
-                counts.Add(key, amount)
+                counts.Add(length, quantity)
             End If
         Next
 
-        Dim allocation As AllocationResult = BuildReportData()
+        Dim allocation As AllocationResult = BuildOffcutAllocation()
         Dim entry As New RecordEntry()
         entry.Name = TxtOrderNumber.Text.Trim()
         entry.Title = TxtName.Text.Trim()
@@ -304,8 +304,8 @@ Partial Public Class MainForm
         entry.Step = _bottomCount
         entry.Pairs = GetGroupedCounts()
         entry.Options = allocation
-        entry.Summary = GetSubtitle(allocation)
-        entry.Note = GetFilterText(allocation)
+        entry.Summary = GetKeptOffcutsTitle(allocation)
+        entry.Note = GetOffcutNote(allocation)
         entry.Path = _customFilter
         entry.Ranges = counts.ToList()
         entry.Active = _hasResults

@@ -581,8 +581,8 @@ Partial Public Class MainForm
             sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(Translation.Translate(StringTable.SectionGroups()), grouped))
         End If
 
-        Dim data = BuildReportData()
-        sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(GetSubtitle(data), data.Fulfilled()))
+        Dim data = BuildOffcutAllocation()
+        sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(GetKeptOffcutsTitle(data), data.Fulfilled()))
         sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(Translation.Translate(StringTable.SectionUnfulfilled()), data.Unfulfilled()))
 
         Return sections
