@@ -1,7 +1,7 @@
 Partial Class ConnectionDialog
     Inherits Form
 
-    Private ReadOnly _portTextBox As New TextBox
-    Private ReadOnly _limitTextBox As New TextBox
+    Private ReadOnly _lengthTextBox As New TextBox
+    Private ReadOnly _quantityTextBox As New TextBox
     Private ReadOnly _labelTextBox As New TextBox
 End Class

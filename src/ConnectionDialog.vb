@@ -1,24 +1,24 @@
 Imports App.Text
 
 ''' <summary>
-''' Dialog for creating or editing a stock item. It holds a positive number, a quantity from 1 to
+''' Dialog for creating or editing a stock item. It holds a positive length, a quantity from 1 to
 ''' 9999, and a label.
 ''' </summary>
 Friend Class ConnectionDialog
 
     ''' <summary>
-    ''' Int32.Parse throws on text that is not a whole number. Read Port and Limit only after the
-    ''' dialog has returned OK, because the OK handler has checked both values by then.
+    ''' Int32.Parse throws on text that is not a whole number. Read Length and Quantity only after
+    ''' the dialog has returned OK, because the OK handler has checked both values by then.
     ''' </summary>
-    Public ReadOnly Property Port As Int32
+    Public ReadOnly Property Length As Int32
         Get
-            Return Int32.Parse(_portTextBox.Text.Trim())
+            Return Int32.Parse(_lengthTextBox.Text.Trim())
         End Get
     End Property
 
-    Public ReadOnly Property Limit As Int32
+    Public ReadOnly Property Quantity As Int32
         Get
-            Return Int32.Parse(_limitTextBox.Text.Trim())
+            Return Int32.Parse(_quantityTextBox.Text.Trim())
         End Get
     End Property
 
@@ -47,11 +47,11 @@ Friend Class ConnectionDialog
         table.RowStyles.Add(New RowStyle(SizeType.Absolute, 34.0F))
         table.RowStyles.Add(New RowStyle(SizeType.Absolute, 46.0F))
         table.Controls.Add(New Label() With {.Text = Translation.Translate(StringTable.GetNumberLabel()), .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleLeft}, 0, 0)
-        _portTextBox.Dock = DockStyle.Fill
-        table.Controls.Add(_portTextBox, 1, 0)
+        _lengthTextBox.Dock = DockStyle.Fill
+        table.Controls.Add(_lengthTextBox, 1, 0)
         table.Controls.Add(New Label() With {.Text = Translation.Translate(StringTable.GetQuantityLabel()), .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleLeft}, 0, 1)
-        _limitTextBox.Dock = DockStyle.Fill
-        table.Controls.Add(_limitTextBox, 1, 1)
+        _quantityTextBox.Dock = DockStyle.Fill
+        table.Controls.Add(_quantityTextBox, 1, 1)
         table.Controls.Add(New Label() With {.Text = Translation.Translate(StringTable.GetNotesLabel()), .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleLeft}, 0, 2)
         _labelTextBox.Dock = DockStyle.Fill
         table.Controls.Add(_labelTextBox, 1, 2)
@@ -66,19 +66,19 @@ Friend Class ConnectionDialog
             .Height = 34
         }
         AddHandler okButton.Click, Sub(ByVal sender As Object, ByVal e As EventArgs)
-                                       Dim portValue As Int32
-                                       Dim limitValue As Int32
+                                       Dim lengthValue As Int32
+                                       Dim quantityValue As Int32
                                        ' OrElse short-circuits, so each range test runs only after
-                                       ' its parse has succeeded. For example, a number of 0 or a
-                                       ' quantity of 10000 is rejected, while a number of 5 with a
+                                       ' its parse has succeeded. For example, a length of 0 or a
+                                       ' quantity of 10000 is rejected, while a length of 5 with a
                                        ' quantity of 9999 passes.
-                                       If Not Int32.TryParse(_portTextBox.Text.Trim(), portValue) OrElse portValue <= 0 OrElse Not Int32.TryParse(_limitTextBox.Text.Trim(), limitValue) OrElse limitValue <= 0 OrElse limitValue > 9999 Then
+                                       If Not Int32.TryParse(_lengthTextBox.Text.Trim(), lengthValue) OrElse lengthValue <= 0 OrElse Not Int32.TryParse(_quantityTextBox.Text.Trim(), quantityValue) OrElse quantityValue <= 0 OrElse quantityValue > 9999 Then
                                            DialogResult = DialogResult.None
                                            MessageBox.Show(Translation.Translate(StringTable.GetInvalidNumbersMessage()), Translation.Translate(StringTable.GetValidationTitle()), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                       ElseIf Not UiHelpers.ConfirmSeatCount(CType(Me, IWin32Window), portValue) Then
+                                       ElseIf Not UiHelpers.ConfirmLongLength(Me, lengthValue) Then
                                            DialogResult = DialogResult.None
-                                           _portTextBox.Focus()
-                                           _portTextBox.SelectAll()
+                                           _lengthTextBox.Focus()
+                                           _lengthTextBox.SelectAll()
                                        End If
                                    End Sub
 
@@ -95,18 +95,18 @@ Friend Class ConnectionDialog
         Controls.Add(table)
         AcceptButton = okButton
         CancelButton = cancelDialogButton
-        UiHelpers.ConfigureTextBox(_portTextBox, 6)
-        UiHelpers.ConfigureTextBox(_limitTextBox, 4)
+        UiHelpers.ConfigureTextBox(_lengthTextBox, 6)
+        UiHelpers.ConfigureTextBox(_quantityTextBox, 4)
         ' Edit mode copies the stored values and returns early, so the default quantity below
         ' applies only to new items.
         If existing IsNot Nothing Then
-            _portTextBox.Text = existing.Number.ToString()
-            _limitTextBox.Text = existing.Quantity.ToString()
+            _lengthTextBox.Text = existing.Length.ToString()
+            _quantityTextBox.Text = existing.Quantity.ToString()
             _labelTextBox.Text = existing.Label
             Return
         End If
 
         ' A new item starts with the quantity prefilled from the string table.
-        _limitTextBox.Text = StringTable.CachedString1068
+        _quantityTextBox.Text = StringTable.CachedString1068
     End Sub
 End Class

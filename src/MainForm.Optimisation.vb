@@ -107,7 +107,7 @@ Partial Public Class MainForm
                 If Not String.IsNullOrWhiteSpace(RegistrySettings.PendingUpdate) AndAlso File.Exists(RegistrySettings.PendingUpdate) Then
                     Dim playlist = PlaylistStore.LoadAll().FirstOrDefault(Function(entry) entry.FilePath = RegistrySettings.PendingUpdate)
                     If playlist IsNot Nothing Then
-                        request.Items = playlist.Items.Select(Function(item) New StockItem With {.Number = item.Number, .Quantity = item.Quantity, .Label = item.Label}).ToList()
+                        request.Items = playlist.Items.Select(Function(item) New StockItem With {.Length = item.Length, .Quantity = item.Quantity, .Label = item.Label}).ToList()
                         sourceKey = playlist.FilePath
                         sourceName = playlist.DisplayName
                     End If

@@ -60,9 +60,9 @@ Friend Class OptionsForm
             invalid(LengthBox, Translation.Translate("slErrMaxNA"))
             Return
         End If
-        ' If ConfirmSeatCount returns False, the dialog stays open without showing an error
+        ' If ConfirmLongLength returns False, the dialog stays open without showing an error
         ' message.
-        If Not UiHelpers.ConfirmSeatCount(Me, newLength) Then
+        If Not UiHelpers.ConfirmLongLength(Me, newLength) Then
             DialogResult = DialogResult.None
             LengthBox.Focus()
             LengthBox.SelectAll()

@@ -178,11 +178,11 @@ Friend NotInheritable Class PackSolver
   If stock Is Nothing Then Return bins
 
   For Each item As StockItem In stock
-   If item IsNot Nothing AndAlso item.Number > 0 AndAlso item.Quantity > 0 Then
+   If item IsNot Nothing AndAlso item.Length > 0 AndAlso item.Quantity > 0 Then
     For i As Integer = 1 To item.Quantity
      Dim bin As New Record()
      bin.SetRank(1)
-     bin.SetDepth(item.Number)
+     bin.SetDepth(item.Length)
      bin.SetActive(True)
      bins.Add(bin)
     Next

@@ -126,7 +126,7 @@ Friend Module PlaylistStore
           End If
 
           stock.Items.Add(New StockItem With {
-                             .Number = index,
+                             .Length = index,
                              .Quantity = weight,
                              .Label = If(CType(tuneElement.Element(StringTable.CachedText2991()), String), StringTable.DefaultText())
                            })
@@ -220,7 +220,7 @@ Friend Module PlaylistStore
                            New XElement(StringTable.GetCachedString4315(),
                                         From tuneModel In stock.Items
                                         Select New XElement(StringTable.GetCachedString4316(),
-                                                            New XElement(StringTable.GetCachedString4302(), tuneModel.Number),
+                                                            New XElement(StringTable.GetCachedString4302(), tuneModel.Length),
                                                             New XElement(StringTable.CachedText2999(), tuneModel.Quantity),
                                                             New XElement(StringTable.CachedText2991(), tuneModel.Label))))
 

@@ -190,7 +190,7 @@ Friend NotInheritable Class ReportPrinter
         ' order must therefore be the same on every page. OrderBy and ThenBy are stable, so
         ' rows that tie on both Number and Label keep their source order. A null Label sorts
         ' as the fallback text, which is also what gets printed for it.
-        Return playlist.Items.OrderByDescending(Function(entry As StockItem) entry.Number).ThenBy(Function(entry As StockItem) If(entry.Label, StringTable.FallbackText())).ToList()
+        Return playlist.Items.OrderByDescending(Function(entry As StockItem) entry.Length).ThenBy(Function(entry As StockItem) If(entry.Label, StringTable.FallbackText())).ToList()
     End Function
 
     ''' <summary>
@@ -345,7 +345,7 @@ Friend NotInheritable Class ReportPrinter
                                                         ' Multiplies in Long so that Number times Quantity
                                                         ' cannot overflow Integer. The result is in
                                                         ' thousandths and is scaled by FormatAmount.
-                                                        Dim amountSum As Long = items.Sum(Function(entry As StockItem) CLng(entry.Number) * CLng(entry.Quantity))
+                                                        Dim amountSum As Long = items.Sum(Function(entry As StockItem) CLng(entry.Length) * CLng(entry.Quantity))
                                                         Dim summary As String = items.Count.ToString(Globalization.CultureInfo.CurrentCulture) _
                                                             & StringTable.SpaceText() & ItemWord(items.Count) _
                                                             & StringTable.GetCachedString1042() _
@@ -405,9 +405,9 @@ Friend NotInheritable Class ReportPrinter
 
                                                         ' Друкуємо рядок
                                                         Dim item As StockItem = items(itemIndex)
-                                                        g.DrawString(item.Number.ToString(StringTable.GetCachedString4222(), Globalization.CultureInfo.CurrentCulture), normalFont, Brushes.Black, New RectangleF(col1Left, rowTop, col1Width - 8, rowHeight), rightFormat)
+                                                        g.DrawString(item.Length.ToString(StringTable.GetCachedString4222(), Globalization.CultureInfo.CurrentCulture), normalFont, Brushes.Black, New RectangleF(col1Left, rowTop, col1Width - 8, rowHeight), rightFormat)
                                                         g.DrawString(item.Quantity.ToString(Globalization.CultureInfo.CurrentCulture), normalFont, Brushes.Black, New RectangleF(col2Left, rowTop, col2Width - 8, rowHeight), rightFormat)
-                                                        g.DrawString(FormatAmount(CLng(item.Number) * CLng(item.Quantity)), normalFont, Brushes.Black, New RectangleF(col3Left, rowTop, col3Width - 8, rowHeight), rightFormat)
+                                                        g.DrawString(FormatAmount(CLng(item.Length) * CLng(item.Quantity)), normalFont, Brushes.Black, New RectangleF(col3Left, rowTop, col3Width - 8, rowHeight), rightFormat)
                                                         g.DrawString(If(item.Label, StringTable.FallbackText()), normalFont, Brushes.Black, New RectangleF(col4Left + 8, rowTop, col4Width - 12, rowHeight), leftFormat)
 
                                                         ' Рамка для позначки
@@ -468,7 +468,7 @@ Friend NotInheritable Class ReportPrinter
                                                             ' source lists. Sums do not depend on order, so they
                                                             ' match the per-group figures.
                                                             Dim totalUnits As Integer = playlists.Sum(Function(list As Playlist) list.Items.Sum(Function(entry As StockItem) entry.Quantity))
-                                                            Dim totalAmount As Long = playlists.Sum(Function(list As Playlist) list.Items.Sum(Function(entry As StockItem) CLng(entry.Number) * CLng(entry.Quantity)))
+                                                            Dim totalAmount As Long = playlists.Sum(Function(list As Playlist) list.Items.Sum(Function(entry As StockItem) CLng(entry.Length) * CLng(entry.Quantity)))
                                                             ' The localized format string receives the units as
                                                             ' {0} and the formatted amount as {1}.
                                                             g.DrawString(String.Format(Globalization.CultureInfo.CurrentCulture, Localize(StringTable.GetCachedString841()), totalUnits, FormatAmount(totalAmount)), headerFont, Brushes.Black, bounds.Left, rowTop)

@@ -36,10 +36,10 @@ Friend Module StockPlanner
             End If
             PlaylistStore.UpdatePlaylist(fullPath, listLock,
                 Function(stock As Playlist) As Boolean
-                    If used.Any(Function(pair) stock.Items.Where(Function(item) item.Number = pair.Key).Sum(Function(item) item.Quantity) < pair.Value) Then Return False
+                    If used.Any(Function(pair) stock.Items.Where(Function(item) item.Length = pair.Key).Sum(Function(item) item.Quantity) < pair.Value) Then Return False
                     For Each pair In used
                         Dim left As Integer = pair.Value
-                        For Each item In stock.Items.Where(Function(entry) entry.Number = pair.Key).ToList()
+                        For Each item In stock.Items.Where(Function(entry) entry.Length = pair.Key).ToList()
                             Dim taken As Integer = Math.Min(left, item.Quantity)
                             item.Quantity -= taken
                             left -= taken
@@ -47,7 +47,7 @@ Friend Module StockPlanner
                         Next
                     Next
                     For Each kept In From request In requests Where request.Enabled Group By request.Limit, request.Name Into Total = Sum(request.Count)
-                        stock.Items.Add(New StockItem With {.Number = kept.Limit, .Quantity = kept.Total, .Label = kept.Name})
+                        stock.Items.Add(New StockItem With {.Length = kept.Limit, .Quantity = kept.Total, .Label = kept.Name})
                     Next
                     changed = True
                     Return True

@@ -24,7 +24,7 @@ Friend Module UiHelpers
         If Not Char.IsControl(e.KeyChar) AndAlso Not Char.IsDigit(e.KeyChar) Then e.Handled = True
     End Sub
 
-    Friend Function ConfirmSeatCount(ByVal owner As IWin32Window, ByVal length As Integer) As Boolean
+    Friend Function ConfirmLongLength(ByVal owner As IWin32Window, ByVal length As Integer) As Boolean
         ' Lengths up to 12 m (12000 mm) pass without a question; a longer one is asked about.
         Const UnusualLength As Integer = 12000
         If length <= UnusualLength Then Return True

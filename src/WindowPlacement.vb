@@ -201,7 +201,7 @@ Friend Class WindowPlacement
         Dim stock As Playlist = SelectedList()
         If stock IsNot Nothing Then
             For Each item As StockItem In stock.Items
-                Dim row As Integer = _itemGrid.Rows.Add(item.Number, item.Quantity, item.Label)
+                Dim row As Integer = _itemGrid.Rows.Add(item.Length, item.Quantity, item.Label)
                 _itemGrid.Rows(row).Tag = item
             Next
         End If
@@ -285,7 +285,7 @@ Friend Class WindowPlacement
         Using dialog As New ConnectionDialog()
             If dialog.ShowDialog(Me) <> DialogResult.OK Then Return
             Change(stock, Function(saved)
-                              saved.Items.Add(New StockItem With {.Number = dialog.Port, .Quantity = dialog.Limit, .Label = dialog.Label})
+                              saved.Items.Add(New StockItem With {.Length = dialog.Length, .Quantity = dialog.Quantity, .Label = dialog.Label})
                               Return True
                           End Function)
         End Using
@@ -296,7 +296,7 @@ Friend Class WindowPlacement
     ''' changed or removed meanwhile is left alone.
     ''' </summary>
     Private Shared Function FindItem(ByVal saved As Playlist, ByVal item As StockItem) As StockItem
-        Return saved.Items.FirstOrDefault(Function(i) i.Number = item.Number AndAlso i.Quantity = item.Quantity AndAlso i.Label = item.Label)
+        Return saved.Items.FirstOrDefault(Function(i) i.Length = item.Length AndAlso i.Quantity = item.Quantity AndAlso i.Label = item.Label)
     End Function
 
     Private Sub EditItemClick(ByVal sender As Object, ByVal e As EventArgs)
@@ -308,8 +308,8 @@ Friend Class WindowPlacement
             Change(stock, Function(saved)
                               Dim found As StockItem = FindItem(saved, item)
                               If found Is Nothing Then Return False
-                              found.Number = dialog.Port
-                              found.Quantity = dialog.Limit
+                              found.Length = dialog.Length
+                              found.Quantity = dialog.Quantity
                               found.Label = dialog.Label
                               Return True
                           End Function)

@@ -27,7 +27,7 @@ Public Class LibraryTests
         Dim holder As HistoryEntry = Nothing
         For Each length In lengths
             Assert.True(WindowPlacement.ChangeList(stock, Function(saved)
-                                                              saved.Items.Add(New StockItem With {.Number = length, .Quantity = 2, .Label = "rest"})
+                                                              saved.Items.Add(New StockItem With {.Length = length, .Quantity = 2, .Label = "rest"})
                                                               Return True
                                                           End Function, holder))
         Next
@@ -42,7 +42,7 @@ Public Class LibraryTests
 
         Dim holder As HistoryEntry = Nothing
         Assert.True(WindowPlacement.ChangeList(stock, Function(saved)
-                                                          saved.Items(0).Number = 1600
+                                                          saved.Items(0).Length = 1600
                                                           saved.Items(0).Quantity = 5
                                                           Return True
                                                       End Function, holder))
@@ -50,7 +50,7 @@ Public Class LibraryTests
         Assert.Equal(stock.FilePath, loaded.FilePath)
         Assert.Equal("list", loaded.Title)
         Dim item = loaded.Items.Single()
-        Assert.Equal({1600, 5}, {item.Number, item.Quantity})
+        Assert.Equal({1600, 5}, {item.Length, item.Quantity})
         Assert.Equal("rest", item.Label)
         Assert.Empty(PlaylistStore.TakeNewInvalidFiles())
 
@@ -91,7 +91,7 @@ Public Class LibraryTests
         ' The look-up RunOptimisationAsync makes to fill ProcessingRequest.Items.
         Assert.True(File.Exists(RegistrySettings.PendingUpdate))
         Dim chosen = PlaylistStore.LoadAll().FirstOrDefault(Function(entry) entry.FilePath = RegistrySettings.PendingUpdate)
-        Assert.Equal({2500, 3100}, chosen.Items.Select(Function(i) i.Number))
+        Assert.Equal({2500, 3100}, chosen.Items.Select(Function(i) i.Length))
 
         ' Deleting the chosen list chooses none.
         Dim holder As HistoryEntry = Nothing
@@ -101,6 +101,6 @@ Public Class LibraryTests
 
     <Fact>
     Public Sub UsualBarLengthNeedsNoQuestion()
-        Assert.True(UiHelpers.ConfirmSeatCount(Nothing, 6000))
+        Assert.True(UiHelpers.ConfirmLongLength(Nothing, 6000))
     End Sub
 End Class

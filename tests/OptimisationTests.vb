@@ -36,7 +36,7 @@ Public Class OptimisationTests
     Public Sub LeftoverStockIsCutFirstAndMarkedActive()
         For Each level In {0, 3}
             Dim request = NewRequest(level, 0)
-            request.Items.Add(New App.StockItem With {.Number = 4100, .Quantity = 1})
+            request.Items.Add(New App.StockItem With {.Length = 4100, .Quantity = 1})
             Dim result = request.Build()
             Dim stock = result.GetChildren().Where(Function(bar) bar.IsActive()).ToList()
             Assert.Single(stock)

@@ -98,7 +98,7 @@ Public Class PrintingTests
     Private Shared Function StockList(title As String, items As Integer) As App.Playlist
         Dim list As New App.Playlist With {.Title = title, .Artist = "store", .Notes = "note"}
         For i = 1 To items
-            list.Items.Add(New App.StockItem With {.Number = 500 + 10 * i, .Quantity = 1 + i Mod 3, .Label = "rack " & i})
+            list.Items.Add(New App.StockItem With {.Length = 500 + 10 * i, .Quantity = 1 + i Mod 3, .Label = "rack " & i})
         Next
         Return list
     End Function

@@ -12,7 +12,7 @@ Public Class RemnantsTests
         RegistrySettings.LastSavedPath = _folder
         _list = IO.Path.Combine(_folder, "stock.xml")
         PlaylistStore.SavePlaylist(New Playlist With {.FilePath = _list, .Title = "t", .Items = New List(Of StockItem) From {
-            New StockItem With {.Number = 2500, .Quantity = 1}, New StockItem With {.Number = 1800, .Quantity = 1}}})
+            New StockItem With {.Length = 2500, .Quantity = 1}, New StockItem With {.Length = 1800, .Quantity = 1}}})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -57,7 +57,7 @@ Public Class RemnantsTests
         Assert.True(StockPlanner.UpdateStock(_list, UsedRemnants, StockPlanner.BuildRequests(Plan(), 6, 6000, 200, "A-17"), conflict))
 
         Dim items = PlaylistStore.TryReadPlaylist(_list).Items
-        Assert.Equal({(1800, 1), (500, 1)}, items.Select(Function(i) (i.Number, i.Quantity)))
+        Assert.Equal({(1800, 1), (500, 1)}, items.Select(Function(i) (i.Length, i.Quantity)))
         Assert.Equal("A-17", items(1).Label)
         Assert.False(IO.File.Exists(FileLock.BuildLockPath(IO.Path.GetFullPath(_list))))
     End Sub
