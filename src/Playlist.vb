@@ -6,7 +6,7 @@ Friend NotInheritable Class Playlist
   ''' </summary>
   Public Property FilePath As String = StringTable.DefaultText()
   Public Property Title As String = StringTable.DefaultText()
-  Public Property Artist As String = StringTable.DefaultText()
+  Public Property Subtitle As String = StringTable.DefaultText()
   Public Property Notes As String = StringTable.DefaultText()
   Public Property Items As List(Of StockItem) = New List(Of StockItem)
 
@@ -15,7 +15,7 @@ Friend NotInheritable Class Playlist
   ''' </summary>
   Public ReadOnly Property DisplayName As String
     Get
-      Return Me.Title & StringTable.DisplayNameSeparator() & Me.Artist
+      Return Me.Title & StringTable.DisplayNameSeparator() & Me.Subtitle
     End Get
   End Property
 

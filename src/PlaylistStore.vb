@@ -99,7 +99,7 @@ Friend Module PlaylistStore
   End Function
 
   ''' <summary>
-  ''' Throws on unreadable XML. Missing title, artist or notes elements read as Nothing.
+  ''' Throws on unreadable XML. Missing title, subtitle or notes elements read as Nothing.
   ''' </summary>
   Private Function LoadFileList(path As String) As Playlist
     Dim xml = XElement.Load(path)
@@ -107,7 +107,7 @@ Friend Module PlaylistStore
     Dim stock As New Playlist With {
       .FilePath = path,
       .Title = CType(xml.Element(StringTable.GetCachedString4314()), String),
-      .Artist = CType(xml.Element(StringTable.ArtistElement()), String),
+      .Subtitle = CType(xml.Element(StringTable.ArtistElement()), String),
       .Notes = CType(xml.Element(StringTable.CachedText2991()), String)
     }
 
@@ -184,7 +184,7 @@ Friend Module PlaylistStore
     If String.IsNullOrWhiteSpace(stock.FilePath) Then
       ' New file names use the sanitized base, then the base with 2, 3 and so on appended. After
       ' candidate 999 it gives up.
-      Dim baseName As String = PlaylistStore.SanitizeFileName(stock.Title & StringTable.GetCachedString4231() & stock.Artist)
+      Dim baseName As String = PlaylistStore.SanitizeFileName(stock.Title & StringTable.GetCachedString4231() & stock.Subtitle)
       Dim fileIndex As Integer = 1
 
       Do
@@ -215,7 +215,7 @@ Friend Module PlaylistStore
 
     Dim xml = New XElement(StringTable.CachedText2954(),
                            New XElement(StringTable.GetCachedString4314(), stock.Title),
-                           New XElement(StringTable.ArtistElement(), stock.Artist),
+                           New XElement(StringTable.ArtistElement(), stock.Subtitle),
                            New XElement(StringTable.CachedText2991(), stock.Notes),
                            New XElement(StringTable.GetCachedString4315(),
                                         From tuneModel In stock.Items

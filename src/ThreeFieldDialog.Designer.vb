@@ -1,7 +1,7 @@
 Partial Class ThreeFieldDialog
     Inherits Form
 
-    Private ReadOnly _hostTextBox As New TextBox
-    Private ReadOnly _databaseTextBox As New TextBox
-    Private ReadOnly _userTextBox As New TextBox
+    Private ReadOnly _titleTextBox As New TextBox
+    Private ReadOnly _subtitleTextBox As New TextBox
+    Private ReadOnly _notesTextBox As New TextBox
 End Class

@@ -1,26 +1,26 @@
 Imports App.Text
 
 ''' <summary>
-''' Dialog for creating or editing a playlist. Host, Database and User return the trimmed text of
-''' the title, artist and notes boxes, so surrounding spaces never reach the caller.
+''' Dialog for creating or editing a stock list. Title, Subtitle and Notes return the trimmed text
+''' of the title, subtitle and notes boxes, so surrounding spaces never reach the caller.
 ''' </summary>
 Friend Class ThreeFieldDialog
 
-    Public ReadOnly Property Host As String
+    Public ReadOnly Property Title As String
         Get
-            Return _hostTextBox.Text.Trim()
+            Return _titleTextBox.Text.Trim()
         End Get
     End Property
 
-    Public ReadOnly Property Database As String
+    Public ReadOnly Property Subtitle As String
         Get
-            Return _databaseTextBox.Text.Trim()
+            Return _subtitleTextBox.Text.Trim()
         End Get
     End Property
 
-    Public ReadOnly Property User As String
+    Public ReadOnly Property Notes As String
         Get
-            Return _userTextBox.Text.Trim()
+            Return _notesTextBox.Text.Trim()
         End Get
     End Property
 
@@ -44,14 +44,14 @@ Friend Class ThreeFieldDialog
 
         table.RowStyles.Add(New RowStyle(SizeType.Absolute, 42.0F))
         table.Controls.Add(New Label() With {.Text = Translation.Translate(StringTable.GetTitleLabel()), .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleLeft}, 0, 0)
-        _hostTextBox.Dock = DockStyle.Fill
-        table.Controls.Add(_hostTextBox, 1, 0)
+        _titleTextBox.Dock = DockStyle.Fill
+        table.Controls.Add(_titleTextBox, 1, 0)
         table.Controls.Add(New Label() With {.Text = Translation.Translate(StringTable.GetArtistLabel()), .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleLeft}, 0, 1)
-        _databaseTextBox.Dock = DockStyle.Fill
-        table.Controls.Add(_databaseTextBox, 1, 1)
+        _subtitleTextBox.Dock = DockStyle.Fill
+        table.Controls.Add(_subtitleTextBox, 1, 1)
         table.Controls.Add(New Label() With {.Text = Translation.Translate(StringTable.GetNotesLabel()), .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleLeft}, 0, 2)
-        _userTextBox.Dock = DockStyle.Fill
-        table.Controls.Add(_userTextBox, 1, 2)
+        _notesTextBox.Dock = DockStyle.Fill
+        table.Controls.Add(_notesTextBox, 1, 2)
         ' Right-to-left flow puts OK, which is added first, at the right edge with Cancel to its
         ' left.
         Dim buttonPanel As FlowLayoutPanel = New FlowLayoutPanel() With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.RightToLeft}
@@ -60,7 +60,7 @@ Friend Class ThreeFieldDialog
                                        ' Only the first two fields are required, and
                                        ' whitespace-only text counts as empty. The notes field may
                                        ' stay blank.
-                                       If String.IsNullOrWhiteSpace(_hostTextBox.Text) OrElse String.IsNullOrWhiteSpace(_databaseTextBox.Text) Then
+                                       If String.IsNullOrWhiteSpace(_titleTextBox.Text) OrElse String.IsNullOrWhiteSpace(_subtitleTextBox.Text) Then
                                            ' Resetting to None stops the OK button's own
                                            ' DialogResult from closing the form, so the user can
                                            ' correct the input.
@@ -77,12 +77,12 @@ Friend Class ThreeFieldDialog
         Controls.Add(table)
         AcceptButton = okButton
         CancelButton = cancelDialogButton
-        ' With no existing playlist the boxes stay empty and the title reads as create rather than
-        ' edit.
+        ' With no existing stock list the boxes stay empty and the title reads as create rather
+        ' than edit.
         If existing IsNot Nothing Then
-            _hostTextBox.Text = existing.Title
-            _databaseTextBox.Text = existing.Artist
-            _userTextBox.Text = existing.Notes
+            _titleTextBox.Text = existing.Title
+            _subtitleTextBox.Text = existing.Subtitle
+            _notesTextBox.Text = existing.Notes
         End If
     End Sub
 End Class

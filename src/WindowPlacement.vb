@@ -246,7 +246,7 @@ Friend Class WindowPlacement
     Private Sub NewListClick(ByVal sender As Object, ByVal e As EventArgs)
         Using dialog As New ThreeFieldDialog()
             If dialog.ShowDialog(Me) <> DialogResult.OK Then Return
-            Dim stock As New Playlist With {.Title = dialog.Host, .Artist = dialog.Database, .Notes = dialog.User}
+            Dim stock As New Playlist With {.Title = dialog.Title, .Subtitle = dialog.Subtitle, .Notes = dialog.Notes}
             Try
                 PlaylistStore.SavePlaylist(stock)
             Catch ex As Exception
@@ -262,9 +262,9 @@ Friend Class WindowPlacement
         Using dialog As New ThreeFieldDialog(stock)
             If dialog.ShowDialog(Me) <> DialogResult.OK Then Return
             Change(stock, Function(saved)
-                              saved.Title = dialog.Host
-                              saved.Artist = dialog.Database
-                              saved.Notes = dialog.User
+                              saved.Title = dialog.Title
+                              saved.Subtitle = dialog.Subtitle
+                              saved.Notes = dialog.Notes
                               Return True
                           End Function)
         End Using

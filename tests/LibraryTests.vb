@@ -22,7 +22,7 @@ Public Class LibraryTests
     End Sub
 
     Private Shared Function NewList(title As String, ParamArray lengths As Integer()) As Playlist
-        Dim stock As New Playlist With {.Title = title, .Artist = "supplier"}
+        Dim stock As New Playlist With {.Title = title, .Subtitle = "supplier"}
         PlaylistStore.SavePlaylist(stock)
         Dim holder As HistoryEntry = Nothing
         For Each length In lengths

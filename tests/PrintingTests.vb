@@ -96,7 +96,7 @@ Public Class PrintingTests
     End Sub
 
     Private Shared Function StockList(title As String, items As Integer) As App.Playlist
-        Dim list As New App.Playlist With {.Title = title, .Artist = "store", .Notes = "note"}
+        Dim list As New App.Playlist With {.Title = title, .Subtitle = "store", .Notes = "note"}
         For i = 1 To items
             list.Items.Add(New App.StockItem With {.Length = 500 + 10 * i, .Quantity = 1 + i Mod 3, .Label = "rack " & i})
         Next
