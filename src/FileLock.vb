@@ -22,7 +22,7 @@ Friend NotInheritable Class FileLock
   ''' The canonical list path the lock was taken for. UpdatePlaylist compares it with the path
   ''' being written.
   ''' </summary>
-  Public ReadOnly Property LockName As String
+  Public ReadOnly Property ListPath As String
     Get
       Return Me._canonicalFileListPath
     End Get
@@ -40,7 +40,7 @@ Friend NotInheritable Class FileLock
 
   Private ReadOnly Property LockPath As String
     Get
-      Return FileLock.BuildLockPath(Me.LockName)
+      Return FileLock.BuildLockPath(Me.ListPath)
     End Get
   End Property
 
@@ -95,11 +95,11 @@ Friend NotInheritable Class FileLock
         ' Read again. If the token changed, or only one of the two reads parsed, the holder
         ' renewed or replaced the lock while it was being judged, so start over rather than
         ' reclaim a live lock.
-        Dim missingOwnerLockInfo = ReadLockInfo(lockPath)
-        If existingLockInfo IsNot Nothing OrElse missingOwnerLockInfo IsNot Nothing Then
+        Dim rereadLockInfo = ReadLockInfo(lockPath)
+        If existingLockInfo IsNot Nothing OrElse rereadLockInfo IsNot Nothing Then
           If existingLockInfo Is Nothing OrElse
-             missingOwnerLockInfo Is Nothing OrElse
-             existingLockInfo._notes <> missingOwnerLockInfo._notes Then
+             rereadLockInfo Is Nothing OrElse
+             existingLockInfo._notes <> rereadLockInfo._notes Then
             Continue For
           End If
         End If
@@ -327,7 +327,7 @@ Friend NotInheritable Class FileLock
 
       Dim lockAge As TimeSpan = DateTime.UtcNow - IO.File.GetLastWriteTimeUtc(lockPath)
       ' Past 180 seconds without renewal, a lock is stale whoever holds it.
-      If lockAge.TotalSeconds > 180 Then
+      If lockAge.TotalSeconds > StaleAfterSeconds Then
         Return True
       End If
 

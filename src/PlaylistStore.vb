@@ -8,8 +8,8 @@ Friend Module PlaylistStore
   ''' ignoring case, so TakeNewInvalidFiles returns each failing file once per run. Both are guarded
   ''' by locking the list.
   ''' </summary>
-  Private ReadOnly _stockSchemaValidationWarnings As New List(Of String)
-  Private ReadOnly _stockSchemaValidationWarningSet As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+  Private ReadOnly _invalidFiles As New List(Of String)
+  Private ReadOnly _reportedInvalidFiles As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
 
   Friend ReadOnly Property DefaultFolder As String
     Get
@@ -57,9 +57,9 @@ Friend Module PlaylistStore
 
   Friend Function TakeNewInvalidFiles() As List(Of String)
     Dim newFiles As New List(Of String)
-    SyncLock PlaylistStore._stockSchemaValidationWarnings
-      For Each invalidFile In PlaylistStore._stockSchemaValidationWarnings
-        If PlaylistStore._stockSchemaValidationWarningSet.Add(invalidFile) Then
+    SyncLock PlaylistStore._invalidFiles
+      For Each invalidFile In PlaylistStore._invalidFiles
+        If PlaylistStore._reportedInvalidFiles.Add(invalidFile) Then
           newFiles.Add(invalidFile)
         End If
       Next
@@ -69,9 +69,9 @@ Friend Module PlaylistStore
 
   Friend Function LoadAll() As List(Of Playlist)
     Dim stocks = New List(Of Playlist)
-    SyncLock PlaylistStore._stockSchemaValidationWarnings
+    SyncLock PlaylistStore._invalidFiles
       ' Cleared first so the warnings describe only this scan.
-      PlaylistStore._stockSchemaValidationWarnings.Clear()
+      PlaylistStore._invalidFiles.Clear()
     End SyncLock
 
     Dim xmlFiles As String()
@@ -87,10 +87,10 @@ Friend Module PlaylistStore
     ' A file that fails to parse is recorded and skipped instead of ending the load.
     For Each xmlFile In xmlFiles
       Try
-        stocks.Add(PlaylistStore.LoadFileList(xmlFile))
+        stocks.Add(PlaylistStore.LoadListFile(xmlFile))
       Catch
-        SyncLock PlaylistStore._stockSchemaValidationWarnings
-          PlaylistStore._stockSchemaValidationWarnings.Add(xmlFile)
+        SyncLock PlaylistStore._invalidFiles
+          PlaylistStore._invalidFiles.Add(xmlFile)
         End SyncLock
       End Try
     Next
@@ -101,7 +101,7 @@ Friend Module PlaylistStore
   ''' <summary>
   ''' Throws on unreadable XML. Missing title, subtitle or notes elements read as Nothing.
   ''' </summary>
-  Private Function LoadFileList(path As String) As Playlist
+  Private Function LoadListFile(path As String) As Playlist
     Dim xml = XElement.Load(path)
 
     Dim stock As New Playlist With {
@@ -111,24 +111,24 @@ Friend Module PlaylistStore
       .Notes = CType(xml.Element(StringTable.CachedText2991()), String)
     }
 
-    Dim tunesElement = xml.Element(StringTable.GetCachedString4315())
-    If tunesElement IsNot Nothing Then
-      For Each tuneElement In tunesElement.Elements(StringTable.GetCachedString4316())
-        Dim index As Integer
-        ' Entries without a positive number are dropped.
-        If Integer.TryParse(CType(tuneElement.Element(StringTable.GetCachedString4302()), String), index) AndAlso index > 0 Then
-          Dim weight As Integer = 1
-          ' A failed parse leaves weight at 0, so a missing or invalid quantity becomes 1, as does
+    Dim itemsElement = xml.Element(StringTable.GetCachedString4315())
+    If itemsElement IsNot Nothing Then
+      For Each itemElement In itemsElement.Elements(StringTable.GetCachedString4316())
+        Dim length As Integer
+        ' Entries without a positive length are dropped.
+        If Integer.TryParse(CType(itemElement.Element(StringTable.GetCachedString4302()), String), length) AndAlso length > 0 Then
+          Dim quantity As Integer = 1
+          ' A failed parse leaves quantity at 0, so a missing or invalid quantity becomes 1, as does
           ' any value below 1: "abc" and "-3" both load as 1.
-          Integer.TryParse(CType(tuneElement.Element(StringTable.CachedText2999()), String), weight)
-          If weight < 1 Then
-            weight = 1
+          Integer.TryParse(CType(itemElement.Element(StringTable.CachedText2999()), String), quantity)
+          If quantity < 1 Then
+            quantity = 1
           End If
 
           stock.Items.Add(New StockItem With {
-                             .Length = index,
-                             .Quantity = weight,
-                             .Label = If(CType(tuneElement.Element(StringTable.CachedText2991()), String), StringTable.DefaultText())
+                             .Length = length,
+                             .Quantity = quantity,
+                             .Label = If(CType(itemElement.Element(StringTable.CachedText2991()), String), StringTable.DefaultText())
                            })
         End If
       Next
@@ -146,19 +146,19 @@ Friend Module PlaylistStore
         Return Nothing
       End If
 
-      Return PlaylistStore.LoadFileList(path)
+      Return PlaylistStore.LoadListFile(path)
     Catch
       Return Nothing
     End Try
   End Function
 
   Friend Function UpdatePlaylist(path As String,
-                                 lockObject As FileLock,
-                                 canMutate As Func(Of Playlist, Boolean)) As Playlist
+                                 listLock As FileLock,
+                                 change As Func(Of Playlist, Boolean)) As Playlist
     ' Only the current holder of the lock for exactly this path may write it.
-    If lockObject Is Nothing OrElse
-       Not String.Equals(lockObject.LockName, path, StringComparison.OrdinalIgnoreCase) OrElse
-       Not lockObject.IsOwnedByUs() Then
+    If listLock Is Nothing OrElse
+       Not String.Equals(listLock.ListPath, path, StringComparison.OrdinalIgnoreCase) OrElse
+       Not listLock.IsOwnedByUs() Then
       Throw New AppException()
     End If
 
@@ -168,11 +168,11 @@ Friend Module PlaylistStore
       Throw New IO.FileNotFoundException(Translation.Translate(StringTable.GetCachedString717()), path)
     End If
 
-    ' canMutate returns True to ask for a save, while False leaves the file untouched.
-    If canMutate.Invoke(stock) Then
+    ' change returns True to ask for a save, while False leaves the file untouched.
+    If change.Invoke(stock) Then
       PlaylistStore.SavePlaylist(stock)
       ' Renewing after the save restarts the lock's staleness clock.
-      lockObject.Renew()
+      listLock.Renew()
     End If
 
     Return stock
@@ -218,11 +218,11 @@ Friend Module PlaylistStore
                            New XElement(StringTable.ArtistElement(), stock.Subtitle),
                            New XElement(StringTable.CachedText2991(), stock.Notes),
                            New XElement(StringTable.GetCachedString4315(),
-                                        From tuneModel In stock.Items
+                                        From item In stock.Items
                                         Select New XElement(StringTable.GetCachedString4316(),
-                                                            New XElement(StringTable.GetCachedString4302(), tuneModel.Length),
-                                                            New XElement(StringTable.CachedText2999(), tuneModel.Quantity),
-                                                            New XElement(StringTable.CachedText2991(), tuneModel.Label))))
+                                                            New XElement(StringTable.GetCachedString4302(), item.Length),
+                                                            New XElement(StringTable.CachedText2999(), item.Quantity),
+                                                            New XElement(StringTable.CachedText2991(), item.Label))))
 
     ' The temp file sits beside the target, so the replace or move stays on one volume and the old
     ' file survives a failed write.
