@@ -1,5 +1,5 @@
 ''' <summary>
-''' The offcuts of a plan split into those kept as leftover stock (Fulfilled, the enabled requests)
+''' The offcuts of a plan split into those kept as leftover stock (Fulfilled, requests with IsKept)
 ''' and waste (Unfulfilled), each as (length, count) pairs, longest first. IsPartial marks requests
 ''' already written to the stock list. A new instance is empty.
 ''' </summary>
@@ -13,8 +13,8 @@ Friend NotInheritable Class AllocationResult
 
     Public Shared Function Allocate(ByVal requests As List(Of Options), ByVal saved As Boolean) As AllocationResult
         Dim result As New AllocationResult With {.IsPartial = saved}
-        result._fulfilled = GroupPairs(requests.Where(Function(request) request.Enabled))
-        result._unfulfilled = GroupPairs(requests.Where(Function(request) Not request.Enabled))
+        result._fulfilled = GroupPairs(requests.Where(Function(request) request.IsKept))
+        result._unfulfilled = GroupPairs(requests.Where(Function(request) Not request.IsKept))
         result.FulfilledTotal = result._fulfilled.Sum(Function(pair) pair.Value)
         result.UnfulfilledTotal = result._unfulfilled.Sum(Function(pair) pair.Value)
         Return result
@@ -22,9 +22,9 @@ Friend NotInheritable Class AllocationResult
 
     Private Shared Function GroupPairs(ByVal requests As IEnumerable(Of Options)) As List(Of KeyValuePair(Of Integer, Integer))
         Return (From request In requests
-                Group By request.Limit Into Total = Sum(request.Count)
-                Order By Limit Descending
-                Select New KeyValuePair(Of Integer, Integer)(Limit, Total)).ToList()
+                Group By request.Length Into Total = Sum(request.Count)
+                Order By Length Descending
+                Select New KeyValuePair(Of Integer, Integer)(Length, Total)).ToList()
     End Function
 
     Public Function Fulfilled() As List(Of KeyValuePair(Of Integer, Integer))

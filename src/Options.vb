@@ -2,8 +2,8 @@ Imports App.Text
 
 Friend NotInheritable Class Options
   Public Property Count As Integer
-  Public Property Limit As Integer
-  Public Property Enabled As Boolean
+  Public Property Length As Integer
+  Public Property IsKept As Boolean
   ''' <summary>
   ''' Name and Path start as the default text rather than Nothing.
   ''' </summary>

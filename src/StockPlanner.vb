@@ -1,8 +1,8 @@
 Friend Module StockPlanner
     ''' <summary>
-    ''' One request per bar pattern with an offcut: Limit is the offcut length (the bar's leftover
+    ''' One request per bar pattern with an offcut: Length is the offcut length (the bar's leftover
     ''' less start, the kerf of the cut that frees it, or 0 where the leftover already has it taken
-    ''' off, as in the result grid), Count the number of such bars, Enabled whether the offcut is
+    ''' off, as in the result grid), Count the number of such bars, IsKept whether the offcut is
     ''' long enough to keep (longer than chunkSize) and Name the label it gets in a stock list. An
     ''' offcut of 0 or less is none, and one as long as a whole bar (limit) is no offcut.
     ''' </summary>
@@ -11,7 +11,7 @@ Friend Module StockPlanner
         For Each bar As Record In root.GetChildren()
             Dim length As Integer = bar.GetOrdinal() - start
             If length > 0 AndAlso length < limit Then
-                requests.Add(New Options With {.Limit = length, .Count = bar.GetRank(), .Enabled = length > chunkSize, .Name = name})
+                requests.Add(New Options With {.Length = length, .Count = bar.GetRank(), .IsKept = length > chunkSize, .Name = name})
             End If
         Next
         Return requests
@@ -19,7 +19,7 @@ Friend Module StockPlanner
 
     ''' <summary>
     ''' Under the list's FileLock, removes from the stock list at path the remnants a plan cut
-    ''' (used: length, count) and adds its kept offcuts (the enabled requests). Returns False and
+    ''' (used: length, count) and adds its kept offcuts (requests with IsKept). Returns False and
     ''' leaves the file untouched when another holder has the lock (conflict names it) or when the
     ''' list no longer holds the remnants the plan cut, which is also what a second save of the
     ''' same plan meets. Throws when the lock cannot be made at all.
@@ -46,8 +46,8 @@ Friend Module StockPlanner
                             If item.Quantity = 0 Then stock.Items.Remove(item)
                         Next
                     Next
-                    For Each kept In From request In requests Where request.Enabled Group By request.Limit, request.Name Into Total = Sum(request.Count)
-                        stock.Items.Add(New StockItem With {.Length = kept.Limit, .Quantity = kept.Total, .Label = kept.Name})
+                    For Each kept In From request In requests Where request.IsKept Group By request.Length, request.Name Into Total = Sum(request.Count)
+                        stock.Items.Add(New StockItem With {.Length = kept.Length, .Quantity = kept.Total, .Label = kept.Name})
                     Next
                     changed = True
                     Return True
