@@ -321,7 +321,7 @@ Friend Class ChartForm
             End Using
         End Using
         Dim badgeText As String = Translation.Translate(If(bar.IsActive, StringTable.YellowCard(), StringTable.NoYellowCard()))
-        Dim badgeFontSize = F.BarTitleFont.Size
+        Dim badgeFontSize = F.BadgeFont.Size
         ' The badge text shrinks in 0.5 pt steps, but not below 5.5 pt, until it fits the badge
         ' width less 4 px.
         ' Each trial font is disposed once measured.
@@ -332,8 +332,8 @@ Friend Class ChartForm
             badgeFontSize -= 0.5F
         Loop
         ' If no shrinking was needed, the shared font is reused instead of creating one.
-        If badgeFontSize = F.BarTitleFont.Size Then
-            g.DrawString(badgeText, F.BarTitleFont, Brushes.White, badgeRect, F.CenteredFormat)
+        If badgeFontSize = F.BadgeFont.Size Then
+            g.DrawString(badgeText, F.BadgeFont, Brushes.White, badgeRect, F.CenteredFormat)
         Else
             Using resizedFont As New Font(StringTable.FontName(), badgeFontSize, FontStyle.Bold)
                 g.DrawString(badgeText, resizedFont, Brushes.White, badgeRect, F.CenteredFormat)
@@ -717,7 +717,7 @@ Friend Class ChartForm
         Public ReadOnly NumberFont As Font = New Font(StringTable.VisualizationFontName(), 9.5F)
         Public ReadOnly SegmentFont As Font = New Font(StringTable.VisualizationFontName(), 8.5F)
         Public ReadOnly SummaryFont As Font = New Font(StringTable.FontName(), 8.0F)
-        Public ReadOnly BarTitleFont As Font = New Font(StringTable.FontName(), 7.5F, FontStyle.Bold)
+        Public ReadOnly BadgeFont As Font = New Font(StringTable.FontName(), 7.5F, FontStyle.Bold)
         Public ReadOnly TextBrush As New SolidBrush(Color.FromArgb(35, 40, 55))
         Public ReadOnly MutedBrush As New SolidBrush(Color.FromArgb(120, 125, 140))
         Public ReadOnly CenteredFormat As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
@@ -728,7 +728,7 @@ Friend Class ChartForm
             NumberFont.Dispose()
             SegmentFont.Dispose()
             SummaryFont.Dispose()
-            BarTitleFont.Dispose()
+            BadgeFont.Dispose()
             TextBrush.Dispose()
             MutedBrush.Dispose()
             CenteredFormat.Dispose()
