@@ -107,7 +107,7 @@ Partial Public Class MainForm
         GetStatusLabel().Text = _displayText
     End Sub
 
-    Private Sub OnInputKeyDown(sender As Object, e As EventArgs) Handles NewMenuItem.Click, NewToolButton.Click
+    Private Sub OnNewClick(sender As Object, e As EventArgs) Handles NewMenuItem.Click, NewToolButton.Click
         ' AndAlso short-circuits. Nothing happens while busy, and the save prompt appears only
         ' after the pending edit commits. Any False leaves the current list untouched.
         If Not _isBusy AndAlso TryCommitEdit() AndAlso ConfirmRowSave() Then
@@ -115,7 +115,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnSecondaryKeyDown(sender As Object, e As EventArgs) Handles OpenMenuItem.Click, OpenToolButton.Click
+    Private Sub OnOpenClick(sender As Object, e As EventArgs) Handles OpenMenuItem.Click, OpenToolButton.Click
         ' This uses the same guard chain as clearing, so an unsaved list is confirmed before
         ' another file replaces it.
         If Not _isBusy AndAlso TryCommitEdit() AndAlso ConfirmRowSave() Then
@@ -123,35 +123,35 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnFilterOff(sender As Object, e As EventArgs) Handles SaveMenuItem.Click, SaveToolButton.Click
+    Private Sub OnSaveClick(sender As Object, e As EventArgs) Handles SaveMenuItem.Click, SaveToolButton.Click
         SaveFile(False)
     End Sub
 
-    Private Sub OnFilterOn(sender As Object, e As EventArgs) Handles SaveAsMenuItem.Click
+    Private Sub OnSaveAsClick(sender As Object, e As EventArgs) Handles SaveAsMenuItem.Click
         SaveFile(True)
     End Sub
 
-    Private Sub OnRefreshClick(sender As Object, e As EventArgs) Handles ExcelMenuItem.Click, tbExcel.Click
+    Private Sub OnExcelClick(sender As Object, e As EventArgs) Handles ExcelMenuItem.Click, tbExcel.Click
         OpenInViewer()
     End Sub
 
-    Private Sub OnEditOff(sender As Object, e As EventArgs) Handles PrintMenuItem.Click, printButton.Click
+    Private Sub OnPrintClick(sender As Object, e As EventArgs) Handles PrintMenuItem.Click, printButton.Click
         Print(False)
     End Sub
 
-    Private Sub OnFormClose(sender As Object, e As EventArgs) Handles CloseMenuItem.Click
+    Private Sub OnCloseClick(sender As Object, e As EventArgs) Handles CloseMenuItem.Click
         Close()
     End Sub
 
-    Private Sub OnCancelClick(sender As Object, e As EventArgs) Handles ParametersMenuItem.Click, paramsButton.Click
+    Private Sub OnParametersClick(sender As Object, e As EventArgs) Handles ParametersMenuItem.Click, paramsButton.Click
         OpenSettings()
     End Sub
 
-    Private Sub OnSaveMenuClick(sender As Object, e As EventArgs) Handles OptimizeStartMenuItem.Click
+    Private Sub OnOptimizeStartClick(sender As Object, e As EventArgs) Handles OptimizeStartMenuItem.Click
         OnStartAsync(sender, e)
     End Sub
 
-    Private Sub OnOpenMenuClick(sender As Object, e As EventArgs) Handles OptimizeAI2MenuItem.Click
+    Private Sub OnOptimizeAI2Click(sender As Object, e As EventArgs) Handles OptimizeAI2MenuItem.Click
         OnRefreshAsync2(sender, e)
     End Sub
 
@@ -455,11 +455,11 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub RefreshSelection()
-        OnInputKeyDown(Nothing, EventArgs.Empty)
+        OnNewClick(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub ClearSelection2()
-        OnSecondaryKeyDown(Nothing, EventArgs.Empty)
+        OnOpenClick(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub OpenDetails()
