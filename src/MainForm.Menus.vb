@@ -429,44 +429,44 @@ Partial Public Class MainForm
         MenuStrip.RenderMode = ToolStripRenderMode.System
 
         Dim fileMenu As New ToolStripMenuItem(StringTable.FileMenuText())
-        fileMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.NewText(), Nothing, Sub(sender As Object, e As EventArgs) RefreshSelection()) With {.ShortcutKeys = Keys.Control Or Keys.N})
-        fileMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.OpenText(), Nothing, Sub(sender As Object, e As EventArgs) ClearSelection2()) With {.ShortcutKeys = Keys.Control Or Keys.O})
-        fileMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.SaveText(), Nothing, Sub(sender As Object, e As EventArgs) OpenDetails()) With {.ShortcutKeys = Keys.Control Or Keys.S})
-        fileMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.CloseText(), Nothing, Sub(sender As Object, e As EventArgs) CloseDetails()))
+        fileMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.NewText(), Nothing, Sub(sender As Object, e As EventArgs) NewFromMenu()) With {.ShortcutKeys = Keys.Control Or Keys.N})
+        fileMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.OpenText(), Nothing, Sub(sender As Object, e As EventArgs) OpenFromMenu()) With {.ShortcutKeys = Keys.Control Or Keys.O})
+        fileMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.SaveText(), Nothing, Sub(sender As Object, e As EventArgs) SaveFromMenu()) With {.ShortcutKeys = Keys.Control Or Keys.S})
+        fileMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.CloseText(), Nothing, Sub(sender As Object, e As EventArgs) CloseFromMenu()))
         fileMenu.DropDownItems.Add(New ToolStripSeparator())
         fileMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.ExportText(), Nothing, Sub(sender As Object, e As EventArgs) ExportData()) With {.ShortcutKeys = Keys.Control Or Keys.E})
-        fileMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.PrintMenuText(), Nothing, Sub(sender As Object, e As EventArgs) CancelEdit()) With {.ShortcutKeys = Keys.Control Or Keys.P})
+        fileMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.PrintMenuText(), Nothing, Sub(sender As Object, e As EventArgs) PrintFromMenu()) With {.ShortcutKeys = Keys.Control Or Keys.P})
         fileMenu.DropDownItems.Add(New ToolStripSeparator())
         fileMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.ExitText(), Nothing, Sub(sender As Object, e As EventArgs) ExitApplication()) With {.ShortcutKeys = Keys.Control Or Keys.Q})
 
         Dim editMenu As New ToolStripMenuItem(StringTable.EditMenuText())
-        editMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.ToolsText(), Nothing, Sub(sender As Object, e As EventArgs) RefreshGrid()))
+        editMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.ToolsText(), Nothing, Sub(sender As Object, e As EventArgs) OpenSettingsFromMenu()))
 
         Dim runMenu As New ToolStripMenuItem(StringTable.RunMenuText())
-        runMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.StartText(), Nothing, Sub(sender As Object, e As EventArgs) ShowHelp()) With {.ShortcutKeys = Keys.F5})
-        runMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.ReportText(), Nothing, Sub(sender As Object, e As EventArgs) PrintReport()))
+        runMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.StartText(), Nothing, Sub(sender As Object, e As EventArgs) OptimizeStartFromMenu()) With {.ShortcutKeys = Keys.F5})
+        runMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.ReportText(), Nothing, Sub(sender As Object, e As EventArgs) OptimizeAI2FromMenu()))
 
         Dim helpMenu As New ToolStripMenuItem(StringTable.HelpMenuText())
-        helpMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.AboutText(), Nothing, Sub(sender As Object, e As EventArgs) SaveAll()))
+        helpMenu.DropDownItems.Add(New ToolStripMenuItem(StringTable.AboutText(), Nothing, Sub(sender As Object, e As EventArgs) ShowAboutFromMenu()))
 
         MenuStrip.Items.AddRange(New ToolStripItem() {fileMenu, editMenu, runMenu, helpMenu})
         MainMenuStrip = MenuStrip
         Controls.Add(MenuStrip)
     End Sub
 
-    Private Sub RefreshSelection()
+    Private Sub NewFromMenu()
         OnNewClick(Nothing, EventArgs.Empty)
     End Sub
 
-    Private Sub ClearSelection2()
+    Private Sub OpenFromMenu()
         OnOpenClick(Nothing, EventArgs.Empty)
     End Sub
 
-    Private Sub OpenDetails()
+    Private Sub SaveFromMenu()
         SaveFile(False)
     End Sub
 
-    Private Sub CloseDetails()
+    Private Sub CloseFromMenu()
         Close()
     End Sub
 
@@ -474,7 +474,7 @@ Partial Public Class MainForm
         OpenInViewer()
     End Sub
 
-    Private Sub CancelEdit()
+    Private Sub PrintFromMenu()
         Print(False)
     End Sub
 
@@ -482,19 +482,19 @@ Partial Public Class MainForm
         Close()
     End Sub
 
-    Private Sub RefreshGrid()
+    Private Sub OpenSettingsFromMenu()
         OpenSettings()
     End Sub
 
-    Private Sub ShowHelp()
+    Private Sub OptimizeStartFromMenu()
         OnStartAsync(Nothing, EventArgs.Empty)
     End Sub
 
-    Private Sub PrintReport()
+    Private Sub OptimizeAI2FromMenu()
         OnRefreshAsync2(Nothing, EventArgs.Empty)
     End Sub
 
-    Private Sub SaveAll()
+    Private Sub ShowAboutFromMenu()
         ShowAboutMessage()
     End Sub
 
