@@ -67,18 +67,18 @@ Partial Public Class MainForm
         Return item IsNot Nothing AndAlso item Is _activeItem
     End Function
 
-    Private Sub AddEditMenuItems()
+    Private Sub AddPrintMenuItems()
 
-        Dim open_options_dial_Menuitem = New ToolStripMenuItem(Translation.Translate(StringTable.PrintAllText())) With {
+        Dim printAllMenuItem = New ToolStripMenuItem(Translation.Translate(StringTable.PrintAllText())) With {
             .Tag = StringTable.GetCachedString4187()
         }
-        AddHandler open_options_dial_Menuitem.Click, Sub(sender As Object, e As EventArgs)
+        AddHandler printAllMenuItem.Click, Sub(sender As Object, e As EventArgs)
                                                          Print(True)
                                                      End Sub
-        Dim open_options_dir_Menuitem = New ToolStripMenuItem(Translation.Translate(StringTable.GetCachedString824())) With {
+        Dim printListsMenuItem = New ToolStripMenuItem(Translation.Translate(StringTable.GetCachedString824())) With {
             .Tag = StringTable.GetCachedString4188()
         }
-        AddHandler open_options_dir_Menuitem.Click, Sub(sender As Object, e As EventArgs)
+        AddHandler printListsMenuItem.Click, Sub(sender As Object, e As EventArgs)
                                                         Using f As New PrintSelectionForm(Nothing)
                                                             f.ShowDialog(Me)
                                                         End Using
@@ -88,11 +88,11 @@ Partial Public Class MainForm
         Dim index = GetFileMenuItem().DropDownItems.IndexOf(GetPrintMenuItem())
 
         If index < 0 Then
-            GetFileMenuItem().DropDownItems.Add(open_options_dial_Menuitem)
-            GetFileMenuItem().DropDownItems.Add(open_options_dir_Menuitem)
+            GetFileMenuItem().DropDownItems.Add(printAllMenuItem)
+            GetFileMenuItem().DropDownItems.Add(printListsMenuItem)
         Else
-            GetFileMenuItem().DropDownItems.Insert(index + 1, open_options_dial_Menuitem)
-            GetFileMenuItem().DropDownItems.Insert(index + 2, open_options_dir_Menuitem)
+            GetFileMenuItem().DropDownItems.Insert(index + 1, printAllMenuItem)
+            GetFileMenuItem().DropDownItems.Insert(index + 2, printListsMenuItem)
         End If
 
     End Sub
@@ -222,15 +222,15 @@ Partial Public Class MainForm
         RegistrySettings.LoadSettings()
         RefreshCaptions()
         ClearAll()
-        AddEncodingMenu()
-        AddSwapButtons()
+        AddLanguageMenu()
+        AddLibraryAndResultCommands()
         EnsureSummaryLabels()
         EnsureRecentFilesMenu()
         CreatePasteButton()
         AddMenuItems()
         AddHelpMenuItem()
         InitializeStartupOption()
-        AddEditMenuItems()
+        AddPrintMenuItems()
 
         ' Runs after every menu and toolbar item above has been added, and captions are refreshed
         ' again afterwards.
@@ -247,29 +247,29 @@ Partial Public Class MainForm
     ''' Each addition first checks its Tag or its backing field, so calling this more than once adds
     ''' nothing twice, including the separators.
     ''' </summary>
-    Private Sub AddSwapButtons()
+    Private Sub AddLibraryAndResultCommands()
 
         If Not GetSettingsMenuItem().DropDownItems.Cast(Of ToolStripItem)().Any(Function(item) Object.Equals(item.Tag, StringTable.GetCachedString4198())) Then
-            Dim historyMenuItem = New ToolStripMenuItem(Translation.Translate(StringTable.OptionsText())) With {
+            Dim libraryMenuItem = New ToolStripMenuItem(Translation.Translate(StringTable.OptionsText())) With {
                 .Tag = StringTable.GetCachedString4198()
             }
-            AddHandler historyMenuItem.Click, AddressOf OnHistoryClick
+            AddHandler libraryMenuItem.Click, AddressOf OnLibraryClick
             GetSettingsMenuItem().DropDownItems.Add(New ToolStripSeparator())
-            GetSettingsMenuItem().DropDownItems.Add(historyMenuItem)
+            GetSettingsMenuItem().DropDownItems.Add(libraryMenuItem)
         End If
 
         If Not ToolStrip.Items.Cast(Of ToolStripItem)().Any(Function(item) Object.Equals(item.Tag, StringTable.GetCachedString4199())) Then
-            Dim open_options_dial_ToolStripBut = New ToolStripButton(Translation.Translate(StringTable.OptionsText()).ToUpperInvariant()) With {
+            Dim libraryButton = New ToolStripButton(Translation.Translate(StringTable.OptionsText()).ToUpperInvariant()) With {
                 .Tag = StringTable.GetCachedString4199(),
                 .DisplayStyle = ToolStripItemDisplayStyle.Text,
                 .Font = New Font(StringTable.UiFontName(), 9, FontStyle.Bold)
             }
-            AddHandler open_options_dial_ToolStripBut.Click, AddressOf OnHistoryClick
+            AddHandler libraryButton.Click, AddressOf OnLibraryClick
             ' IndexOf returns -1 when the max button is missing, which makes the insert position
             ' 0.
             Dim index As Integer = ToolStrip.Items.IndexOf(GetMaxToolButton()) + 1
             ToolStrip.Items.Insert(index, New ToolStripSeparator())
-            ToolStrip.Items.Insert(index + 1, open_options_dial_ToolStripBut)
+            ToolStrip.Items.Insert(index + 1, libraryButton)
         End If
 
         If _nextButton Is Nothing Then
@@ -280,7 +280,7 @@ Partial Public Class MainForm
                 .ToolTipText = Translation.Translate(StringTable.NextToolTip())
             }
             AddHandler _nextButton.Click, AddressOf OpenDetailsDialog
-            ' Inserted at the same position as the options separator, so it lands between the max
+            ' Inserted at the same position as the library separator, so it lands between the max
             ' button and that separator.
             ToolStrip.Items.Insert(ToolStrip.Items.IndexOf(GetMaxToolButton()) + 1, _nextButton)
         End If
@@ -304,7 +304,7 @@ Partial Public Class MainForm
             }
             AddHandler _primaryButton.Click, AddressOf SaveDocument
             ' Placing the primary button after the next button gives the order max, next, primary,
-            ' separator, options. Without the next button it goes straight after max.
+            ' separator, library. Without the next button it goes straight after max.
             Dim anchor As ToolStripItem = ToolStrip.Items.Cast(Of ToolStripItem)().FirstOrDefault(Function(item) Object.Equals(item.Tag, StringTable.GetCachedString4200()))
             ToolStrip.Items.Insert(If(anchor Is Nothing, ToolStrip.Items.IndexOf(GetMaxToolButton()) + 1, ToolStrip.Items.IndexOf(anchor) + 1), _primaryButton)
         End If
@@ -332,7 +332,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnHistoryClick(sender As Object, e As EventArgs)
+    Private Sub OnLibraryClick(sender As Object, e As EventArgs)
         ' Ignored while busy. Settings are persisted only when the dialog returns OK, but the file
         ' label is refreshed either way.
         If Not _isBusy Then
@@ -371,7 +371,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub AddEncodingMenu()
+    Private Sub AddLanguageMenu()
         If Not GetSettingsMenuItem().DropDownItems.Cast(Of ToolStripItem)().Any(Function(item) Object.Equals(item.Tag, StringTable.GetCachedString4204())) Then
             Dim languageMenu = New ToolStripMenuItem(Translation.Translate(StringTable.LanguageText())) With {
                 .Tag = StringTable.GetCachedString4204()

@@ -39,7 +39,7 @@ Public Class LanguagesTests
                        StringTable.CachedString1151(), StringTable.CachedString1152(), StringTable.CachedString1153(), StringTable.CachedString1154()}
         Try
             For Each entry In entries
-                ' Split as AddEncodingMenu does; its click handler sets the code and saves it.
+                ' Split as AddLanguageMenu does; its click handler sets the code and saves it.
                 Dim code = entry.Split("|"c)(0)
                 RegistrySettings.LanguageCode = code
                 RegistrySettings.SaveSettings()
