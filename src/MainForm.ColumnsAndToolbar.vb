@@ -342,30 +342,30 @@ Partial Public Class MainForm
 
             ' Cleared and refilled so repeated calls style only the current items. The values are
             ' the icon keys passed to RenderIcon below.
-            _itemTips.Clear()
-            _itemTips(GetNewToolButton()) = StringTable.GetCachedString3967()
-            _itemTips(GetOpenToolButton()) = StringTable.GetCachedString4176()
-            _itemTips(GetSaveToolButton()) = StringTable.GetCachedString4177()
-            _itemTips(GetExcelToolButton()) = StringTable.GetCachedString4178()
-            _itemTips(GetPrintButton()) = StringTable.GetCachedString4179()
-            _itemTips(GetOptToolButton()) = StringTable.GetCachedString4180()
-            _itemTips(GetAI2ToolButton()) = StringTable.GetCachedString4181()
-            _itemTips(GetMaxToolButton()) = StringTable.GetCachedString4182()
-            If _nextButton IsNot Nothing Then _itemTips(_nextButton) = StringTable.GetCachedString4183()
+            _itemIconKeys.Clear()
+            _itemIconKeys(GetNewToolButton()) = StringTable.GetCachedString3967()
+            _itemIconKeys(GetOpenToolButton()) = StringTable.GetCachedString4176()
+            _itemIconKeys(GetSaveToolButton()) = StringTable.GetCachedString4177()
+            _itemIconKeys(GetExcelToolButton()) = StringTable.GetCachedString4178()
+            _itemIconKeys(GetPrintButton()) = StringTable.GetCachedString4179()
+            _itemIconKeys(GetOptToolButton()) = StringTable.GetCachedString4180()
+            _itemIconKeys(GetAI2ToolButton()) = StringTable.GetCachedString4181()
+            _itemIconKeys(GetMaxToolButton()) = StringTable.GetCachedString4182()
+            If _nextButton IsNot Nothing Then _itemIconKeys(_nextButton) = StringTable.GetCachedString4183()
             Dim firstItem = FindFirstStripItem()
-            If firstItem IsNot Nothing Then _itemTips(firstItem) = StringTable.GetCachedString1055()
-            If _primaryButton IsNot Nothing Then _itemTips(_primaryButton) = StringTable.GetCachedString4184()
-            _itemTips(GetParamsButton()) = StringTable.GetCachedString4185()
+            If firstItem IsNot Nothing Then _itemIconKeys(firstItem) = StringTable.GetCachedString1055()
+            If _primaryButton IsNot Nothing Then _itemIconKeys(_primaryButton) = StringTable.GetCachedString4184()
+            _itemIconKeys(GetParamsButton()) = StringTable.GetCachedString4185()
 
-            _hoverTexts.Clear()
-            _hoverTexts(GetNewToolButton()) = StringTable.GetCachedString215()
-            _hoverTexts(GetExcelToolButton()) = StringTable.GetCachedString300()
-            _hoverTexts(GetOptToolButton()) = StringTable.GetCachedString297()
-            If firstItem IsNot Nothing Then _hoverTexts(firstItem) = StringTable.GetCachedString476()
-            _hoverTexts(GetParamsButton()) = StringTable.GetCachedString185()
+            _groupCaptionKeys.Clear()
+            _groupCaptionKeys(GetNewToolButton()) = StringTable.GetCachedString215()
+            _groupCaptionKeys(GetExcelToolButton()) = StringTable.GetCachedString300()
+            _groupCaptionKeys(GetOptToolButton()) = StringTable.GetCachedString297()
+            If firstItem IsNot Nothing Then _groupCaptionKeys(firstItem) = StringTable.GetCachedString476()
+            _groupCaptionKeys(GetParamsButton()) = StringTable.GetCachedString185()
 
             Dim itemFont As New Font(StringTable.GetCachedString2(), 9, FontStyle.Regular)
-            For Each kvp In _itemTips
+            For Each kvp In _itemIconKeys
                 With kvp.Key
                     ' The active item gets a bold font and an AcceptColor icon. All others share
                     ' one regular font and HeaderColor.
@@ -401,20 +401,20 @@ Partial Public Class MainForm
 
     ' Sets button texts and tooltips, then widens item groups whose caption needs more room.
     Private Sub ApplyLabelLayout()
-        ' Runs only after ApplyToolbarStyle has filled _itemTips and set the flag.
+        ' Runs only after ApplyToolbarStyle has filled _itemIconKeys and set the flag.
         If _isCancelRequested = False Then Exit Sub
         GetAI2ToolButton().Text = StringTable.GetCachedString4173()
         GetMaxToolButton().Text = StringTable.GetCachedString4175()
         GetOptToolButton().ToolTipText = Translation.Translate(StringTable.GetCachedString297())
         GetAI2ToolButton().ToolTipText = Translation.Translate(StringTable.GetCachedString197())
         GetMaxToolButton().ToolTipText = Translation.Translate(StringTable.GetCachedString619()) & StringTable.GetCachedString4186()
-        For Each button In _itemTips.Keys
+        For Each button In _itemIconKeys.Keys
             button.Padding = New Padding(ScaleValue(6), ScaleValue(2), ScaleValue(6), ScaleValue(1))
         Next
 
         Using buttonFont = CreateToolbarFont()
             For Each itemGroup In GetItemGroups()
-                Dim sectionText As String = AddRangeSection(itemGroup)
+                Dim sectionText As String = GetGroupCaption(itemGroup)
                 If Not String.IsNullOrEmpty(sectionText) Then
                     Dim spaceNeeded As Integer = TextRenderer.MeasureText(sectionText, buttonFont).Width + ScaleValue(12)
                     Dim spaceAvailable As Integer = itemGroup.Sum(Function(b) b.Width)
@@ -459,7 +459,7 @@ Partial Public Class MainForm
         _isPrinting = needsCollapse
 
         If needsCollapse Then
-            For Each item In _itemTips.Keys
+            For Each item In _itemIconKeys.Keys
                 item.Padding = New Padding(ScaleValue(2), item.Padding.Top, ScaleValue(2), item.Padding.Bottom)
             Next
             For Each sep In ToolStrip.Items.OfType(Of ToolStripSeparator)()

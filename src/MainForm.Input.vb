@@ -269,7 +269,7 @@ Partial Public Class MainForm
         GetStatusLabel().ForeColor = Color.DimGray
         _hasAnswer = False
         _hasResults = False
-        _customFilter = StringTable.EmptyText()
+        _stockListName = StringTable.EmptyText()
         RefreshCaptions()
         ClearDocument()
         _loadedRecords = Nothing
@@ -303,7 +303,7 @@ Partial Public Class MainForm
         _loadedRecords = Nothing
         _hasAnswer = False
         _hasResults = False
-        _customFilter = StringTable.EmptyText()
+        _stockListName = StringTable.EmptyText()
 
         GetStatusLabel().ForeColor = Color.DimGray
         GridResult.Rows.Clear()

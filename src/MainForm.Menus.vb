@@ -5,13 +5,13 @@ Imports App.Text
 Partial Public Class MainForm
     Inherits Form
 
-    Private ReadOnly _entries As New List(Of HighlightFrame)()
-    Private ReadOnly _hoverTexts As New Dictionary(Of ToolStripItem, String)()
-    Private ReadOnly _itemTips As New Dictionary(Of ToolStripItem, String)()
+    Private ReadOnly _highlightFrames As New List(Of HighlightFrame)()
+    Private ReadOnly _groupCaptionKeys As New Dictionary(Of ToolStripItem, String)()
+    Private ReadOnly _itemIconKeys As New Dictionary(Of ToolStripItem, String)()
     Private _filterText As String = StringTable.DefaultValue()
-    Private _customFilter As String = StringTable.DefaultValue()
+    Private _stockListName As String = StringTable.DefaultValue()
     Private _lastColor As String = StringTable.DefaultValue()
-    Private _displayText As String = StringTable.DefaultValue()
+    Private _statusText As String = StringTable.DefaultValue()
     Private _lastCellValue As String = StringTable.DefaultValue()
     Private ReadOnly _labelBaseSizes As New Dictionary(Of Label, Single)()
 
@@ -44,16 +44,16 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' The first item's hover text key stands for the whole section. A null or empty list, or a
+    ''' The first item's caption key stands for the whole group. A null or empty list, or a
     ''' first item without a key, gives the default value.
     ''' </summary>
-    Friend Function AddRangeSection(items As List(Of ToolStripItem)) As String
+    Friend Function GetGroupCaption(items As List(Of ToolStripItem)) As String
         Dim result As String
         If items Is Nothing OrElse items.Count = 0 Then
             result = StringTable.DefaultValue()
         Else
             Dim key As String = Nothing
-            If _hoverTexts.TryGetValue(items(0), key) Then
+            If _groupCaptionKeys.TryGetValue(items(0), key) Then
                 result = Translation.Translate(key)
             Else
                 result = StringTable.DefaultValue()
@@ -103,8 +103,8 @@ Partial Public Class MainForm
     ''' </summary>
     Friend Sub SetTextProvider(provider As Func(Of String))
         _getStatusText = provider
-        _displayText = provider()
-        GetStatusLabel().Text = _displayText
+        _statusText = provider()
+        GetStatusLabel().Text = _statusText
     End Sub
 
     Private Sub OnNewClick(sender As Object, e As EventArgs) Handles NewMenuItem.Click, NewToolButton.Click

@@ -168,7 +168,7 @@ Partial Public Class MainForm
                 result.SetWeight(If(valueTotal = 0, 0.0, 100.0 * selectedTotal / valueTotal))
             End If
 
-            _customFilter = sourceName
+            _stockListName = sourceName
 
             PopulateGrid(result, subtitle)
 

@@ -96,8 +96,8 @@ Partial Public Class MainForm
             y += 20
             Dim limitsLine = Translation.Translate(StringTable.BU()) & StringTable.au() & GetBarLength() & StringTable.aX() & Translation.Translate(StringTable.ay()) & StringTable.au() & GetKerf() & StringTable.aZ()
 
-            If _customFilter <> StringTable.u() Then
-                limitsLine &= StringTable.av() & Translation.Translate(StringTable.eE()) & StringTable.au() & _customFilter
+            If _stockListName <> StringTable.u() Then
+                limitsLine &= StringTable.av() & Translation.Translate(StringTable.eE()) & StringTable.au() & _stockListName
             End If
 
             Dim chunkLine = Translation.Translate(StringTable.fg()) & StringTable.k() & RegistrySettings.ChunkSize & StringTable.GetCachedString4244() & Translation.Translate(StringTable.fi()) & StringTable.CachedString1067

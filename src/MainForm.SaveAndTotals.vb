@@ -306,7 +306,7 @@ Partial Public Class MainForm
         entry.Options = allocation
         entry.Summary = GetKeptOffcutsTitle(allocation)
         entry.Note = GetOffcutNote(allocation)
-        entry.Path = _customFilter
+        entry.Path = _stockListName
         entry.Ranges = counts.ToList()
         entry.Active = _hasResults
         entry.Tag = FormatTotalSummary()

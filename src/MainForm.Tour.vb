@@ -321,12 +321,12 @@ Partial Public Class MainForm
             dialog.Dispose()
         End If
 
-        For Each frame In _entries
+        For Each frame In _highlightFrames
             frame.Close()
             frame.Dispose()
         Next
 
-        _entries.Clear()
+        _highlightFrames.Clear()
 
         If _optimizer IsNot Nothing Then
             _optimizer.Close()
@@ -431,20 +431,20 @@ Partial Public Class MainForm
 
         ' The frame list is trimmed from the end, then reused or grown so there is exactly one
         ' frame per region.
-        While _entries.Count > regions.Count
-            _entries(_entries.Count - 1).Close()
-            _entries(_entries.Count - 1).Dispose()
-            _entries.RemoveAt(_entries.Count - 1)
+        While _highlightFrames.Count > regions.Count
+            _highlightFrames(_highlightFrames.Count - 1).Close()
+            _highlightFrames(_highlightFrames.Count - 1).Dispose()
+            _highlightFrames.RemoveAt(_highlightFrames.Count - 1)
         End While
 
         For index = 0 To regions.Count - 1
-            If index >= _entries.Count Then
+            If index >= _highlightFrames.Count Then
                 Dim frame As New HighlightFrame(ScaleValue(3))
-                _entries.Add(frame)
+                _highlightFrames.Add(frame)
                 frame.SetHighlightBounds(regions(index))
                 frame.Show(Me)
             Else
-                _entries(index).SetHighlightBounds(regions(index))
+                _highlightFrames(index).SetHighlightBounds(regions(index))
             End If
         Next
     End Sub

@@ -376,7 +376,7 @@ Partial Public Class MainForm
                     ' nor text.
                     For Each itemGroup As List(Of ToolStripItem) In Me._owner.GetItemGroups()
                         'separator line goes above the caption of the group
-                        Dim text As String = Me._owner.AddRangeSection(itemGroup)
+                        Dim text As String = Me._owner.GetGroupCaption(itemGroup)
                         'if no caption, just leave a blank space
                         If Not String.IsNullOrEmpty(text) Then
                             Dim left As Int32 = itemGroup.Min(Function(x) x.Bounds.Left)
