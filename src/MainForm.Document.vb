@@ -140,9 +140,9 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub InitializeStartupOption()
-        Dim startupItem As New ToolStripMenuItem(Translation.Translate(StringTable.StartupOptionText())) With {.CheckOnClick = True, .Checked = RegistrySettings.StartMinimized}
+        Dim startupItem As New ToolStripMenuItem(Translation.Translate(StringTable.StartupOptionText())) With {.CheckOnClick = True, .Checked = RegistrySettings.SkipAgreementAtStart}
         AddHandler startupItem.CheckedChanged, Sub(sender As Object, e As EventArgs)
-                                                   RegistrySettings.StartMinimized = startupItem.Checked
+                                                   RegistrySettings.SkipAgreementAtStart = startupItem.Checked
                                                    RegistrySettings.SaveSettings()
                                                End Sub
         GetSettingsMenuItem().DropDownItems.Add(New ToolStripSeparator())

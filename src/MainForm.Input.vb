@@ -222,12 +222,12 @@ Partial Public Class MainForm
         ' While a result is shown, the kerf and bar length stored with it are used instead of the
         ' current settings.
         If _hasAnswer Then Return _overrideFirstLimit
-        Return RegistrySettings.MinimumGap
+        Return RegistrySettings.Kerf
     End Function
 
     Private Function GetBarLength() As Integer
         If _hasAnswer Then Return _overrideSecondLimit
-        Return RegistrySettings.TotalCapacity
+        Return RegistrySettings.BarLength
     End Function
 
     Private Sub AddRow(length As Integer, quantity As Integer)
@@ -263,7 +263,7 @@ Partial Public Class MainForm
         If _lblHoverTarget IsNot Nothing Then _lblHoverTarget.Text = StringTable.GetCachedString1032()
         Me.ProgressBar.Value = 0
         LblPercent.Text = StringTable.GetCachedString4148()
-        RegistrySettings.DefaultTextValue = StringTable.EmptyText()
+        RegistrySettings.CurrentFilePath = StringTable.EmptyText()
         Text = Translation.Translate(StringTable.DefaultTitle())
         Me.SetTextProvider(Function() "")
         GetStatusLabel().ForeColor = Color.DimGray
@@ -498,7 +498,7 @@ Partial Public Class MainForm
                     skipped.Add(values(i) & StringTable.GetCachedString4157() & values(i + 1))
                 End If
             Next
-            RegistrySettings.DefaultTextValue = fileName
+            RegistrySettings.CurrentFilePath = fileName
             Text = StringTable.CachedString1952() & fileName
             Me.SetTextProvider(Function() "")
             ' Reset after the rows are added, so a freshly loaded file starts as unmodified.

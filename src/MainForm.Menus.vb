@@ -350,21 +350,21 @@ Partial Public Class MainForm
             ' There are three cases. A stored path whose playlist folder is unavailable keeps the
             ' path and shows a warning. No path, or a path to a missing file, shows no file.
             ' Otherwise the label names the file.
-            If Not String.IsNullOrWhiteSpace(RegistrySettings.PendingUpdate) AndAlso Not PlaylistStore.IsFolderAvailable() Then
+            If Not String.IsNullOrWhiteSpace(RegistrySettings.ChosenListPath) AndAlso Not PlaylistStore.IsFolderAvailable() Then
                 _fileLabel.Text = Translation.Translate(StringTable.GetCachedString769())
                 _fileLabel.ForeColor = Color.FromArgb(194, 65, 12)
-            ElseIf String.IsNullOrWhiteSpace(RegistrySettings.PendingUpdate) OrElse Not File.Exists(RegistrySettings.PendingUpdate) Then
+            ElseIf String.IsNullOrWhiteSpace(RegistrySettings.ChosenListPath) OrElse Not File.Exists(RegistrySettings.ChosenListPath) Then
                 _fileLabel.Text = Translation.Translate(StringTable.NoFileText())
                 _fileLabel.ForeColor = Color.DimGray
                 ' A path to a file that no longer exists is cleared, so later checks see no file.
-                If Not String.IsNullOrWhiteSpace(RegistrySettings.PendingUpdate) AndAlso Not File.Exists(RegistrySettings.PendingUpdate) Then
-                    RegistrySettings.PendingUpdate = StringTable.DefaultValue()
+                If Not String.IsNullOrWhiteSpace(RegistrySettings.ChosenListPath) AndAlso Not File.Exists(RegistrySettings.ChosenListPath) Then
+                    RegistrySettings.ChosenListPath = StringTable.DefaultValue()
                 End If
             Else
                 ' Paths compare case-insensitively. When no saved playlist matches, the file name
                 ' without extension is shown instead of a display name.
-                Dim current As Playlist = PlaylistStore.LoadAll().FirstOrDefault(Function(p) String.Equals(p.FilePath, RegistrySettings.PendingUpdate, StringComparison.OrdinalIgnoreCase))
-                _fileLabel.Text = If(current Is Nothing, Translation.Translate(StringTable.FilePrefixText()) & Path.GetFileNameWithoutExtension(RegistrySettings.PendingUpdate), Translation.Translate(StringTable.FilePrefixText()) & current.DisplayName)
+                Dim current As Playlist = PlaylistStore.LoadAll().FirstOrDefault(Function(p) String.Equals(p.FilePath, RegistrySettings.ChosenListPath, StringComparison.OrdinalIgnoreCase))
+                _fileLabel.Text = If(current Is Nothing, Translation.Translate(StringTable.FilePrefixText()) & Path.GetFileNameWithoutExtension(RegistrySettings.ChosenListPath), Translation.Translate(StringTable.FilePrefixText()) & current.DisplayName)
                 _fileLabel.ForeColor = Color.FromArgb(37, 99, 235)
             End If
             _fileLabel.ToolTipText = _fileLabel.Text

@@ -58,7 +58,7 @@ Partial Public Class MainForm
 
         ' If the configured source folder is unavailable, the run goes ahead only when the user
         ' answers Yes.
-        If Not String.IsNullOrWhiteSpace(RegistrySettings.PendingUpdate) AndAlso Not PlaylistStore.IsFolderAvailable() Then
+        If Not String.IsNullOrWhiteSpace(RegistrySettings.ChosenListPath) AndAlso Not PlaylistStore.IsFolderAvailable() Then
             Dim message = Translation.Translate(StringTable.GetCachedString751()) & Environment.NewLine & PlaylistStore.Folder() & Environment.NewLine & Environment.NewLine & Translation.Translate(StringTable.GetCachedString771())
             If MessageBox.Show(message, StringTable.GetCachedString55(), MessageBoxButtons.YesNo, MessageBoxIcon.Warning) <> DialogResult.Yes Then Return
         End If
@@ -69,9 +69,9 @@ Partial Public Class MainForm
         _loadedRecords = Nothing
         Dim sourceKey = StringTable.GetCachedString41(), sourceName = StringTable.GetCachedString41()
 
-        state.Offset = RegistrySettings.MinimumGap
-        state.TotalCount = RegistrySettings.TotalCapacity
-        Dim endTrim = RegistrySettings.ExtraSlots
+        state.Offset = RegistrySettings.Kerf
+        state.TotalCount = RegistrySettings.BarLength
+        Dim endTrim = RegistrySettings.EndTrim
         state.SkippedCount = RegistrySettings.GetReservedSize()
 
         Dim isLive = LicenseManager2.NeedsActivation()
@@ -104,8 +104,8 @@ Partial Public Class MainForm
                 request.State = state
                 request.Items = New List(Of StockItem)
 
-                If Not String.IsNullOrWhiteSpace(RegistrySettings.PendingUpdate) AndAlso File.Exists(RegistrySettings.PendingUpdate) Then
-                    Dim playlist = PlaylistStore.LoadAll().FirstOrDefault(Function(entry) entry.FilePath = RegistrySettings.PendingUpdate)
+                If Not String.IsNullOrWhiteSpace(RegistrySettings.ChosenListPath) AndAlso File.Exists(RegistrySettings.ChosenListPath) Then
+                    Dim playlist = PlaylistStore.LoadAll().FirstOrDefault(Function(entry) entry.FilePath = RegistrySettings.ChosenListPath)
                     If playlist IsNot Nothing Then
                         request.Items = playlist.Items.Select(Function(item) New StockItem With {.Length = item.Length, .Quantity = item.Quantity, .Label = item.Label}).ToList()
                         sourceKey = playlist.FilePath

@@ -100,7 +100,7 @@ Partial Public Class MainForm
                 limitsLine &= StringTable.av() & Translation.Translate(StringTable.eE()) & StringTable.au() & _stockListName
             End If
 
-            Dim chunkLine = Translation.Translate(StringTable.fg()) & StringTable.k() & RegistrySettings.ChunkSize & StringTable.GetCachedString4244() & Translation.Translate(StringTable.fi()) & StringTable.CachedString1067
+            Dim chunkLine = Translation.Translate(StringTable.fg()) & StringTable.k() & RegistrySettings.MinimumRemnant & StringTable.GetCachedString4244() & Translation.Translate(StringTable.fi()) & StringTable.CachedString1067
             g.DrawString(limitsLine, textFont, textBrush, New RectangleF(leftX, y, area.Width, 16), leftFormat)
             y += 17
             g.DrawString(chunkLine, textFont, textBrush, New RectangleF(leftX, y, area.Width, 16), leftFormat)
@@ -477,7 +477,7 @@ Partial Public Class MainForm
 
         Dim root As New Node()
         root.GetChildren().AddRange(Me.ReadRows())
-        Return AllocationResult.Allocate(StockPlanner.BuildRequests(root, 0, GetBarLength(), RegistrySettings.ChunkSize, StringTable.u()), False)
+        Return AllocationResult.Allocate(StockPlanner.BuildRequests(root, 0, GetBarLength(), RegistrySettings.MinimumRemnant, StringTable.u()), False)
     End Function
 
     ''' <summary>
@@ -505,10 +505,10 @@ Partial Public Class MainForm
         End If
 
         If Me.IsPlainReport(result) Then
-            Return String.Format(Translation.Translate(StringTable.DS()), RegistrySettings.ChunkSize)
+            Return String.Format(Translation.Translate(StringTable.DS()), RegistrySettings.MinimumRemnant)
         End If
 
-        Return Translation.Translate(StringTable.Fu()) & StringTable.GetCachedString4168() & Translation.Translate(StringTable.fa()) & StringTable.GetCachedString4254() & RegistrySettings.ChunkSize.ToString() & StringTable.GetCachedString4220()
+        Return Translation.Translate(StringTable.Fu()) & StringTable.GetCachedString4168() & Translation.Translate(StringTable.fa()) & StringTable.GetCachedString4254() & RegistrySettings.MinimumRemnant.ToString() & StringTable.GetCachedString4220()
     End Function
 
     Private Function GetOffcutSummaryLine(result As AllocationResult) As String

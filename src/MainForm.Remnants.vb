@@ -23,7 +23,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub SaveDocument(ByVal sender As Object, ByVal e As EventArgs)
         If _currentDocument Is Nothing Then Return
-        Dim requests As List(Of Options) = StockPlanner.BuildRequests(_currentDocument, _inputRowCount, _pageEnd, RegistrySettings.ChunkSize, TxtOrderNumber.Text.Trim())
+        Dim requests As List(Of Options) = StockPlanner.BuildRequests(_currentDocument, _inputRowCount, _pageEnd, RegistrySettings.MinimumRemnant, TxtOrderNumber.Text.Trim())
         Dim used As List(Of KeyValuePair(Of Integer, Integer)) = GetGroupedCounts(_currentDocument)
         Dim stock As Playlist = PlaylistStore.LoadAll().FirstOrDefault(AddressOf MatchesFilter)
         Dim message As String

@@ -12,7 +12,7 @@ Partial Public Class MainForm
         If Not TryCommitEdit() Then Return Nothing
 
         ' A blank stored name makes the dialog appear even when forceDialog is False.
-        Dim fileName As String = RegistrySettings.DefaultTextValue
+        Dim fileName As String = RegistrySettings.CurrentFilePath
 
         ' ถ้าจะบังคับถาม หรือ ยังไม่ตั้งชื่อ
         If forceDialog OrElse String.IsNullOrWhiteSpace(fileName) Then
@@ -43,7 +43,7 @@ Partial Public Class MainForm
             Next
 
             File.WriteAllLines(fileName, lines, DetectEncoding(lines))
-            RegistrySettings.DefaultTextValue = fileName
+            RegistrySettings.CurrentFilePath = fileName
             Text = StringTable.CachedString1952() & fileName
 
             SetTextProvider(Function() "Writing: " & fileName)
@@ -62,9 +62,9 @@ Partial Public Class MainForm
         If _isBusy Then Return
 
         ' Keep the old values so the dialog's changes can be detected after it closes.
-        Dim previousBarLength As Integer = RegistrySettings.TotalCapacity
-        Dim previousKerf As Integer = RegistrySettings.MinimumGap
-        Dim previousEndTrim As Integer = RegistrySettings.ExtraSlots
+        Dim previousBarLength As Integer = RegistrySettings.BarLength
+        Dim previousKerf As Integer = RegistrySettings.Kerf
+        Dim previousEndTrim As Integer = RegistrySettings.EndTrim
 
         Using dialog As New OptionsForm()
             If dialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Return
@@ -72,7 +72,7 @@ Partial Public Class MainForm
             RefreshCaptions()
             ' DiscardResults runs only when bar length, kerf or end trim changed. Caption-only
             ' changes just refresh the text.
-            If previousBarLength <> RegistrySettings.TotalCapacity OrElse previousKerf <> RegistrySettings.MinimumGap OrElse previousEndTrim <> RegistrySettings.ExtraSlots Then
+            If previousBarLength <> RegistrySettings.BarLength OrElse previousKerf <> RegistrySettings.Kerf OrElse previousEndTrim <> RegistrySettings.EndTrim Then
                 DiscardResults()
             End If
         End Using
@@ -152,12 +152,12 @@ Partial Public Class MainForm
 
     ''' <summary>วาดข้อความในหน้า ใหม่</summary>
     Private Sub RefreshCaptions()
-        If GetBarLengthLabel() IsNot Nothing Then GetBarLengthLabel().Text = Translation.Translate(StringTable.TotalCapacityCaptionKey()) & StringTable.Separator() & RegistrySettings.TotalCapacity & StringTable.UnitSuffix()
-        If GetKerfLabel() IsNot Nothing Then GetKerfLabel().Text = Translation.Translate(StringTable.MinimumGapCaptionKey()) & StringTable.Separator() & RegistrySettings.MinimumGap & StringTable.UnitSuffix()
+        If GetBarLengthLabel() IsNot Nothing Then GetBarLengthLabel().Text = Translation.Translate(StringTable.TotalCapacityCaptionKey()) & StringTable.Separator() & RegistrySettings.BarLength & StringTable.UnitSuffix()
+        If GetKerfLabel() IsNot Nothing Then GetKerfLabel().Text = Translation.Translate(StringTable.MinimumGapCaptionKey()) & StringTable.Separator() & RegistrySettings.Kerf & StringTable.UnitSuffix()
         ' Text is set before fitting because fitting measures the current text.
         FitTitleFonts()
         FitLabelFonts()
-        If GetMinWasteLabel() IsNot Nothing Then GetMinWasteLabel().Text = Translation.Translate(StringTable.ChunkSizeCaptionKey()) & StringTable.Separator() & RegistrySettings.ChunkSize & StringTable.UnitSuffix()
+        If GetMinWasteLabel() IsNot Nothing Then GetMinWasteLabel().Text = Translation.Translate(StringTable.ChunkSizeCaptionKey()) & StringTable.Separator() & RegistrySettings.MinimumRemnant & StringTable.UnitSuffix()
     End Sub
 
     ''' <summary>เรียกใช้งาน แอพ ที่ติดตั้งในเครื่อง เพื่อเปิดไฟล์.</summary>
@@ -297,7 +297,7 @@ Partial Public Class MainForm
         entry.Index = GetKerf()
         entry.Level = _highlightedBars
         entry.Code = If(_discountAmount > 0, FormatEndTrimText(), StringTable.EmptyValue())
-        entry.Total = RegistrySettings.ChunkSize
+        entry.Total = RegistrySettings.MinimumRemnant
         entry.Items = rows
         entry.Ratio = ParseDouble(LblYield.Text)
         entry.Size = ParseLong(LblWaste.Text)
@@ -384,8 +384,8 @@ Partial Public Class MainForm
 
         ' The used length is divided by 1000 for display, so 14400 shows as 14.4 in the given format.
         Dim result As String = (totals.UsedLength / 1000).ToString(StringTable.GetCachedString4221()) & StringTable.GetCachedString4237()
-        ' The started metres are added only when UseDarkTheme is set.
-        If RegistrySettings.UseDarkTheme Then result &= StringTable.GetCachedString4168() & totals.StartedMetres.ToString() & StringTable.GetCachedString4238()
+        ' The started metres are added only when ShowStartedMetres is set.
+        If RegistrySettings.ShowStartedMetres Then result &= StringTable.GetCachedString4168() & totals.StartedMetres.ToString() & StringTable.GetCachedString4238()
 
         Return result
     End Function
@@ -395,7 +395,7 @@ Partial Public Class MainForm
         Dim totals = ComputeTotals()
 
         Dim usedLengthText As String = (totals.UsedLength / 1000).ToString(StringTable.GetCachedString4221())
-        If RegistrySettings.UseDarkTheme Then Return String.Format(Translation.Translate(StringTable.TotalWithTimeFormatKey()), usedLengthText, totals.StartedMetres)
+        If RegistrySettings.ShowStartedMetres Then Return String.Format(Translation.Translate(StringTable.TotalWithTimeFormatKey()), usedLengthText, totals.StartedMetres)
         Return String.Format(Translation.Translate(StringTable.TotalFormatKey()), usedLengthText)
     End Function
 

@@ -141,11 +141,11 @@ Partial Public Class MainForm
     Private Sub ApplyTutorialSettings()
         ' The old values are saved only when they differ from the sample values. A second call
         ' therefore never overwrites the user's originals with 6000/6/0.
-        If RegistrySettings.TotalCapacity <> 6000 OrElse RegistrySettings.MinimumGap <> 6 OrElse RegistrySettings.ExtraSlots <> 0 Then
-            _resultTriple = Tuple.Create(RegistrySettings.TotalCapacity, RegistrySettings.MinimumGap, RegistrySettings.ExtraSlots)
-            RegistrySettings.TotalCapacity = 6000
-            RegistrySettings.MinimumGap = 6
-            RegistrySettings.ExtraSlots = 0
+        If RegistrySettings.BarLength <> 6000 OrElse RegistrySettings.Kerf <> 6 OrElse RegistrySettings.EndTrim <> 0 Then
+            _resultTriple = Tuple.Create(RegistrySettings.BarLength, RegistrySettings.Kerf, RegistrySettings.EndTrim)
+            RegistrySettings.BarLength = 6000
+            RegistrySettings.Kerf = 6
+            RegistrySettings.EndTrim = 0
         End If
 
         ClearAll()
@@ -169,10 +169,10 @@ Partial Public Class MainForm
             ' The saved values are restored only if the sample values are still in place. If the
             ' user changed settings during the tour, those changes are kept, and the saved triple
             ' is dropped either way.
-            If RegistrySettings.TotalCapacity = 6000 AndAlso RegistrySettings.MinimumGap = 6 AndAlso RegistrySettings.ExtraSlots = 0 Then
-                RegistrySettings.TotalCapacity = _resultTriple.Item1
-                RegistrySettings.MinimumGap = _resultTriple.Item2
-                RegistrySettings.ExtraSlots = _resultTriple.Item3
+            If RegistrySettings.BarLength = 6000 AndAlso RegistrySettings.Kerf = 6 AndAlso RegistrySettings.EndTrim = 0 Then
+                RegistrySettings.BarLength = _resultTriple.Item1
+                RegistrySettings.Kerf = _resultTriple.Item2
+                RegistrySettings.EndTrim = _resultTriple.Item3
                 RegistrySettings.SaveSettings()
             End If
 

@@ -8,18 +8,18 @@ Friend Class OptionsForm
         InitializeComponent()
         Translation.TranslateControl(Me)
 
-        LengthBox.Text = RegistrySettings.TotalCapacity.ToString()
-        KerfBox.Text = RegistrySettings.MinimumGap.ToString()
-        MinBox.Text = RegistrySettings.ChunkSize.ToString()
-        TrimBox.Text = RegistrySettings.ExtraSlots.ToString()
+        LengthBox.Text = RegistrySettings.BarLength.ToString()
+        KerfBox.Text = RegistrySettings.Kerf.ToString()
+        MinBox.Text = RegistrySettings.MinimumRemnant.ToString()
+        TrimBox.Text = RegistrySettings.EndTrim.ToString()
 
         Dim t As New ToolTip()
         t.SetToolTip(TrimBox, Translation.Translate("slOptionsHints"))
         t.SetToolTip(TrimLabel, Translation.Translate("slOptionsHints"))
 
-        SmallestWasteRadio.Checked = Not RegistrySettings.ShowPreview
-        LargestDimensionsRadio.Checked = RegistrySettings.ShowPreview
-        SortByWasteCheck.Checked = RegistrySettings.ShowNotifications
+        SmallestWasteRadio.Checked = Not RegistrySettings.LargestDimensionsFirst
+        LargestDimensionsRadio.Checked = RegistrySettings.LargestDimensionsFirst
+        SortByWasteCheck.Checked = RegistrySettings.SortByWaste
 
         ' This checkbox is built here rather than in the designer and sits 28 pixels below
         ' SortByWasteCheck.
@@ -28,7 +28,7 @@ Friend Class OptionsForm
         rtlOpacity.Location = New Point(SortByWasteCheck.Left, SortByWasteCheck.Top + 28)
         rtlOpacity.TabIndex = SortByWasteCheck.TabIndex
         rtlOpacity.Text = Translation.Translate("slOptionsRtl")
-        rtlOpacity.Checked = RegistrySettings.UseDarkTheme
+        rtlOpacity.Checked = RegistrySettings.ShowStartedMetres
         rtlOpacity.UseVisualStyleBackColor = True
         rtl = rtlOpacity
 
@@ -91,14 +91,14 @@ Friend Class OptionsForm
             Return
         End If
 
-        RegistrySettings.TotalCapacity = newLength
-        RegistrySettings.ExtraSlots = newTrim
-        RegistrySettings.MinimumGap = newKerf
-        RegistrySettings.ChunkSize = newMin
+        RegistrySettings.BarLength = newLength
+        RegistrySettings.EndTrim = newTrim
+        RegistrySettings.Kerf = newKerf
+        RegistrySettings.MinimumRemnant = newMin
 
-        RegistrySettings.ShowPreview = LargestDimensionsRadio.Checked
-        RegistrySettings.ShowNotifications = SortByWasteCheck.Checked
-        RegistrySettings.UseDarkTheme = rtl.Checked
+        RegistrySettings.LargestDimensionsFirst = LargestDimensionsRadio.Checked
+        RegistrySettings.SortByWaste = SortByWasteCheck.Checked
+        RegistrySettings.ShowStartedMetres = rtl.Checked
     End Sub
 
     Private Sub invalid(ByVal box As TextBox, ByVal message As String)

@@ -691,8 +691,8 @@ Friend NotInheritable Class PackSolver
 
   Dim ordered As IEnumerable(Of Record) = merged.Values.AsEnumerable()
 
-  ' Bars are sorted by leftover only when RegistrySettings.ShowNotifications is set.
-  If RegistrySettings.ShowNotifications Then
+  ' Bars are sorted by leftover only when RegistrySettings.SortByWaste is set.
+  If RegistrySettings.SortByWaste Then
    ordered = ordered.OrderBy(Function(bin) bin.GetOrdinal())
   End If
 

@@ -25,8 +25,8 @@ Friend Module PlaylistStore
   ''' </summary>
   Friend ReadOnly Property Folder As String
     Get
-      If Not String.IsNullOrWhiteSpace(RegistrySettings.LastSavedPath) Then
-        Return RegistrySettings.LastSavedPath
+      If Not String.IsNullOrWhiteSpace(RegistrySettings.LibraryFolder) Then
+        Return RegistrySettings.LibraryFolder
       End If
 
       Return PlaylistStore.DefaultFolder
@@ -35,7 +35,7 @@ Friend Module PlaylistStore
 
   Friend ReadOnly Property HasFolderOverride As Boolean
     Get
-      Return Not String.IsNullOrWhiteSpace(RegistrySettings.LastSavedPath)
+      Return Not String.IsNullOrWhiteSpace(RegistrySettings.LibraryFolder)
     End Get
   End Property
 

@@ -11,7 +11,7 @@ Friend NotInheritable Class ProcessingRequest
     ''' OperationCanceledException.
     ''' </summary>
     Public Function Build() As Node
-        Return PackSolver.Solve(State.SelectedIds, State.TotalCount - State.SkippedCount, State.Offset, Level, RegistrySettings.ShowPreview, Items, State.Progress,
+        Return PackSolver.Solve(State.SelectedIds, State.TotalCount - State.SkippedCount, State.Offset, Level, RegistrySettings.LargestDimensionsFirst, Items, State.Progress,
                                 Function() State.CancelSource IsNot Nothing AndAlso State.CancelSource.IsCancellationRequested)
     End Function
 End Class

@@ -194,9 +194,9 @@ Namespace Global.App2
             Application.SetCompatibleTextRenderingDefault(False)
             CrashReporter.RegisterExceptionHandlers()
             RegistrySettings.LoadSettings()
-            ' When StartMinimized is set the agreement is skipped. Declining ends the program
+            ' When SkipAgreementAtStart is set the agreement is skipped. Declining ends the program
             ' before the main form is created.
-            If Not RegistrySettings.StartMinimized Then
+            If Not RegistrySettings.SkipAgreementAtStart Then
                 Using agreementForm = New LicenseAgreementForm()
                     If agreementForm.ShowDialog() <> DialogResult.OK Then Return
                 End Using

@@ -5,54 +5,54 @@ Module RegistrySettings
     Private Const SettingsKeyPath As String = "Software\DRARILIX\pipe-tunes\nastavenia"
     Private Const LegacyKeyPath As String = "Software\VB and VBA Program Settings\Optimalizacia\nastavenia"
 
-    Friend ChunkSize As Integer = 200
-    Friend ExtraSlots As Integer = 0
-    Friend MinimumGap As Integer = 6
-    Friend TotalCapacity As Integer = 6000
-    Friend ShowPreview As Boolean = True
-    Friend ShowNotifications As Boolean = True
-    Friend UseDarkTheme As Boolean = False
+    Friend MinimumRemnant As Integer = 200
+    Friend EndTrim As Integer = 0
+    Friend Kerf As Integer = 6
+    Friend BarLength As Integer = 6000
+    Friend LargestDimensionsFirst As Boolean = True
+    Friend SortByWaste As Boolean = True
+    Friend ShowStartedMetres As Boolean = False
     Friend LanguageCode As String = Text.StringTable.aG()
-    Friend DefaultTextValue As String = Text.StringTable.u()
-    Friend StartMinimized As Boolean = False
-    Friend PendingUpdate As String = Text.StringTable.u()
+    Friend CurrentFilePath As String = Text.StringTable.u()
+    Friend SkipAgreementAtStart As Boolean = False
+    Friend ChosenListPath As String = Text.StringTable.u()
     Friend PendingPath As String = Text.StringTable.u()
-    Friend LastSavedPath As String = Text.StringTable.u()
+    Friend LibraryFolder As String = Text.StringTable.u()
     Friend RecentItems As New List(Of String)()
     Private ReadOnly ValidLanguageCodes As String() = {Text.StringTable.aG(), Text.StringTable.ag2(), Text.StringTable.aH(), Text.StringTable.ah2(), Text.StringTable.aI(), Text.StringTable.ai2(),
         Text.StringTable.aJ(), Text.StringTable.aj2()}
 
     Friend Sub LoadSettings()
-        ' Opened writable, so the pending-update value below can be deleted.
-        Using Optimalizacia As RegistryKey = Registry.CurrentUser.OpenSubKey(Text.StringTable.aC(), True)
-            If Optimalizacia Is Nothing Then
+        ' Opened writable, so the chosen list's stored value below can be deleted.
+        Using settingsKey As RegistryKey = Registry.CurrentUser.OpenSubKey(Text.StringTable.aC(), True)
+            If settingsKey Is Nothing Then
                 LoadLegacySettings()
                 Return
             End If
 
-            ChunkSize = ReadInt(Optimalizacia, Text.StringTable.aK(), ChunkSize)
-            ExtraSlots = ReadInt(Optimalizacia, Text.StringTable.ak2(), ExtraSlots)
-            MinimumGap = ReadInt(Optimalizacia, Text.StringTable.aL(), MinimumGap)
-            TotalCapacity = ReadInt(Optimalizacia, Text.StringTable.al2(), TotalCapacity)
-            ShowPreview = ReadInt(Optimalizacia, Text.StringTable.aM(), If(ShowPreview, 1, 0)) <> 0
-            ShowNotifications = ReadInt(Optimalizacia, Text.StringTable.am2(), If(ShowNotifications, 1, 0)) <> 0
-            ' A missing value turns the dark theme off, rather than keeping the current field as
+            MinimumRemnant = ReadInt(settingsKey, Text.StringTable.aK(), MinimumRemnant)
+            EndTrim = ReadInt(settingsKey, Text.StringTable.ak2(), EndTrim)
+            Kerf = ReadInt(settingsKey, Text.StringTable.aL(), Kerf)
+            BarLength = ReadInt(settingsKey, Text.StringTable.al2(), BarLength)
+            LargestDimensionsFirst = ReadInt(settingsKey, Text.StringTable.aM(), If(LargestDimensionsFirst, 1, 0)) <> 0
+            SortByWaste = ReadInt(settingsKey, Text.StringTable.am2(), If(SortByWaste, 1, 0)) <> 0
+            ' A missing value turns the started metres off, rather than keeping the current field as
             ' the other flags do.
-            UseDarkTheme = ReadInt(Optimalizacia, Text.StringTable.aN(), 0) <> 0
+            ShowStartedMetres = ReadInt(settingsKey, Text.StringTable.aN(), 0) <> 0
             ' The code is trimmed and lowercased before the check. An unknown code falls back to
             ' the first entry of ValidLanguageCodes.
-            LanguageCode = Convert.ToString(Optimalizacia.GetValue(Text.StringTable.an2(), LanguageCode)).Trim().ToLowerInvariant()
+            LanguageCode = Convert.ToString(settingsKey.GetValue(Text.StringTable.an2(), LanguageCode)).Trim().ToLowerInvariant()
             If Not ValidLanguageCodes.Contains(LanguageCode) Then
                 LanguageCode = Text.StringTable.aG()
             End If
             ' Only exactly 1 counts as on here, while the other flags treat any nonzero value as
             ' on.
-            StartMinimized = Convert.ToInt32(Optimalizacia.GetValue(Text.StringTable.aO(), 0)) = 1
-            LastSavedPath = Convert.ToString(Optimalizacia.GetValue(Text.StringTable.ao2(), Text.StringTable.u())).Trim()
+            SkipAgreementAtStart = Convert.ToInt32(settingsKey.GetValue(Text.StringTable.aO(), 0)) = 1
+            LibraryFolder = Convert.ToString(settingsKey.GetValue(Text.StringTable.ao2(), Text.StringTable.u())).Trim()
             RecentItems.Clear()
             ' A value stored as anything but a string array gives Nothing, and the list then stays
             ' empty.
-            Dim storedItems As String() = TryCast(Optimalizacia.GetValue(Text.StringTable.aP()), String())
+            Dim storedItems As String() = TryCast(settingsKey.GetValue(Text.StringTable.aP()), String())
             If storedItems IsNot Nothing Then
                 For Each storedItem As String In storedItems
                     ' Blank entries are skipped and at most MaxRecentItems are kept. Stored
@@ -63,22 +63,22 @@ Module RegistrySettings
                 Next
             End If
 
-            ' Order matters: TotalCapacity is clamped first because the checks on MinimumGap,
-            ' ChunkSize and ExtraSlots compare against it. For example, a stored TotalCapacity of
-            ' 0 becomes 6000, and a MinimumGap of 6 then passes.
-            If TotalCapacity <= 0 OrElse TotalCapacity > 100000 Then TotalCapacity = 6000
-            If MinimumGap < 0 OrElse MinimumGap > 100 OrElse MinimumGap >= TotalCapacity Then MinimumGap = 6
-            If ChunkSize < 0 OrElse ChunkSize >= TotalCapacity Then ChunkSize = 200
-            ' The sum with MinimumGap is only checked when ExtraSlots is above 0, because
+            ' Order matters: BarLength is clamped first because the checks on Kerf,
+            ' MinimumRemnant and EndTrim compare against it. For example, a stored BarLength of
+            ' 0 becomes 6000, and a Kerf of 6 then passes.
+            If BarLength <= 0 OrElse BarLength > 100000 Then BarLength = 6000
+            If Kerf < 0 OrElse Kerf > 100 OrElse Kerf >= BarLength Then Kerf = 6
+            If MinimumRemnant < 0 OrElse MinimumRemnant >= BarLength Then MinimumRemnant = 200
+            ' The sum with Kerf is only checked when EndTrim is above 0, because
             ' GetReservedSize reserves nothing at 0. After this step GetAvailableSize stays
             ' positive.
-            If ExtraSlots < 0 OrElse ExtraSlots > 1000 OrElse (ExtraSlots > 0 AndAlso ExtraSlots + MinimumGap >= TotalCapacity) Then ExtraSlots = 0
+            If EndTrim < 0 OrElse EndTrim > 1000 OrElse (EndTrim > 0 AndAlso EndTrim + Kerf >= BarLength) Then EndTrim = 0
 
-            ' The pending update is dropped on every load. DeleteValue with False ignores a
+            ' The chosen list is dropped on every load. DeleteValue with False ignores a
             ' missing value, and any other failure is swallowed so loading still completes.
-            PendingUpdate = Text.StringTable.u()
+            ChosenListPath = Text.StringTable.u()
             Try
-                Optimalizacia.DeleteValue(Text.StringTable.ap2(), False)
+                settingsKey.DeleteValue(Text.StringTable.ap2(), False)
             Catch
             End Try
         End Using
@@ -90,92 +90,88 @@ Module RegistrySettings
     ''' </summary>
     Private Sub LoadLegacySettings()
         Try
-            Using Optimalizacia As RegistryKey = Registry.CurrentUser.OpenSubKey(Text.StringTable.aQ2())
-                If Optimalizacia Is Nothing Then Return
+            Using settingsKey As RegistryKey = Registry.CurrentUser.OpenSubKey(Text.StringTable.aQ2())
+                If settingsKey Is Nothing Then Return
 
-                TotalCapacity = ReadInt(Optimalizacia, Text.StringTable.al2(), TotalCapacity)
-                MinimumGap = ReadInt(Optimalizacia, Text.StringTable.aL(), MinimumGap)
-                ChunkSize = ReadInt(Optimalizacia, Text.StringTable.aK(), ChunkSize)
-                ShowPreview = ReadInt(Optimalizacia, Text.StringTable.aM(), If(ShowPreview, 1, 0)) <> 0
-                ShowNotifications = ReadInt(Optimalizacia, Text.StringTable.am2(), If(ShowNotifications, 1, 0)) <> 0
+                BarLength = ReadInt(settingsKey, Text.StringTable.al2(), BarLength)
+                Kerf = ReadInt(settingsKey, Text.StringTable.aL(), Kerf)
+                MinimumRemnant = ReadInt(settingsKey, Text.StringTable.aK(), MinimumRemnant)
+                LargestDimensionsFirst = ReadInt(settingsKey, Text.StringTable.aM(), If(LargestDimensionsFirst, 1, 0)) <> 0
+                SortByWaste = ReadInt(settingsKey, Text.StringTable.am2(), If(SortByWaste, 1, 0)) <> 0
 
-                Dim var As String = Convert.ToString(Optimalizacia.GetValue(Text.StringTable.an2(), LanguageCode)).Trim().ToLowerInvariant()
+                Dim legacyCode As String = Convert.ToString(settingsKey.GetValue(Text.StringTable.an2(), LanguageCode)).Trim().ToLowerInvariant()
                 ' An invalid legacy code keeps the current LanguageCode instead of resetting it.
-                If ValidLanguageCodes.Contains(var) Then LanguageCode = var
+                If ValidLanguageCodes.Contains(legacyCode) Then LanguageCode = legacyCode
             End Using
 
-            If TotalCapacity <= 0 OrElse TotalCapacity > 100000 Then TotalCapacity = 6000
-            If MinimumGap < 0 OrElse MinimumGap > 100 OrElse MinimumGap >= TotalCapacity Then MinimumGap = 6
-            If ChunkSize < 0 OrElse ChunkSize >= TotalCapacity Then ChunkSize = 200
+            If BarLength <= 0 OrElse BarLength > 100000 Then BarLength = 6000
+            If Kerf < 0 OrElse Kerf > 100 OrElse Kerf >= BarLength Then Kerf = 6
+            If MinimumRemnant < 0 OrElse MinimumRemnant >= BarLength Then MinimumRemnant = 200
         Catch
         End Try
     End Sub
 
     Friend Sub SaveSettings()
-        Using Optimalizacia As RegistryKey = Registry.CurrentUser.CreateSubKey(Text.StringTable.aC())
-            Optimalizacia.SetValue(Text.StringTable.aK(), ChunkSize)
-            Optimalizacia.SetValue(Text.StringTable.ak2(), ExtraSlots)
-            Optimalizacia.SetValue(Text.StringTable.aL(), MinimumGap)
-            Optimalizacia.SetValue(Text.StringTable.al2(), TotalCapacity)
-            Optimalizacia.SetValue(Text.StringTable.aM(), If(ShowPreview, 1, 0))
-            Optimalizacia.SetValue(Text.StringTable.am2(), If(ShowNotifications, 1, 0))
-            Optimalizacia.SetValue(Text.StringTable.aN(), If(UseDarkTheme, 1, 0))
-            Optimalizacia.SetValue(Text.StringTable.an2(), LanguageCode)
-            Optimalizacia.SetValue(Text.StringTable.aO(), If(StartMinimized, 1, 0))
+        Using settingsKey As RegistryKey = Registry.CurrentUser.CreateSubKey(Text.StringTable.aC())
+            settingsKey.SetValue(Text.StringTable.aK(), MinimumRemnant)
+            settingsKey.SetValue(Text.StringTable.ak2(), EndTrim)
+            settingsKey.SetValue(Text.StringTable.aL(), Kerf)
+            settingsKey.SetValue(Text.StringTable.al2(), BarLength)
+            settingsKey.SetValue(Text.StringTable.aM(), If(LargestDimensionsFirst, 1, 0))
+            settingsKey.SetValue(Text.StringTable.am2(), If(SortByWaste, 1, 0))
+            settingsKey.SetValue(Text.StringTable.aN(), If(ShowStartedMetres, 1, 0))
+            settingsKey.SetValue(Text.StringTable.an2(), LanguageCode)
+            settingsKey.SetValue(Text.StringTable.aO(), If(SkipAgreementAtStart, 1, 0))
             ' SetValue does not accept Nothing, so an empty path is stored instead.
-            Optimalizacia.SetValue(Text.StringTable.ao2(), If(LastSavedPath, Text.StringTable.u()))
-            Optimalizacia.SetValue(Text.StringTable.aP(), RecentItems.ToArray(), RegistryValueKind.MultiString)
-            Optimalizacia.DeleteValue(Text.StringTable.ap2(), False)
+            settingsKey.SetValue(Text.StringTable.ao2(), If(LibraryFolder, Text.StringTable.u()))
+            settingsKey.SetValue(Text.StringTable.aP(), RecentItems.ToArray(), RegistryValueKind.MultiString)
+            settingsKey.DeleteValue(Text.StringTable.ap2(), False)
         End Using
     End Sub
 
     ''' <summary>
-    ''' Example: ExtraSlots 10 and MinimumGap 6 reserve 16, which leaves 5984 of 6000 available.
-    ''' With ExtraSlots 0 the gap is not reserved.
+    ''' Example: EndTrim 10 and Kerf 6 reserve 16, which leaves 5984 of 6000 available.
+    ''' With EndTrim 0 the kerf is not reserved.
     ''' </summary>
     Friend Function GetReservedSize() As Integer
-        If ExtraSlots <= 0 Then Return 0
-        Return ExtraSlots + MinimumGap
+        If EndTrim <= 0 Then Return 0
+        Return EndTrim + Kerf
     End Function
 
     Friend Function GetAvailableSize() As Integer
-        Return TotalCapacity - GetReservedSize()
+        Return BarLength - GetReservedSize()
     End Function
 
     ''' <summary>
     ''' Adding an item moves it to the front, removing case-insensitive duplicates, and keeps the
     ''' newest 8. Blank input returns without saving.
     ''' </summary>
-    Friend Sub AddRecentItem(n As String)
-        Dim BulkCteni = n
+    Friend Sub AddRecentItem(filePath As String)
+        If String.IsNullOrWhiteSpace(filePath) Then Return
 
-        If String.IsNullOrWhiteSpace(BulkCteni) Then Return
-
-        RecentItems.RemoveAll(Function(var) String.Equals(var, BulkCteni, StringComparison.OrdinalIgnoreCase))
-        RecentItems.Insert(0, BulkCteni)
+        RecentItems.RemoveAll(Function(item) String.Equals(item, filePath, StringComparison.OrdinalIgnoreCase))
+        RecentItems.Insert(0, filePath)
 
         If RecentItems.Count > MaxRecentItems Then RecentItems.RemoveRange(MaxRecentItems, RecentItems.Count - MaxRecentItems)
         SaveSettings()
     End Sub
 
-    Friend Sub RemoveRecentItem(n As String)
-        Dim BulkCteni = n
-
+    Friend Sub RemoveRecentItem(filePath As String)
         ' The settings are saved even when nothing matched.
-        RecentItems.RemoveAll(Function(var) String.Equals(var, BulkCteni, StringComparison.OrdinalIgnoreCase))
+        RecentItems.RemoveAll(Function(item) String.Equals(item, filePath, StringComparison.OrdinalIgnoreCase))
         SaveSettings()
     End Sub
 
     ''' <summary>
     ''' Both DWORD and numeric string values parse through ToString. A missing or unparsable value
-    ''' returns Cisla.
+    ''' returns defaultValue.
     ''' </summary>
-    Private Function ReadInt(Optimalizacia As RegistryKey, var As String, Cisla As Integer) As Integer
-        Dim Smycka As Object = Optimalizacia.GetValue(var)
+    Private Function ReadInt(settingsKey As RegistryKey, valueName As String, defaultValue As Integer) As Integer
+        Dim value As Object = settingsKey.GetValue(valueName)
 
-        If Smycka Is Nothing Then Return Cisla
+        If value Is Nothing Then Return defaultValue
         Dim parsed As Integer
-        If Integer.TryParse(Smycka.ToString(), parsed) Then Return parsed
-        Return Cisla
+        If Integer.TryParse(value.ToString(), parsed) Then Return parsed
+        Return defaultValue
     End Function
 End Module

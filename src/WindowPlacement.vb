@@ -3,7 +3,7 @@ Imports App.Text
 
 ''' <summary>
 ''' Dialog that manages the leftover stock library: the lists of PlaylistStore.Folder, the items of
-''' the selected list, the list chosen for the next optimisation (RegistrySettings.PendingUpdate),
+''' the selected list, the list chosen for the next optimisation (RegistrySettings.ChosenListPath),
 ''' the folder and printing. Every change goes to the files at once, so the dialog only closes
 ''' with OK.
 ''' </summary>
@@ -111,7 +111,7 @@ Friend Class WindowPlacement
         CancelButton = closeButton
 
         Translation.TranslateControl(Me)
-        ReloadLists(RegistrySettings.PendingUpdate)
+        ReloadLists(RegistrySettings.ChosenListPath)
         ' Placement runs on Shown, after the handle exists, and files that failed to load are
         ' reported once the dialog is visible.
         AddHandler Me.Shown, Sub(s, e)
@@ -150,7 +150,7 @@ Friend Class WindowPlacement
             If listLock Is Nothing Then Return False
             PlaylistStore.DeletePlaylist(stock)
         End Using
-        If String.Equals(RegistrySettings.PendingUpdate, stock.FilePath, StringComparison.OrdinalIgnoreCase) Then ChooseList(Nothing)
+        If String.Equals(RegistrySettings.ChosenListPath, stock.FilePath, StringComparison.OrdinalIgnoreCase) Then ChooseList(Nothing)
         Return True
     End Function
 
@@ -159,7 +159,7 @@ Friend Class WindowPlacement
     ''' exact comparison. Nothing chooses none.
     ''' </summary>
     Friend Shared Sub ChooseList(ByVal stock As Playlist)
-        RegistrySettings.PendingUpdate = If(stock Is Nothing, StringTable.u(), stock.FilePath)
+        RegistrySettings.ChosenListPath = If(stock Is Nothing, StringTable.u(), stock.FilePath)
     End Sub
 
     Private Sub ChooseAndShow(ByVal stock As Playlist)
@@ -212,7 +212,7 @@ Friend Class WindowPlacement
             button.Enabled = _itemGrid.Rows.Count > 0
         Next
 
-        Dim chosen As Playlist = _listBox.Items.OfType(Of Playlist)().FirstOrDefault(Function(p) p.FilePath = RegistrySettings.PendingUpdate)
+        Dim chosen As Playlist = _listBox.Items.OfType(Of Playlist)().FirstOrDefault(Function(p) p.FilePath = RegistrySettings.ChosenListPath)
         _chosenLabel.Text = Translation.Translate(StringTable.GetLibraryChosenLabel()) & StringTable.GetSeparator() &
             If(chosen Is Nothing, Translation.Translate(StringTable.GetLibraryNoneChosenText()), chosen.DisplayName)
     End Sub
@@ -332,11 +332,11 @@ Friend Class WindowPlacement
     ''' follows its copy.
     ''' </summary>
     Private Sub FolderClick(ByVal sender As Object, ByVal e As EventArgs)
-        Using dialog As New FolderChoiceDialog(RegistrySettings.LastSavedPath)
+        Using dialog As New FolderChoiceDialog(RegistrySettings.LibraryFolder)
             If dialog.ShowDialog(Me) <> DialogResult.OK Then Return
             Dim oldFolder As String = PlaylistStore.Folder
             Dim newFolder As String = If(String.IsNullOrWhiteSpace(dialog.SelectedPath), PlaylistStore.DefaultFolder, dialog.SelectedPath)
-            Dim chosen As String = RegistrySettings.PendingUpdate
+            Dim chosen As String = RegistrySettings.ChosenListPath
             Try
                 Directory.CreateDirectory(newFolder)
                 If Not String.Equals(IO.Path.GetFullPath(oldFolder), IO.Path.GetFullPath(newFolder), StringComparison.OrdinalIgnoreCase) Then
@@ -346,7 +346,7 @@ Friend Class WindowPlacement
                             Dim newFile As String = IO.Path.Combine(newFolder, IO.Path.GetFileName(oldFile))
                             If File.Exists(newFile) Then Continue For
                             File.Copy(oldFile, newFile)
-                            If String.Equals(oldFile, RegistrySettings.PendingUpdate, StringComparison.OrdinalIgnoreCase) Then chosen = newFile
+                            If String.Equals(oldFile, RegistrySettings.ChosenListPath, StringComparison.OrdinalIgnoreCase) Then chosen = newFile
                         Next
                     End If
                 End If
@@ -354,8 +354,8 @@ Friend Class WindowPlacement
                 MessageBox.Show(Me, ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return
             End Try
-            RegistrySettings.LastSavedPath = dialog.SelectedPath
-            RegistrySettings.PendingUpdate = chosen
+            RegistrySettings.LibraryFolder = dialog.SelectedPath
+            RegistrySettings.ChosenListPath = chosen
             ReloadLists(chosen)
         End Using
     End Sub

@@ -7,17 +7,17 @@ Public Class LibraryTests
     Implements IDisposable
 
     Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-    Private ReadOnly _oldFolder As String = RegistrySettings.LastSavedPath
-    Private ReadOnly _oldChoice As String = RegistrySettings.PendingUpdate
+    Private ReadOnly _oldFolder As String = RegistrySettings.LibraryFolder
+    Private ReadOnly _oldChoice As String = RegistrySettings.ChosenListPath
 
     Public Sub New()
         Directory.CreateDirectory(_folder)
-        RegistrySettings.LastSavedPath = _folder
+        RegistrySettings.LibraryFolder = _folder
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        RegistrySettings.LastSavedPath = _oldFolder
-        RegistrySettings.PendingUpdate = _oldChoice
+        RegistrySettings.LibraryFolder = _oldFolder
+        RegistrySettings.ChosenListPath = _oldChoice
         Directory.Delete(_folder, True)
     End Sub
 
@@ -89,14 +89,14 @@ Public Class LibraryTests
         WindowPlacement.ChooseList(PlaylistStore.LoadAll().Single(Function(p) p.Title = "second"))
 
         ' The look-up RunOptimisationAsync makes to fill ProcessingRequest.Items.
-        Assert.True(File.Exists(RegistrySettings.PendingUpdate))
-        Dim chosen = PlaylistStore.LoadAll().FirstOrDefault(Function(entry) entry.FilePath = RegistrySettings.PendingUpdate)
+        Assert.True(File.Exists(RegistrySettings.ChosenListPath))
+        Dim chosen = PlaylistStore.LoadAll().FirstOrDefault(Function(entry) entry.FilePath = RegistrySettings.ChosenListPath)
         Assert.Equal({2500, 3100}, chosen.Items.Select(Function(i) i.Length))
 
         ' Deleting the chosen list chooses none.
         Dim holder As HistoryEntry = Nothing
         Assert.True(WindowPlacement.DeleteList(chosen, holder))
-        Assert.True(String.IsNullOrWhiteSpace(RegistrySettings.PendingUpdate))
+        Assert.True(String.IsNullOrWhiteSpace(RegistrySettings.ChosenListPath))
     End Sub
 
     <Fact>

@@ -52,8 +52,8 @@ Friend Module MainWindowHost
 
         Private ReadOnly _values As New Dictionary(Of String, Tuple(Of Object, RegistryValueKind))
         Private ReadOnly _recent As New List(Of String)(App.RegistrySettings.RecentItems)
-        Private ReadOnly _startMinimized As Boolean = App.RegistrySettings.StartMinimized
-        Private ReadOnly _fileName As String = App.RegistrySettings.DefaultTextValue
+        Private ReadOnly _skipAgreementAtStart As Boolean = App.RegistrySettings.SkipAgreementAtStart
+        Private ReadOnly _fileName As String = App.RegistrySettings.CurrentFilePath
 
         Friend Sub New()
             Using key = Registry.CurrentUser.OpenSubKey(App.Text.StringTable.aC())
@@ -67,8 +67,8 @@ Friend Module MainWindowHost
         Public Sub Dispose() Implements IDisposable.Dispose
             App.RegistrySettings.RecentItems.Clear()
             App.RegistrySettings.RecentItems.AddRange(_recent)
-            App.RegistrySettings.StartMinimized = _startMinimized
-            App.RegistrySettings.DefaultTextValue = _fileName
+            App.RegistrySettings.SkipAgreementAtStart = _skipAgreementAtStart
+            App.RegistrySettings.CurrentFilePath = _fileName
             Using key = Registry.CurrentUser.CreateSubKey(App.Text.StringTable.aC())
                 For Each name In key.GetValueNames()
                     If Not _values.ContainsKey(name) Then key.DeleteValue(name, False)

@@ -15,7 +15,7 @@ Public Class MainWindowTests
             [Call](form, "OnGridRowsChanged")
             Assert.True(CBool(Field(form, "_isDirty")))
 
-            App.RegistrySettings.DefaultTextValue = file
+            App.RegistrySettings.CurrentFilePath = file
             Assert.True(CBool([Call](form, "SaveFile", False)))
             Assert.False(CBool(Field(form, "_isDirty")))
             ' Nothing is asked for a saved list, so New, Open and closing go ahead.
@@ -186,18 +186,18 @@ Public Class MainWindowTests
     Public Sub TheStartupOptionIsKeptInTheSettings()
         Using snapshot As New SettingsSnapshot(), form = Create()
             Dim item = form.GetSettingsMenuItem().DropDownItems.OfType(Of ToolStripMenuItem)().Single(Function(i) i.CheckOnClick)
-            Dim before = App.RegistrySettings.StartMinimized
+            Dim before = App.RegistrySettings.SkipAgreementAtStart
             item.PerformClick()
-            Assert.Equal(Not before, App.RegistrySettings.StartMinimized)
-            App.RegistrySettings.StartMinimized = before
+            Assert.Equal(Not before, App.RegistrySettings.SkipAgreementAtStart)
+            App.RegistrySettings.SkipAgreementAtStart = before
             App.RegistrySettings.LoadSettings()
-            Assert.Equal(Not before, App.RegistrySettings.StartMinimized)
+            Assert.Equal(Not before, App.RegistrySettings.SkipAgreementAtStart)
         End Using
     End Sub
 
     <Fact>
     Public Sub TheOlderVersionsSettingsAreReadWhenOnlyTheirKeyExists()
-        Dim saved = (App.RegistrySettings.TotalCapacity, App.RegistrySettings.MinimumGap)
+        Dim saved = (App.RegistrySettings.BarLength, App.RegistrySettings.Kerf)
         Dim legacyPath = CStr(GetType(App.RegistrySettings).GetField("LegacyKeyPath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
         Using snapshot As New SettingsSnapshot()
             Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(StringTable.aC(), False)
@@ -207,11 +207,11 @@ Public Class MainWindowTests
             End Using
             Try
                 App.RegistrySettings.LoadSettings()
-                Assert.Equal((7000, 5), (App.RegistrySettings.TotalCapacity, App.RegistrySettings.MinimumGap))
+                Assert.Equal((7000, 5), (App.RegistrySettings.BarLength, App.RegistrySettings.Kerf))
             Finally
                 Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(legacyPath, False)
-                App.RegistrySettings.TotalCapacity = saved.Item1
-                App.RegistrySettings.MinimumGap = saved.Item2
+                App.RegistrySettings.BarLength = saved.Item1
+                App.RegistrySettings.Kerf = saved.Item2
             End Try
         End Using
     End Sub

@@ -4,19 +4,19 @@ Public Class RemnantsTests
     Implements IDisposable
 
     Private ReadOnly _folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "remnants-" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly _savedFolder As String = RegistrySettings.LastSavedPath
+    Private ReadOnly _savedFolder As String = RegistrySettings.LibraryFolder
     Private ReadOnly _list As String
 
     Public Sub New()
         IO.Directory.CreateDirectory(_folder)
-        RegistrySettings.LastSavedPath = _folder
+        RegistrySettings.LibraryFolder = _folder
         _list = IO.Path.Combine(_folder, "stock.xml")
         PlaylistStore.SavePlaylist(New Playlist With {.FilePath = _list, .Title = "t", .Items = New List(Of StockItem) From {
             New StockItem With {.Length = 2500, .Quantity = 1}, New StockItem With {.Length = 1800, .Quantity = 1}}})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        RegistrySettings.LastSavedPath = _savedFolder
+        RegistrySettings.LibraryFolder = _savedFolder
         IO.Directory.Delete(_folder, True)
     End Sub
 

@@ -6,25 +6,25 @@ Public Class StringFormsTests
     <Fact>
     Public Sub SettingsRoundTripEachOnItsOwnValueName()
         RegistrySettings.LoadSettings()
-        Dim saved = (RegistrySettings.TotalCapacity, RegistrySettings.MinimumGap, RegistrySettings.ChunkSize, RegistrySettings.ExtraSlots,
-                     RegistrySettings.ShowPreview, RegistrySettings.LanguageCode, RegistrySettings.StartMinimized, RegistrySettings.LastSavedPath)
+        Dim saved = (RegistrySettings.BarLength, RegistrySettings.Kerf, RegistrySettings.MinimumRemnant, RegistrySettings.EndTrim,
+                     RegistrySettings.LargestDimensionsFirst, RegistrySettings.LanguageCode, RegistrySettings.SkipAgreementAtStart, RegistrySettings.LibraryFolder)
         Try
-            RegistrySettings.TotalCapacity = 7010 : RegistrySettings.MinimumGap = 4 : RegistrySettings.ChunkSize = 301 : RegistrySettings.ExtraSlots = 12
-            RegistrySettings.ShowPreview = Not saved.Item5 : RegistrySettings.LanguageCode = App.Text.StringTable.aJ()
-            RegistrySettings.StartMinimized = Not saved.Item7 : RegistrySettings.LastSavedPath = "/tmp/library"
+            RegistrySettings.BarLength = 7010 : RegistrySettings.Kerf = 4 : RegistrySettings.MinimumRemnant = 301 : RegistrySettings.EndTrim = 12
+            RegistrySettings.LargestDimensionsFirst = Not saved.Item5 : RegistrySettings.LanguageCode = App.Text.StringTable.aJ()
+            RegistrySettings.SkipAgreementAtStart = Not saved.Item7 : RegistrySettings.LibraryFolder = "/tmp/library"
             RegistrySettings.SaveSettings()
-            RegistrySettings.TotalCapacity = 1 : RegistrySettings.MinimumGap = 1 : RegistrySettings.ChunkSize = 1 : RegistrySettings.ExtraSlots = 1
-            RegistrySettings.LanguageCode = Nothing : RegistrySettings.LastSavedPath = Nothing
+            RegistrySettings.BarLength = 1 : RegistrySettings.Kerf = 1 : RegistrySettings.MinimumRemnant = 1 : RegistrySettings.EndTrim = 1
+            RegistrySettings.LanguageCode = Nothing : RegistrySettings.LibraryFolder = Nothing
             RegistrySettings.LoadSettings()
-            Assert.Equal((7010, 4, 301, 12), (RegistrySettings.TotalCapacity, RegistrySettings.MinimumGap, RegistrySettings.ChunkSize, RegistrySettings.ExtraSlots))
-            Assert.Equal(Not saved.Item5, RegistrySettings.ShowPreview)
+            Assert.Equal((7010, 4, 301, 12), (RegistrySettings.BarLength, RegistrySettings.Kerf, RegistrySettings.MinimumRemnant, RegistrySettings.EndTrim))
+            Assert.Equal(Not saved.Item5, RegistrySettings.LargestDimensionsFirst)
             Assert.Equal(App.Text.StringTable.aJ(), RegistrySettings.LanguageCode)
-            Assert.Equal(Not saved.Item7, RegistrySettings.StartMinimized)
-            Assert.Equal("/tmp/library", RegistrySettings.LastSavedPath)
+            Assert.Equal(Not saved.Item7, RegistrySettings.SkipAgreementAtStart)
+            Assert.Equal("/tmp/library", RegistrySettings.LibraryFolder)
         Finally
-            RegistrySettings.TotalCapacity = saved.Item1 : RegistrySettings.MinimumGap = saved.Item2 : RegistrySettings.ChunkSize = saved.Item3
-            RegistrySettings.ExtraSlots = saved.Item4 : RegistrySettings.ShowPreview = saved.Item5 : RegistrySettings.LanguageCode = saved.Item6
-            RegistrySettings.StartMinimized = saved.Item7 : RegistrySettings.LastSavedPath = saved.Item8
+            RegistrySettings.BarLength = saved.Item1 : RegistrySettings.Kerf = saved.Item2 : RegistrySettings.MinimumRemnant = saved.Item3
+            RegistrySettings.EndTrim = saved.Item4 : RegistrySettings.LargestDimensionsFirst = saved.Item5 : RegistrySettings.LanguageCode = saved.Item6
+            RegistrySettings.SkipAgreementAtStart = saved.Item7 : RegistrySettings.LibraryFolder = saved.Item8
             RegistrySettings.SaveSettings()
         End Try
     End Sub
@@ -53,7 +53,7 @@ Public Class StringFormsTests
             form.TxtOrderNumber.Text = "A-17" : form.TxtName.Text = "Frame" : form.TxtColor.Text = "RAL 9016"
             MainWindowHost.Call(form, "AddRow", 2000, 3)
             MainWindowHost.Call(form, "AddRow", 700, 6)
-            RegistrySettings.DefaultTextValue = listPath
+            RegistrySettings.CurrentFilePath = listPath
             Assert.True(CBool(MainWindowHost.Call(form, "SaveFile", False)))
 
             Dim other = MainWindowHost.Create()
