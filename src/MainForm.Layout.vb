@@ -25,9 +25,9 @@ Partial Public Class MainForm
         mainTlp.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 44.0!))
         mainTlp.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 28.0!))
         tlp.Controls.Add(mainTlp, 0, 0)
-        mainTlp.Controls.Add(BuildNavigationGroup(), 0, 0)
-        mainTlp.Controls.Add(BuildDetailsGroup(), 1, 0)
-        mainTlp.Controls.Add(BuildActionsGroup(), 2, 0)
+        mainTlp.Controls.Add(BuildEvaluationGroup(), 0, 0)
+        mainTlp.Controls.Add(BuildOrderGroup(), 1, 0)
+        mainTlp.Controls.Add(BuildInputGroup(), 2, 0)
         Dim gbOut = New GroupBox With {.Text = StringTable.ResultGroupTitle(), .Dock = DockStyle.Fill, .Padding = New Padding(8, 12, 8, 8), .Font = New Font(StringTable.FontName(), 9, FontStyle.Bold)}
         ConfigureSummaryGrid()
         Me.GridResult.Font = New Font(StringTable.FontName(), 9)
@@ -72,7 +72,7 @@ Partial Public Class MainForm
         Me.Controls.Add(statusTlp)
     End Sub
 
-    Private Function BuildNavigationGroup() As Control
+    Private Function BuildEvaluationGroup() As Control
         Dim gb = New GroupBox With {.Text = StringTable.EvaluationGroupTitle(), .Dock = DockStyle.Fill, .Padding = New Padding(12, 28, 12, 12), .Font = New Font(StringTable.FontName(), 9, FontStyle.Bold)}
         Dim tlp = New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .RowCount = 6}
         tlp.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 62.0!))
@@ -94,7 +94,7 @@ Partial Public Class MainForm
         Return gb
     End Function
 
-    Private Function BuildDetailsGroup() As Control
+    Private Function BuildOrderGroup() As Control
         Dim gb = New GroupBox With {.Text = StringTable.OrderCaption(), .Dock = DockStyle.Fill, .Padding = New Padding(12, 28, 12, 12), .Font = New Font(StringTable.FontName(), 9, FontStyle.Bold)}
         Dim tlp = New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .RowCount = 4}
         tlp.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 92.0!))
@@ -106,18 +106,18 @@ Partial Public Class MainForm
         Me.AddTextRow(tlp, 0, StringTable.OrderCaption(), Me.TxtOrderNumber)
         Me.AddTextRow(tlp, 1, StringTable.NameCaption(), Me.TxtName)
         Me.AddTextRow(tlp, 2, StringTable.ColorCaption(), Me.TxtColor)
-        Dim folderPanel = New Panel With {.Dock = DockStyle.Fill, .Padding = New Padding(0, 2, 0, 2)}
+        Dim entryPanel = New Panel With {.Dock = DockStyle.Fill, .Padding = New Padding(0, 2, 0, 2)}
         ' Row 0 holds captions, row 1 holds dimension, quantity and Add, and row 2 holds only
         ' the remove button under Add.
-        Dim folderTlp = New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 3, .RowCount = 3}
-        folderTlp.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50.0!))
-        folderTlp.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 25.0!))
-        folderTlp.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 25.0!))
-        folderTlp.RowStyles.Add(New RowStyle(SizeType.Absolute, 20.0!))
-        folderTlp.RowStyles.Add(New RowStyle(SizeType.Absolute, 32.0!))
-        folderTlp.RowStyles.Add(New RowStyle(SizeType.Absolute, 32.0!))
-        folderTlp.Controls.Add(New Label With {.Text = StringTable.DimensionText(), .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.BottomLeft, .Font = New Font(StringTable.FontName(), 8.5!)}, 0, 0)
-        folderTlp.Controls.Add(New Label With {.Text = StringTable.QuantityText(), .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.BottomCenter, .Font = New Font(StringTable.FontName(), 8.5!)}, 1, 0)
+        Dim entryTlp = New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 3, .RowCount = 3}
+        entryTlp.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50.0!))
+        entryTlp.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 25.0!))
+        entryTlp.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 25.0!))
+        entryTlp.RowStyles.Add(New RowStyle(SizeType.Absolute, 20.0!))
+        entryTlp.RowStyles.Add(New RowStyle(SizeType.Absolute, 32.0!))
+        entryTlp.RowStyles.Add(New RowStyle(SizeType.Absolute, 32.0!))
+        entryTlp.Controls.Add(New Label With {.Text = StringTable.DimensionText(), .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.BottomLeft, .Font = New Font(StringTable.FontName(), 8.5!)}, 0, 0)
+        entryTlp.Controls.Add(New Label With {.Text = StringTable.QuantityText(), .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.BottomCenter, .Font = New Font(StringTable.FontName(), 8.5!)}, 1, 0)
         Me.TxtDimension.Dock = DockStyle.Fill
         Me.TxtQuantity.Dock = DockStyle.Fill
         Me.TxtDimension.Margin = New Padding(0, 3, 4, 3)
@@ -126,27 +126,27 @@ Partial Public Class MainForm
         Me.TxtQuantity.TextAlign = HorizontalAlignment.Center
         Me.TxtDimension.Font = New Font(StringTable.FontName(), 10)
         Me.TxtQuantity.Font = New Font(StringTable.FontName(), 10)
-        folderTlp.Controls.Add(Me.TxtDimension, 0, 1)
-        folderTlp.Controls.Add(Me.TxtQuantity, 1, 1)
+        entryTlp.Controls.Add(Me.TxtDimension, 0, 1)
+        entryTlp.Controls.Add(Me.TxtQuantity, 1, 1)
         Me.BtnAdd.Text = StringTable.AddText()
         Me.BtnAdd.Dock = DockStyle.Fill
         Me.BtnAdd.FlatStyle = FlatStyle.System
         AddHandler Me.BtnAdd.Click, AddressOf Me.AddEntryFromInputs
-        folderTlp.Controls.Add(Me.BtnAdd, 2, 1)
+        entryTlp.Controls.Add(Me.BtnAdd, 2, 1)
         ' Starts disabled because the grid has no selection yet. It shares DeleteSelectedRows
         ' with BtnRemove.
         Me.SaveButton = New Button With {.Name = StringTable.GetCachedString4205(), .Text = StringTable.RemoveText(), .Dock = DockStyle.Fill, .FlatStyle = FlatStyle.System, .Enabled = False, .MinimumSize = New Size(0, 28), .Margin = New Padding(0, 2, 4, 0)}
         AddHandler Me.SaveButton.Click, AddressOf Me.DeleteSelectedRows
-        folderTlp.Controls.Add(Me.SaveButton, 2, 2)
+        entryTlp.Controls.Add(Me.SaveButton, 2, 2)
         AddHandler Me.GridInput.SelectionChanged, AddressOf Me.UpdateDeleteButtonState
-        folderPanel.Controls.Add(folderTlp)
+        entryPanel.Controls.Add(entryTlp)
         tlp.Controls.Add(New Label With {.Text = StringTable.InputCaption(), .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.TopLeft}, 0, 3)
-        tlp.Controls.Add(folderPanel, 1, 3)
+        tlp.Controls.Add(entryPanel, 1, 3)
         gb.Controls.Add(tlp)
         Return gb
     End Function
 
-    Private Function BuildActionsGroup() As Control
+    Private Function BuildInputGroup() As Control
         Dim gb = New GroupBox With {.Text = StringTable.InputGroupTitle(), .Dock = DockStyle.Fill, .Padding = New Padding(10, 34, 10, 12), .Font = New Font(StringTable.FontName(), 9, FontStyle.Bold)}
         Dim gbTlp = New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .RowCount = 1}
         gbTlp.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100.0!))
@@ -275,18 +275,18 @@ Partial Public Class MainForm
     Private Sub PositionLabels()
         If Me.GetOrderGroup() IsNot Nothing AndAlso Me.GetBarLengthLabel() IsNot Nothing AndAlso Me.GetKerfLabel() IsNot Nothing Then
             If Me.GetBarLengthLabel().Parent IsNot Me.GetOrderGroup() Then
-                Dim renders = New Label() {Me.GetBarLengthLabel(), Me.GetKerfLabel()}
-                For Each render In renders
-                    render.Parent?.Controls.Remove(render)
-                    Me.GetOrderGroup().Controls.Add(render)
-                    render.AutoSize = False
-                    render.Margin = Padding.Empty
-                    render.Padding = New Padding(4, 0, 4, 0)
-                    render.TextAlign = ContentAlignment.MiddleCenter
-                    render.ForeColor = AccentColor
-                    render.BackColor = HighlightColor
+                Dim movedLabels = New Label() {Me.GetBarLengthLabel(), Me.GetKerfLabel()}
+                For Each movedLabel In movedLabels
+                    movedLabel.Parent?.Controls.Remove(movedLabel)
+                    Me.GetOrderGroup().Controls.Add(movedLabel)
+                    movedLabel.AutoSize = False
+                    movedLabel.Margin = Padding.Empty
+                    movedLabel.Padding = New Padding(4, 0, 4, 0)
+                    movedLabel.TextAlign = ContentAlignment.MiddleCenter
+                    movedLabel.ForeColor = AccentColor
+                    movedLabel.BackColor = HighlightColor
                     ' Keeps the moved labels drawn above the order group's own child panels.
-                    render.BringToFront()
+                    movedLabel.BringToFront()
                 Next
             End If
             ' The two labels split the span from the caption (or dimension box) left edge to
