@@ -54,7 +54,7 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Lays group columns out left to right and wraps them under the tallest column. lineNumber is
+    ''' Lays group columns out left to right and wraps them under the tallest column. pageNumber is
     ''' the page number stored in Order, Weight holds x and Spacing holds y. pageCount returns the
     ''' page number of the last entry.
     ''' </summary>
@@ -63,7 +63,7 @@ Partial Public Class MainForm
             sections As List(Of KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))),
             detailRows As List(Of String()),
             bounds As Rectangle,
-            lineNumber As Integer,
+            pageNumber As Integer,
             lineTop As Single,
             startY As Single,
             pageBottom As Single,
@@ -80,7 +80,7 @@ Partial Public Class MainForm
         Dim measureWidth As Func(Of String, Single) = Function(text As String) Math.Max(190, canvas.MeasureString(text, textFont).Width)
         Dim onOverflow As Action =
             Sub()
-                lineNumber += 1
+                pageNumber += 1
                 cursorX = bounds.Left
                 lastWidth = -1
                 ' A new page starts at startY, so only the first page uses the top passed as
@@ -106,7 +106,7 @@ Partial Public Class MainForm
             End Sub
         Dim addEntry As Action(Of String, String, String, Single) =
             Sub(kind As String, text As String, extra As String, height As Single)
-                entries.Add(New MenuEntry() With {.Order = lineNumber, .Title = kind, .Weight = cursorX, .Spacing = lineBaseY, .Hint = text, .Key = extra})
+                entries.Add(New MenuEntry() With {.Order = pageNumber, .Title = kind, .Weight = cursorX, .Spacing = lineBaseY, .Hint = text, .Key = extra})
                 lineBaseY += height
                 If lineBaseY > maxY Then maxY = lineBaseY
             End Sub
@@ -141,7 +141,7 @@ Partial Public Class MainForm
             addEntry(StringTable.GetCachedString4166(), group.Key, StringTable.GetCachedString41(), RowHeight)
             addEntry(StringTable.GetCachedString4167(), subtitle, subtitleHint, SubheaderHeight)
 
-            For Each wordRow In groupRows
+            For Each groupRow In groupRows
                 ' A row that does not fit starts a new column with a continued header and
                 ' subtitle. The page breaks only when header, subtitle and one row (58) cannot fit
                 ' there.
@@ -155,28 +155,28 @@ Partial Public Class MainForm
                     addEntry(StringTable.GetCachedString4166(), continuedTitle, StringTable.GetCachedString41(), RowHeight)
                     addEntry(StringTable.GetCachedString4167(), subtitle, subtitleHint, SubheaderHeight)
                 End If
-                addEntry(wordRow(0), wordRow(1), wordRow(2), RowHeight)
+                addEntry(groupRow(0), groupRow(1), groupRow(2), RowHeight)
             Next
         Next
 
         ' The detail block is measured whole so it is never split across pages: 18 per row of the
         ' 576 kind, 17 for any other.
         Dim remainingHeight As Single = 0
-        For Each symbol In detailRows
-            remainingHeight += If(symbol(0) = StringTable.GetCachedString576(), 18, 17)
+        For Each detailRow In detailRows
+            remainingHeight += If(detailRow(0) = StringTable.GetCachedString576(), 18, 17)
         Next
         lineBaseY = maxY + 12
         ' Only the page number changes here; detail rows always start at bounds.Left.
         If lineBaseY + remainingHeight > pageBottom Then
-            lineNumber += 1
+            pageNumber += 1
             lineBaseY = startY
         End If
 
-        For Each lineData In detailRows
-            entries.Add(New MenuEntry() With {.Order = lineNumber, .Title = lineData(0), .Weight = bounds.Left, .Spacing = lineBaseY, .Hint = lineData(1)})
-            lineBaseY += If(lineData(0) = StringTable.GetCachedString576(), 18, 17)
+        For Each detailRow In detailRows
+            entries.Add(New MenuEntry() With {.Order = pageNumber, .Title = detailRow(0), .Weight = bounds.Left, .Spacing = lineBaseY, .Hint = detailRow(1)})
+            lineBaseY += If(detailRow(0) = StringTable.GetCachedString576(), 18, 17)
         Next
-        pageCount = lineNumber
+        pageCount = pageNumber
         Return entries
     End Function
 #Region "formatting & scrolling"
