@@ -207,20 +207,20 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Highest value in the number column over all data rows; 0 when the column is missing or there
+    ''' Highest piece count over all bar rows; 0 when the count column is missing or there
     ''' are no rows.
     ''' </summary>
-    Private Function GetMaxColumnNumber() As Integer
-        Dim maxNumber As Integer = 0
+    Private Function GetMaxPieceCount() As Integer
+        Dim maxPieceCount As Integer = 0
         If Not GridResult.Columns.Contains(StringTable.GetCachedString4169()) Then Return 0
         For Each row As DataGridViewRow In GridResult.Rows
             If row.IsNewRow Then Continue For
-            maxNumber = Math.Max(maxNumber, ToInt(row.Cells(StringTable.GetCachedString4169()).Value))
+            maxPieceCount = Math.Max(maxPieceCount, ToInt(row.Cells(StringTable.GetCachedString4169()).Value))
         Next
-        Return maxNumber
+        Return maxPieceCount
     End Function
 
-    Private Function ParseColumnNumber(col As DataGridViewColumn) As Integer
+    Private Function ParsePieceColumnNumber(col As DataGridViewColumn) As Integer
         Dim number As Integer
         If Not IsPieceColumn(col) Then Return 0
         ' A name with no match leaves number at 0, since TryParse fails on an empty match.
@@ -229,12 +229,12 @@ Partial Public Class MainForm
     End Function
 
     Friend Function IsOverflowColumn(col As DataGridViewColumn) As Boolean
-        Dim columnNumber As Integer = ParseColumnNumber(col)
+        Dim columnNumber As Integer = ParsePieceColumnNumber(col)
         ' True only for numbered columns above the highest number used in the rows.
-        Return columnNumber > 0 AndAlso columnNumber > GetMaxColumnNumber()
+        Return columnNumber > 0 AndAlso columnNumber > GetMaxPieceCount()
     End Function
 
-    Private Function CountDataColumns() As Integer
+    Private Function CountPieceColumns() As Integer
         Return GridResult.Columns.Cast(Of DataGridViewColumn)().Count(Function(c) IsPieceColumn(c))
     End Function
 
@@ -253,19 +253,19 @@ Partial Public Class MainForm
         _isAutoSizing = True
         Try
             Dim n As Integer
-            Dim maxNumber As Integer = GetMaxColumnNumber()
+            Dim maxPieceCount As Integer = GetMaxPieceCount()
             ' With rows present, the number of columns follows the highest number in the rows, not
             ' the width.
-            If maxNumber > 0 Then
+            If maxPieceCount > 0 Then
                 For Each col As DataGridViewColumn In GridResult.Columns
                     If IsPieceColumn(col) Then col.Width = MeasureColumnWidth(col)
                 Next
                 ' Remove the numbered columns beyond the highest number in use, then add the missing ones.
-                For n = CountDataColumns() To maxNumber + 1 Step -1
+                For n = CountPieceColumns() To maxPieceCount + 1 Step -1
                     Dim stale As String = StringTable.GetCachedString287() & n
                     If GridResult.Columns.Contains(stale) Then GridResult.Columns.Remove(stale)
                 Next
-                For n = CountDataColumns() + 1 To maxNumber
+                For n = CountPieceColumns() + 1 To maxPieceCount
                     AddTextColumn(StringTable.GetCachedString287() & n, StringTable.GetCachedString4171() & n, 85)
                 Next
                 ' Headers are translated before the final measure, since the translated text sets
@@ -287,7 +287,7 @@ Partial Public Class MainForm
             Next
             Dim calcVisibleWidth As Func(Of Integer) = Function() GridResult.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).Sum(Function(c) c.Width)
             Const maxColumnCount As Integer = 200
-            For n = CountDataColumns() To maxColumnCount - 1
+            For n = CountPieceColumns() To maxColumnCount - 1
                 AddTextColumn(StringTable.GetCachedString287() & (n + 1), StringTable.GetCachedString4171() & (n + 1), 85)
                 Translation.TranslateControl(GridResult)
                 Dim addedColumn As DataGridViewColumn = GridResult.Columns(StringTable.GetCachedString287() & (n + 1))
