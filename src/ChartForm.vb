@@ -431,7 +431,7 @@ Friend Class ChartForm
         Dim infoX As Single = left + width - INFO_W
         Dim balanceTxt As String
         Dim balanceBrush As Brush = F.MutedBrush
-        ' A negative GetOrdinal is shown as a count of missing periods, negated to a positive
+        ' A negative GetOrdinal is shown in the PeriodsMissing text, negated to a positive
         ' number, in red. Zero or more shows the ordinary summary.
         If bar.GetOrdinal < 0 Then
             balanceTxt = String.Format(Translation.Translate(StringTable.PeriodsMissing()), 0 - bar.GetOrdinal)
