@@ -13,9 +13,9 @@ Friend Class OptionsForm
         MinBox.Text = RegistrySettings.MinimumRemnant.ToString()
         TrimBox.Text = RegistrySettings.EndTrim.ToString()
 
-        Dim t As New ToolTip()
-        t.SetToolTip(TrimBox, Translation.Translate("slOptionsHints"))
-        t.SetToolTip(TrimLabel, Translation.Translate("slOptionsHints"))
+        Dim trimToolTip As New ToolTip()
+        trimToolTip.SetToolTip(TrimBox, Translation.Translate("slOptionsHints"))
+        trimToolTip.SetToolTip(TrimLabel, Translation.Translate("slOptionsHints"))
 
         SmallestWasteRadio.Checked = Not RegistrySettings.LargestDimensionsFirst
         LargestDimensionsRadio.Checked = RegistrySettings.LargestDimensionsFirst
@@ -23,25 +23,22 @@ Friend Class OptionsForm
 
         ' This checkbox is built here rather than in the designer and sits 28 pixels below
         ' SortByWasteCheck.
-        Dim rtlOpacity As New CheckBox()
-        rtlOpacity.AutoSize = True
-        rtlOpacity.Location = New Point(SortByWasteCheck.Left, SortByWasteCheck.Top + 28)
-        rtlOpacity.TabIndex = SortByWasteCheck.TabIndex
-        rtlOpacity.Text = Translation.Translate("slOptionsRtl")
-        rtlOpacity.Checked = RegistrySettings.ShowStartedMetres
-        rtlOpacity.UseVisualStyleBackColor = True
-        rtl = rtlOpacity
+        StartedMetresCheck = New CheckBox()
+        StartedMetresCheck.AutoSize = True
+        StartedMetresCheck.Location = New Point(SortByWasteCheck.Left, SortByWasteCheck.Top + 28)
+        StartedMetresCheck.TabIndex = SortByWasteCheck.TabIndex
+        StartedMetresCheck.Text = Translation.Translate("slOptionsRtl")
+        StartedMetresCheck.Checked = RegistrySettings.ShowStartedMetres
+        StartedMetresCheck.UseVisualStyleBackColor = True
 
-        Me.Controls.Add(rtl)
-        Dim t1 As New ToolTip()
-        t1.SetToolTip(rtl, Translation.Translate("slOptionsRtlHint"))
+        Me.Controls.Add(StartedMetresCheck)
+        Dim startedMetresToolTip As New ToolTip()
+        startedMetresToolTip.SetToolTip(StartedMetresCheck, Translation.Translate("slOptionsRtlHint"))
 
         ' The buttons move down and the form grows by the same 28 pixels, so the added checkbox
         ' does not overlap them.
-        Dim newOKTop As Integer = OkButton.Top + 28
-        Dim newCancelTop As Integer = CancelButton.Top + 28
-        OkButton.Top = newOKTop
-        CancelButton.Top = newCancelTop
+        OkButton.Top += 28
+        CancelButton.Top += 28
         Me.ClientSize = New Size(Me.ClientSize.Width, Me.ClientSize.Height + 28)
 
         UiHelpers.ConfigureTextBox(LengthBox, 6)
@@ -57,7 +54,7 @@ Friend Class OptionsForm
     Private Sub OK(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
         Dim newLength As Integer
         If Not (Integer.TryParse(LengthBox.Text, newLength) AndAlso newLength > 0) Then
-            invalid(LengthBox, Translation.Translate("slErrMaxNA"))
+            RejectInput(LengthBox, Translation.Translate("slErrMaxNA"))
             Return
         End If
         ' If ConfirmLongLength returns False, the dialog stays open without showing an error
@@ -71,13 +68,13 @@ Friend Class OptionsForm
 
         Dim newKerf As Integer
         If Not (Integer.TryParse(KerfBox.Text, newKerf) AndAlso newKerf >= 0 AndAlso newKerf <= 100 AndAlso newKerf < newLength) Then
-            invalid(KerfBox, String.Format(Translation.Translate("slErrKerfNA"), 100))
+            RejectInput(KerfBox, String.Format(Translation.Translate("slErrKerfNA"), 100))
             Return
         End If
 
         Dim newMin As Integer
         If Not (Integer.TryParse(MinBox.Text, newMin) AndAlso newMin >= 0 AndAlso newMin < newLength) Then
-            invalid(MinBox, Translation.Translate("slErrMinNA"))
+            RejectInput(MinBox, Translation.Translate("slErrMinNA"))
             Return
         End If
 
@@ -87,7 +84,7 @@ Friend Class OptionsForm
         ' cannot overflow.
         If Not (Integer.TryParse(If(TrimBox.Text.Trim = "slUnconstrain", Integer.MaxValue.ToString, TrimBox.Text), newTrim) _
                 AndAlso newTrim >= 0 AndAlso newTrim <= 1000 AndAlso (newTrim = 0 OrElse (newTrim + newKerf < newLength))) Then
-            invalid(TrimBox, Translation.Translate("slErrTrimNA"))
+            RejectInput(TrimBox, Translation.Translate("slErrTrimNA"))
             Return
         End If
 
@@ -98,15 +95,15 @@ Friend Class OptionsForm
 
         RegistrySettings.LargestDimensionsFirst = LargestDimensionsRadio.Checked
         RegistrySettings.SortByWaste = SortByWasteCheck.Checked
-        RegistrySettings.ShowStartedMetres = rtl.Checked
+        RegistrySettings.ShowStartedMetres = StartedMetresCheck.Checked
     End Sub
 
-    Private Sub invalid(ByVal box As TextBox, ByVal message As String)
+    Private Sub RejectInput(ByVal box As TextBox, ByVal message As String)
         MessageBox.Show(Me, message, Translation.Translate("Cutting Report Settings"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         DialogResult = DialogResult.None
         box.Focus()
         box.SelectAll()
     End Sub
 
-    Private rtl As CheckBox
+    Private StartedMetresCheck As CheckBox
 End Class
