@@ -89,20 +89,20 @@ Partial Module CenteredMessageBox
                 Dim className As New StringBuilder(32)
                 GetClassName(wParam, className, className.Capacity)
                 If className.ToString() = Text.StringTable.aq() AndAlso ownerForm IsNot Nothing Then
-                    Dim Rect As New WindowRect
-                    If GetWindowRect(wParam, Rect) Then
-                        Dim itSirka = Rect.Right - Rect.Left
-                        Dim itVyska = Rect.Bottom - Rect.Top
+                    Dim boxRect As New WindowRect
+                    If GetWindowRect(wParam, boxRect) Then
+                        Dim boxWidth = boxRect.Right - boxRect.Left
+                        Dim boxHeight = boxRect.Bottom - boxRect.Top
                         Dim ownerBounds = ownerForm.Bounds
                         ' Integer division centres the box: an owner at 100 with width 800 and a
                         ' box 300 wide gives x = 350.
-                        Dim x = ownerBounds.Left + (ownerBounds.Width - itSirka) \ 2
-                        Dim y = ownerBounds.Top + (ownerBounds.Height - itVyska) \ 2
+                        Dim x = ownerBounds.Left + (ownerBounds.Width - boxWidth) \ 2
+                        Dim y = ownerBounds.Top + (ownerBounds.Height - boxHeight) \ 2
                         Dim workArea = Screen.FromControl(ownerForm).WorkingArea
                         ' The box is clamped to the owner's screen working area. If the box is
                         ' wider than that area, Max applies last, so the left edge wins.
-                        x = Math.Max(workArea.Left, Math.Min(x, workArea.Right - itSirka))
-                        y = Math.Max(workArea.Top, Math.Min(y, workArea.Bottom - itVyska))
+                        x = Math.Max(workArea.Left, Math.Min(x, workArea.Right - boxWidth))
+                        y = Math.Max(workArea.Top, Math.Min(y, workArea.Bottom - boxHeight))
                         SetWindowPos(wParam, IntPtr.Zero, x, y, 0, 0, SWP_NOSIZE Or SWP_NOZORDER Or SWP_NOACTIVATE)
                     End If
                     ' The hook is removed after the first match so later activations are not

@@ -16,7 +16,7 @@ Friend Module CrashReporter
  ''' </summary>
  Private isReporting As Integer = 0
 
- Friend ReadOnly Property GetLogFilePath As String
+ Friend ReadOnly Property LogFilePath As String
   Get
    Return Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), StringTable.w, StringTable.X, StringTable.Bj)
   End Get
@@ -55,12 +55,12 @@ Friend Module CrashReporter
   builder.AppendLine()
   Dim report As String = builder.ToString()
   Try
-   Directory.CreateDirectory(Path.GetDirectoryName(GetLogFilePath))
+   Directory.CreateDirectory(Path.GetDirectoryName(LogFilePath))
    ' The size is checked before appending, so the log can pass 1048576 bytes (1 MiB) by one
    ' report. Once it is over the limit it is deleted, and the log restarts with the new report
    ' alone.
-   If File.Exists(GetLogFilePath) AndAlso New FileInfo(GetLogFilePath).Length > 1048576L Then File.Delete(GetLogFilePath)
-   File.AppendAllText(GetLogFilePath, report, System.Text.Encoding.UTF8)
+   If File.Exists(LogFilePath) AndAlso New FileInfo(LogFilePath).Length > 1048576L Then File.Delete(LogFilePath)
+   File.AppendAllText(LogFilePath, report, System.Text.Encoding.UTF8)
   Catch fileError As Exception
   End Try
   Return report
@@ -79,7 +79,7 @@ Friend Module CrashReporter
     Clipboard.SetText(report)
    Catch clipboardError As Exception
    End Try
-   Dim message As String = Translation.Translate(StringTable.Bo2) & Environment.NewLine & Environment.NewLine & If(ex Is Nothing, StringTable.u, ex.Message & Environment.NewLine & Environment.NewLine) & Translation.Translate(StringTable.BP) & Environment.NewLine & GetLogFilePath & Environment.NewLine & Translation.Translate(StringTable.Bp2)
+   Dim message As String = Translation.Translate(StringTable.Bo2) & Environment.NewLine & Environment.NewLine & If(ex Is Nothing, StringTable.u, ex.Message & Environment.NewLine & Environment.NewLine) & Translation.Translate(StringTable.BP) & Environment.NewLine & LogFilePath & Environment.NewLine & Translation.Translate(StringTable.Bp2)
    If canContinue Then
     message &= Environment.NewLine & Environment.NewLine & Translation.Translate(StringTable.BQ)
     ' No ends the process at once with exit code 1. Yes keeps the program running.
