@@ -155,7 +155,7 @@ Friend NotInheritable Class PrintSelectionForm
         End If
 
         ' Placement runs on Shown, after the handle exists and DPI scaling has been applied.
-        AddHandler Me.Shown, Sub(s, e) WindowPlacement.Apply(Me)
+        AddHandler Me.Shown, Sub(s, e) WindowPlacement.FitAndCenter(Me)
     End Sub
 
     Private Sub SetAllChecked(ByVal isChecked As Boolean)

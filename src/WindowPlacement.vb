@@ -115,7 +115,7 @@ Friend Class WindowPlacement
         ' Placement runs on Shown, after the handle exists, and files that failed to load are
         ' reported once the dialog is visible.
         AddHandler Me.Shown, Sub(s, e)
-                                 Apply(Me)
+                                 FitAndCenter(Me)
                                  ReportInvalidFiles()
                              End Sub
     End Sub
@@ -123,7 +123,7 @@ Friend Class WindowPlacement
     ''' <summary>
     ''' Fits a form into its owner's screen and centres it there.
     ''' </summary>
-    Friend Shared Sub Apply(ByVal form As Form)
+    Friend Shared Sub FitAndCenter(ByVal form As Form)
         Global.App2.WindowPlacement.FitAndCenter(form)
     End Sub
 
