@@ -9,7 +9,7 @@ Friend Class ChartForm
     Private Const ROW_H As Integer = 42
     Private Const BAR_H As Integer = 26
     ''' <summary>
-    ''' Bars start LABEL_W px from the left, after the number, rank, length and badge columns.
+    ''' Bars start LABEL_W px from the left, after the number, count, length and badge columns.
     ''' </summary>
     Private Const LABEL_W As Integer = 230
     ''' <summary>
@@ -92,7 +92,7 @@ Friend Class ChartForm
         ' Colours are given out by position in the descending list of piece lengths and wrap
         ' every 12 entries. With 14 distinct lengths, the 13th and 14th reuse the first two
         ' palette colours.
-        Dim pieceLengths As List(Of Integer) = Me.bars.SelectMany(Function(bar) bar.GetMembers).Distinct.OrderByDescending(Function(length) length).ToList
+        Dim pieceLengths As List(Of Integer) = Me.bars.SelectMany(Function(bar) bar.GetPieces).Distinct.OrderByDescending(Function(length) length).ToList
         For index As Integer = 0 To pieceLengths.Count - 1
             Me.pieceColors(pieceLengths(index)) = Palette(index Mod Palette.Length)
         Next index
@@ -306,21 +306,21 @@ Friend Class ChartForm
             End Using
         End If
 
-        ' A depth that is not positive falls back to standardBarLength. LongestBarLength uses
+        ' A length that is not positive falls back to standardBarLength. LongestBarLength uses
         ' the same rule, so the scale and the strip lengths agree.
-        Dim barLength As Integer = If(bar.GetDepth > 0, bar.GetDepth, standardBarLength)
+        Dim barLength As Integer = If(bar.GetLength > 0, bar.GetLength, standardBarLength)
         g.DrawString((idx + 1).ToString & StringTable.Dot(), F.NumberFont, F.MutedBrush, New RectangleF(left + 10, y, 34, rowH), F.EllipsisFormat)
-        g.DrawString(bar.GetRank.ToString & StringTable.Jersey(), F.NumberFont, F.TextBrush, New RectangleF(left + 44, y, 50, rowH), F.EllipsisFormat)
+        g.DrawString(bar.GetCount.ToString & StringTable.Jersey(), F.NumberFont, F.TextBrush, New RectangleF(left + 44, y, 50, rowH), F.EllipsisFormat)
         g.DrawString(barLength.ToString & StringTable.Minutes(), F.LabelFont, F.TextBrush, New RectangleF(left + 92, y, 80, rowH), F.EllipsisFormat)
 
-        Dim badgeColor As Color = If(bar.IsActive, Color.FromArgb(37, 99, 235), Color.FromArgb(100, 116, 139))
+        Dim badgeColor As Color = If(bar.IsRemnant, Color.FromArgb(37, 99, 235), Color.FromArgb(100, 116, 139))
         Dim badgeRect As New RectangleF(left + 166, y + rowH / 2 - 9, 60, 18)
         Using badgeBrush As New SolidBrush(badgeColor)
             Using badgePath As GraphicsPath = RoundedRect(badgeRect, 9)
                 g.FillPath(badgeBrush, badgePath)
             End Using
         End Using
-        Dim badgeText As String = Translation.Translate(If(bar.IsActive, StringTable.YellowCard(), StringTable.NoYellowCard()))
+        Dim badgeText As String = Translation.Translate(If(bar.IsRemnant, StringTable.YellowCard(), StringTable.NoYellowCard()))
         Dim badgeFontSize = F.BadgeFont.Size
         ' The badge text shrinks in 0.5 pt steps, but not below 5.5 pt, until it fits the badge
         ' width less 4 px.
@@ -349,10 +349,10 @@ Friend Class ChartForm
         End Using
 
         Dim cursor As Single = stripX
-        ' Inactive records get a dark leading block trimLength long, and the member
+        ' Non-remnant records get a dark leading block trimLength long, and the member
         ' segments start after it. Its hover region is at least 4 px wide so a very short block
         ' can still be pointed at.
-        If Not bar.IsActive AndAlso trimLength > 0 Then
+        If Not bar.IsRemnant AndAlso trimLength > 0 Then
             Dim trimWidth As Single = trimLength * scale
             Using trimBrush As New SolidBrush(Color.FromArgb(90, 95, 105))
                 g.FillRectangle(trimBrush, stripX, barY + 4, Math.Max(2, trimWidth), barH - 8)
@@ -364,8 +364,8 @@ Friend Class ChartForm
             cursor += trimWidth
         End If
 
-        For pieceIdx As Integer = 0 To bar.GetMembers.Count - 1
-            Dim pieceLength As Integer = bar.GetMembers(pieceIdx)
+        For pieceIdx As Integer = 0 To bar.GetPieces.Count - 1
+            Dim pieceLength As Integer = bar.GetPieces(pieceIdx)
             ' Each member's value is also its length, so the segment width is that value times the
             ' scale. With a member of 15 at a scale of 4, the segment is drawn 60 px wide.
             Dim segPx As Single = pieceLength * scale
@@ -390,13 +390,13 @@ Friend Class ChartForm
                 End Using
             End If
 
-            If interactive Then stripRegions.Add(Tuple.Create(segRect, String.Format(Translation.Translate(StringTable.PlayerSegment()), pieceIdx + 1, bar.GetMembers.Count, pieceLength)))
+            If interactive Then stripRegions.Add(Tuple.Create(segRect, String.Format(Translation.Translate(StringTable.PlayerSegment()), pieceIdx + 1, bar.GetPieces.Count, pieceLength)))
             cursor += segPx
 
-            ' A kerf gap follows every segment except the last. When GetOrdinal is positive, a
+            ' A kerf gap follows every segment except the last. When GetLeftover is positive, a
             ' gap follows the last segment as well, before the hatched remainder. The marker line
             ' sits in the middle of the gap, which is kerf * scale wide.
-            If pieceIdx < bar.GetMembers.Count - 1 OrElse bar.GetOrdinal > 0 Then
+            If pieceIdx < bar.GetPieces.Count - 1 OrElse bar.GetLeftover > 0 Then
                 Dim kerfWidth As Single = kerf * scale
                 Using pen As New Pen(Color.FromArgb(200, 40, 40, 40), 1.5!)
                     g.DrawLine(pen, cursor + kerfWidth / 2, barY - 3, cursor + kerfWidth / 2, barY + barH + 3)
@@ -408,15 +408,15 @@ Friend Class ChartForm
         Dim stripEnd As Single = stripX + barLength * scale
 
         ' The hatched remainder covers whatever is left between the last gap and the strip end. It
-        ' is drawn only when GetOrdinal is positive and more than 1 px remains.
-        If bar.GetOrdinal > 0 AndAlso (stripEnd - cursor) > 1 Then
+        ' is drawn only when GetLeftover is positive and more than 1 px remains.
+        If bar.GetLeftover > 0 AndAlso (stripEnd - cursor) > 1 Then
             Dim offcutRect As New RectangleF(cursor, barY + 3, stripEnd - cursor, barH - 6)
             Using offcutBrush As New HatchBrush(HatchStyle.WideDownwardDiagonal, Color.FromArgb(150, 150, 150), Color.FromArgb(235, 235, 235))
                 Using p As GraphicsPath = RoundedRect(offcutRect, 3)
                     g.FillPath(offcutBrush, p)
                 End Using
             End Using
-            Dim offcutText As String = bar.GetOrdinal.ToString
+            Dim offcutText As String = bar.GetLeftover.ToString
             Dim sz = g.MeasureString(offcutText, F.SummaryFont)
             If sz.Width + 6 <= offcutRect.Width Then
                 Dim bg As New RectangleF(offcutRect.X + (offcutRect.Width - sz.Width - 4) / 2, offcutRect.Y + (offcutRect.Height - sz.Height) / 2, sz.Width + 4, sz.Height)
@@ -431,13 +431,13 @@ Friend Class ChartForm
         Dim infoX As Single = left + width - INFO_W
         Dim balanceTxt As String
         Dim balanceBrush As Brush = F.MutedBrush
-        ' A negative GetOrdinal is shown in the PeriodsMissing text, negated to a positive
+        ' A negative GetLeftover is shown in the PeriodsMissing text, negated to a positive
         ' number, in red. Zero or more shows the ordinary summary.
-        If bar.GetOrdinal < 0 Then
-            balanceTxt = String.Format(Translation.Translate(StringTable.PeriodsMissing()), 0 - bar.GetOrdinal)
+        If bar.GetLeftover < 0 Then
+            balanceTxt = String.Format(Translation.Translate(StringTable.PeriodsMissing()), 0 - bar.GetLeftover)
             balanceBrush = Brushes.Firebrick
         Else
-            balanceTxt = Translation.Translate(StringTable.TitleSix()) & StringTable.SpaceString() & bar.GetOrdinal.ToString & StringTable.Minutes()
+            balanceTxt = Translation.Translate(StringTable.TitleSix()) & StringTable.SpaceString() & bar.GetLeftover.ToString & StringTable.Minutes()
         End If
         g.DrawString(balanceTxt, F.SummaryFont, balanceBrush, New RectangleF(infoX, y, 130, rowH), F.EllipsisFormat)
 
@@ -694,11 +694,11 @@ Friend Class ChartForm
 #Region "Helper functions"
 
     ''' <summary>
-    ''' Returns the longest strip length using the depth fallback. For an empty list it returns
+    ''' Returns the longest strip length using the length fallback. For an empty list it returns
     ''' standardBarLength.
     ''' </summary>
     Private Function LongestBarLength() As Integer
-        Return (From bar In bars Select If(bar.GetDepth > 0, bar.GetDepth,
+        Return (From bar In bars Select If(bar.GetLength > 0, bar.GetLength,
                                             standardBarLength)).DefaultIfEmpty(standardBarLength).Max()
     End Function
 

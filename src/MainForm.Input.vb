@@ -325,17 +325,17 @@ Partial Public Class MainForm
 
         GridResult.Rows.Clear()
 
-        Dim maxPieceCount As Integer = If(result.GetChildren().Count = 0, 0, result.GetChildren().Max(Function(bar) bar.GetMembers().Count))
+        Dim maxPieceCount As Integer = If(result.GetBars().Count = 0, 0, result.GetBars().Max(Function(bar) bar.GetPieces().Count))
         EnsureColumns(maxPieceCount)
 
         Dim barCount As Integer = 0
-        For Each bar As Record In result.GetChildren()
-            Dim length As Integer = If(bar.IsActive(), bar.GetDepth(), GetBarLength())
-            ' Row layout is rank, length (the bar length for standard bars), kind, waste,
+        For Each bar As Record In result.GetBars()
+            Dim length As Integer = If(bar.IsRemnant(), bar.GetLength(), GetBarLength())
+            ' Row layout is count, length (the bar length for standard bars), kind, waste,
             ' member count, then one member value per column.
-            Dim values As New List(Of Object) From {bar.GetRank(), length, If(bar.IsActive(), StringTable.ActiveKindText(), StringTable.StandardKindText()), Me.ComputeWaste(bar.GetOrdinal()), bar.GetMembers().Count}
+            Dim values As New List(Of Object) From {bar.GetCount(), length, If(bar.IsRemnant(), StringTable.ActiveKindText(), StringTable.StandardKindText()), Me.ComputeWaste(bar.GetLeftover()), bar.GetPieces().Count}
 
-            For Each piece As Integer In bar.GetMembers()
+            For Each piece As Integer In bar.GetPieces()
                 values.Add(piece)
             Next
 
@@ -351,9 +351,9 @@ Partial Public Class MainForm
             values(2) = Translation.Translate(CStr(values(2)))
             AddResultRow(values)
             Dim row As DataGridViewRow = GridResult.Rows(GridResult.Rows.Count - 1)
-            row.Tag = If(bar.IsActive(), StringTable.ActiveKindText(), StringTable.StandardKindText())
+            row.Tag = If(bar.IsRemnant(), StringTable.ActiveKindText(), StringTable.StandardKindText())
 
-            If bar.IsActive() Then
+            If bar.IsRemnant() Then
 
                 Dim backColor As Color = Color.FromArgb(210, 232, 255)
                 row.DefaultCellStyle.BackColor = backColor
@@ -363,28 +363,28 @@ Partial Public Class MainForm
                     cell.Style.ForeColor = Color.FromArgb(20, 55, 95)
                 Next
                 row.Cells(StringTable.GetCachedString802()).Style.Font = New Font(GridResult.Font, FontStyle.Bold)
-                row.Cells(StringTable.FirstTipColumnName()).ToolTipText = Translation.Translate(StringTable.ActiveBarTip()) & StringTable.GetCachedString4168() & bar.GetDepth().ToString & StringTable.GetCachedString4220()
+                row.Cells(StringTable.FirstTipColumnName()).ToolTipText = Translation.Translate(StringTable.ActiveBarTip()) & StringTable.GetCachedString4168() & bar.GetLength().ToString & StringTable.GetCachedString4220()
                 row.Cells(StringTable.GetCachedString4208()).ToolTipText = Translation.Translate(StringTable.ActiveBarTip())
-                row.Cells(StringTable.GetCachedString802()).ToolTipText = Translation.Translate(StringTable.ActiveBarTip()) & StringTable.GetCachedString4168() & bar.GetDepth().ToString & StringTable.GetCachedString4220()
-                row.Cells(StringTable.SecondTipColumnName()).ToolTipText = Translation.Translate(StringTable.ActiveLengthTip()) & StringTable.TipInfix() & bar.GetDepth().ToString & StringTable.TipSuffix()
+                row.Cells(StringTable.GetCachedString802()).ToolTipText = Translation.Translate(StringTable.ActiveBarTip()) & StringTable.GetCachedString4168() & bar.GetLength().ToString & StringTable.GetCachedString4220()
+                row.Cells(StringTable.SecondTipColumnName()).ToolTipText = Translation.Translate(StringTable.ActiveLengthTip()) & StringTable.TipInfix() & bar.GetLength().ToString & StringTable.TipSuffix()
             End If
 
-            ' The bar count sums ranks of standard bars only. Active bars are listed but not
+            ' The bar count adds the counts of standard bars only. Remnant bars are listed but not
             ' counted here.
-            If Not bar.IsActive() Then barCount += bar.GetRank()
+            If Not bar.IsRemnant() Then barCount += bar.GetCount()
         Next
         LblBarCount.Text = barCount.ToString
 
-        UpdateActionButtons(result.GetChildren().Any(Function(bar) bar.IsActive()))
+        UpdateActionButtons(result.GetBars().Any(Function(bar) bar.IsRemnant()))
 
         ' Negative differences are clamped to 0, so short pieces never reduce the waste total.
-        ' CLng before multiplying by the rank keeps large totals from overflowing Integer.
-        LblWaste.Text = (From bar In result.GetChildren() Select CLng(Math.Max(0, Me.ComputeWaste(bar.GetOrdinal()))) * bar.GetRank()).Sum.ToString
+        ' CLng before multiplying by the count keeps large totals from overflowing Integer.
+        LblWaste.Text = (From bar In result.GetBars() Select CLng(Math.Max(0, Me.ComputeWaste(bar.GetLeftover()))) * bar.GetCount()).Sum.ToString
         ' Only bars with a positive difference count toward the waste count.
-        LblWasteCount.Text = (From bar In result.GetChildren() Where Me.ComputeWaste(bar.GetOrdinal()) > 0 Select bar.GetRank()).Sum.ToString
+        LblWasteCount.Text = (From bar In result.GetBars() Where Me.ComputeWaste(bar.GetLeftover()) > 0 Select bar.GetCount()).Sum.ToString
 
-        LblYield.Text = result.GetWeight().ToString(StringTable.GetCachedString4221())
-        GetCalculationsLabel().Text = result.GetTimestamp().ToString(StringTable.GetCachedString4222())
+        LblYield.Text = result.GetYield().ToString(StringTable.GetCachedString4221())
+        GetCalculationsLabel().Text = result.GetStepCount().ToString(StringTable.GetCachedString4222())
         If _lblHoverTarget IsNot Nothing Then _lblHoverTarget.Text = If(_bottomCount > 0, _bottomCount.ToString, StringTable.GetCachedString1032())
 
         Me.ProgressBar.Value = 100

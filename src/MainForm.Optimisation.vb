@@ -156,16 +156,16 @@ Partial Public Class MainForm
             ' Capacity is worked out in Long. With TotalCount 6000, SkippedCount 20 and Offset 5
             ' it is 5985, and a weighted total of 12000 gives Ceiling(2.005) = 3. It is 0 when
             ' capacity is not positive or the total is zero, which avoids dividing by zero.
-            Dim weightedTotal = result.GetChildren().Where(Function(record) Not record.IsActive()).Sum(Function(record) state.ComputeWeightedTotal(record))
+            Dim weightedTotal = result.GetBars().Where(Function(record) Not record.IsRemnant()).Sum(Function(record) state.ComputeWeightedTotal(record))
             Dim capacity = CLng(state.TotalCount - state.SkippedCount) + state.Offset
             _bottomCount = If(capacity <= 0 OrElse weightedTotal = 0, 0, CInt(Math.Ceiling(weightedTotal / capacity)))
 
             If state.SkippedCount > 0 Then
                 Dim selectedTotal = state.SelectedIds.Sum(Function(id) CLng(id))
-                Dim valueTotal = result.GetChildren().Sum(Function(record) state.ComputeValue(record))
+                Dim valueTotal = result.GetBars().Sum(Function(record) state.ComputeValue(record))
                 ' This is a percentage. A selected total of 9000 against a value total of 12000
                 ' gives 75.0, and a zero value total gives 0.
-                result.SetWeight(If(valueTotal = 0, 0.0, 100.0 * selectedTotal / valueTotal))
+                result.SetYield(If(valueTotal = 0, 0.0, 100.0 * selectedTotal / valueTotal))
             End If
 
             _stockListName = sourceName
@@ -183,8 +183,8 @@ Partial Public Class MainForm
             End If
 
             ' The result is kept for saving only when it is not live, came from a named source and
-            ' has children.
-            If Not isLive AndAlso Not String.IsNullOrEmpty(sourceKey) AndAlso result.GetChildren().Count > 0 Then _currentDocument = result : _filterText = sourceKey : _inputRowCount = state.Offset : _pageEnd = state.TotalCount : UpdateSaveEnabled()
+            ' has bars.
+            If Not isLive AndAlso Not String.IsNullOrEmpty(sourceKey) AndAlso result.GetBars().Count > 0 Then _currentDocument = result : _filterText = sourceKey : _inputRowCount = state.Offset : _pageEnd = state.TotalCount : UpdateSaveEnabled()
         End If
 
     End Function

@@ -281,15 +281,15 @@ Partial Public Class MainForm
                 ' The list is non-empty here because of the check above, so Max always has an
                 ' element. The longest bar sets the scale, so it spans exactly the width between
                 ' the label column and the legend.
-                Dim maxLength As Integer = _resultBars.Max(Function(rec) If(rec.GetDepth() > 0, rec.GetDepth(), fallbackLength))
+                Dim maxLength As Integer = _resultBars.Max(Function(rec) If(rec.GetLength() > 0, rec.GetLength(), fallbackLength))
                 Dim labelWidth As Single = 150
 
                 ' Labels are measured for every bar, not just those on this page, so the label
                 ' column keeps one width across all diagram pages.
                 For index As Integer = 0 To _resultBars.Count - 1
                     Dim rec = _resultBars(index)
-                    Dim length As Integer = If(rec.GetDepth() > 0, rec.GetDepth(), fallbackLength)
-                    Dim label = String.Concat((index + 1).ToString(), StringTable.GetCachedString4245(), rec.GetRank().ToString(), StringTable.GetCachedString4246(), length.ToString(), StringTable.GetCachedString4247(), Translation.Translate(If(rec.IsActive(), StringTable.Bg(), StringTable.BG2())))
+                    Dim length As Integer = If(rec.GetLength() > 0, rec.GetLength(), fallbackLength)
+                    Dim label = String.Concat((index + 1).ToString(), StringTable.GetCachedString4245(), rec.GetCount().ToString(), StringTable.GetCachedString4246(), length.ToString(), StringTable.GetCachedString4247(), Translation.Translate(If(rec.IsRemnant(), StringTable.Bg(), StringTable.BG2())))
                     labelWidth = Math.Max(labelWidth, g.MeasureString(label, boldFont).Width + 12.0F)
                 Next
 
@@ -311,25 +311,25 @@ Partial Public Class MainForm
                         End If
 
                         Dim bar = _resultBars(_resultIndex)
-                        ' A depth of zero or less falls back to the bar length, the same rule
+                        ' A length of zero or less falls back to the bar length, the same rule
                         ' used for the scale and labels.
-                        Dim barLength As Integer = If(bar.GetDepth() > 0, bar.GetDepth(), fallbackLength)
-                        Dim kindText = Translation.Translate(If(bar.IsActive(), StringTable.Bg(), StringTable.BG2()))
-                        Dim caption = String.Concat((_resultIndex + 1).ToString(), StringTable.GetCachedString4245(), bar.GetRank().ToString(), StringTable.GetCachedString4246(), barLength.ToString(), StringTable.GetCachedString4247(), kindText)
-                        g.DrawString(caption, If(bar.IsActive(), boldFont, textFont), textBrush, New RectangleF(leftX, y, labelWidth - 6, barHeight), leftFormat)
+                        Dim barLength As Integer = If(bar.GetLength() > 0, bar.GetLength(), fallbackLength)
+                        Dim kindText = Translation.Translate(If(bar.IsRemnant(), StringTable.Bg(), StringTable.BG2()))
+                        Dim caption = String.Concat((_resultIndex + 1).ToString(), StringTable.GetCachedString4245(), bar.GetCount().ToString(), StringTable.GetCachedString4246(), barLength.ToString(), StringTable.GetCachedString4247(), kindText)
+                        g.DrawString(caption, If(bar.IsRemnant(), boldFont, textFont), textBrush, New RectangleF(leftX, y, labelWidth - 6, barHeight), leftFormat)
 
                         Dim offsetX = barLeft
 
-                        ' Bars that are not active start with a grey block _highlightedBars units
+                        ' Bars that are not remnants start with a grey block _highlightedBars units
                         ' long, and their pieces are drawn after it.
-                        If Not bar.IsActive() AndAlso _highlightedBars > 0 Then
+                        If Not bar.IsRemnant() AndAlso _highlightedBars > 0 Then
                             Dim reservedWidth = _highlightedBars * unit
                             g.FillRectangle(Brushes.DimGray, barLeft, y + 4, reservedWidth, barHeight - 8)
                             offsetX += reservedWidth
                         End If
 
-                        For pieceIndex As Integer = 0 To bar.GetMembers().Count - 1
-                            Dim piece = bar.GetMembers()(pieceIndex)
+                        For pieceIndex As Integer = 0 To bar.GetPieces().Count - 1
+                            Dim piece = bar.GetPieces()(pieceIndex)
                             Dim pieceWidth = piece * unit
                             Dim pieceRect = New RectangleF(offsetX, y, pieceWidth, barHeight)
                             g.FillRectangle(If(pieceIndex Mod 2 = 0, evenBrush, oddBrush), pieceRect)
@@ -345,10 +345,10 @@ Partial Public Class MainForm
                             offsetX += pieceWidth
 
                             ' A cut gap of one kerf is added after every piece except the last.
-                            ' When GetOrdinal() is above 0, a gap follows the last piece too,
+                            ' When GetLeftover() is above 0, a gap follows the last piece too,
                             ' which separates it from the hatched remainder. The cut line is drawn
                             ' in the middle of the gap.
-                            If pieceIndex < bar.GetMembers().Count - 1 OrElse bar.GetOrdinal() > 0 Then
+                            If pieceIndex < bar.GetPieces().Count - 1 OrElse bar.GetLeftover() > 0 Then
                                 Dim gap = kerf * unit
                                 g.DrawLine(Pens.Black, offsetX + (gap / 2), y, offsetX + (gap / 2), y + barHeight)
                                 offsetX += gap
@@ -359,11 +359,11 @@ Partial Public Class MainForm
 
                         ' The remainder is drawn only when it is wider than half a unit. This
                         ' skips slivers left by rounding of piece and gap widths.
-                        If bar.GetOrdinal() > 0 AndAlso (barEnd - offsetX) > 0.5 Then
+                        If bar.GetLeftover() > 0 AndAlso (barEnd - offsetX) > 0.5 Then
                             Dim wasteRect = New RectangleF(offsetX, y, barEnd - offsetX, barHeight)
                             g.FillRectangle(wasteBrush, wasteRect)
                             g.DrawRectangle(outlinePen, wasteRect.X, wasteRect.Y, wasteRect.Width, wasteRect.Height)
-                            Dim wasteText = bar.GetOrdinal().ToString()
+                            Dim wasteText = bar.GetLeftover().ToString()
 
                             ' The remainder label gets a white backing and is drawn only when it
                             ' fits with 4 units to spare.
@@ -375,10 +375,10 @@ Partial Public Class MainForm
                             End If
                         End If
 
-                        ' The legend shows the GetOrdinal() value and an empty 14×14 box at the
+                        ' The legend shows the GetLeftover() value and an empty 14×14 box at the
                         ' right edge of each bar.
                         Dim legendLeft = area.Right - legendWidth + 8
-                        g.DrawString(Translation.Translate(StringTable.Bc()) & StringTable.au() & bar.GetOrdinal().ToString(), smallFont, textBrush, New RectangleF(legendLeft, y, legendWidth - 30, barHeight), leftFormat)
+                        g.DrawString(Translation.Translate(StringTable.Bc()) & StringTable.au() & bar.GetLeftover().ToString(), smallFont, textBrush, New RectangleF(legendLeft, y, legendWidth - 30, barHeight), leftFormat)
                         g.DrawRectangle(outlinePen, area.Right - 16, y + 4, 14, 14)
                         y += barHeight + 8
                         _resultIndex += 1
@@ -476,7 +476,7 @@ Partial Public Class MainForm
         End If
 
         Dim root As New Node()
-        root.GetChildren().AddRange(Me.ReadRows())
+        root.GetBars().AddRange(Me.ReadRows())
         Return AllocationResult.Allocate(StockPlanner.BuildRequests(root, 0, GetBarLength(), RegistrySettings.MinimumRemnant, StringTable.u()), False)
     End Function
 

@@ -4,14 +4,14 @@ Partial Public Class MainForm
     Inherits Form
 
     ''' <summary>
-    ''' The leftover-stock remnants a plan cut (active bars), as (length, count) pairs, longest
+    ''' The leftover-stock remnants a plan cut (remnant bars), as (length, count) pairs, longest
     ''' first: read from the result grid, or from root when one is given.
     ''' </summary>
     Private Function GetGroupedCounts(Optional ByVal root As Node = Nothing) As List(Of KeyValuePair(Of Integer, Integer))
-        Dim bars As List(Of Record) = If(root Is Nothing, ReadRows(), root.GetChildren())
+        Dim bars As List(Of Record) = If(root Is Nothing, ReadRows(), root.GetBars())
         Return (From bar In bars
-                Where bar.IsActive()
-                Group By Length = bar.GetDepth() Into Total = Sum(bar.GetRank())
+                Where bar.IsRemnant()
+                Group By Length = bar.GetLength() Into Total = Sum(bar.GetCount())
                 Order By Length Descending
                 Select New KeyValuePair(Of Integer, Integer)(Length, Total)).ToList()
     End Function

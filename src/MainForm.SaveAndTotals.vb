@@ -367,11 +367,11 @@ Partial Public Class MainForm
             ' A row's own depth is used if positive, otherwise the bar length. Negative ordinals
             ' count as 0. For example, depth 0, bar length 6000, ordinal 1200, rank 3 gives used
             ' 4800, usedLength += 14400 and startedMetres += ceil(4.8)·3 = 15.
-            Dim used As Long = If(bar.GetDepth() > 0, bar.GetDepth(), barLength) - Math.Max(0, bar.GetOrdinal())
+            Dim used As Long = If(bar.GetLength() > 0, bar.GetLength(), barLength) - Math.Max(0, bar.GetLeftover())
             ' Rows with nothing used add to neither total.
             If used > 0 Then
-                usedLength += used * bar.GetRank()
-                startedMetres += CLng(Math.Ceiling(used / 1000)) * bar.GetRank()
+                usedLength += used * bar.GetCount()
+                startedMetres += CLng(Math.Ceiling(used / 1000)) * bar.GetCount()
             End If
         Next
 
@@ -431,8 +431,8 @@ Partial Public Class MainForm
         Dim rows As List(Of Record) = ReadRows()
         If rows.Count = 0 Then Return
 
-        ' The dialog gets the sum of ordinals over active rows only.
-        Dim leftoverRemainder As Integer = rows.Where(Function(item As Record) item.IsActive()).Sum(Function(item As Record) item.GetOrdinal())
+        ' The dialog gets the sum of leftovers over remnant rows only.
+        Dim leftoverRemainder As Integer = rows.Where(Function(item As Record) item.IsRemnant()).Sum(Function(item As Record) item.GetLeftover())
         Using dialog As New ChartForm(rows, GetKerf(), GetBarLength(), LblBarCount.Text, leftoverRemainder, LblWaste.Text, LblYield.Text, TxtOrderNumber.Text, _highlightedBars, If(_discountAmount > 0, FormatEndTrimText(), StringTable.EmptyValue()), _bottomCount, FormatTotalSummary(), FormatTotalText(), _hasResults)
 
             dialog.ShowDialog(Me)
@@ -442,13 +442,13 @@ Partial Public Class MainForm
 
     Private Function GetBarCountCaption() As String
         Dim rows = ReadRows()
-        If rows.Any(Function(item As Record) item.IsActive()) Then Return Translation.Translate(StringTable.SelectedStatusKey())
+        If rows.Any(Function(item As Record) item.IsRemnant()) Then Return Translation.Translate(StringTable.SelectedStatusKey())
         Return Translation.Translate(StringTable.DefaultStatusKey())
     End Function
 
     Private Function GetRemainingText() As String
-        Dim leftoverRemainder As Integer = ReadRows().Where(Function(item As Record) item.IsActive()).Sum(Function(item As Record) item.GetOrdinal())
-        ' Nothing is shown when no active row has a positive ordinal.
+        Dim leftoverRemainder As Integer = ReadRows().Where(Function(item As Record) item.IsRemnant()).Sum(Function(item As Record) item.GetLeftover())
+        ' Nothing is shown when no remnant row has a positive leftover.
         If leftoverRemainder <= 0 Then Return StringTable.EmptyValue()
         Return StringTable.GetCachedString4240() & leftoverRemainder.ToString() & StringTable.Separator() & Translation.Translate(StringTable.GetCachedString715()) & StringTable.CachedString1067()
     End Function
@@ -461,19 +461,19 @@ Partial Public Class MainForm
             If row.IsNewRow Then Continue For
             Dim item As New Record()
             ' Null, blank or non-integer cells read as 0 through ToInt.
-            item.SetRank(ToInt(row.Cells(StringTable.RankColumnName()).Value))
-            item.SetDepth(ToInt(row.Cells(StringTable.GetCachedString4208()).Value))
-            item.SetOrdinal(ToInt(row.Cells(StringTable.OrdinalColumnName()).Value))
-            ' A row counts as active only when its Tag equals the active tag exactly (ordinal
+            item.SetCount(ToInt(row.Cells(StringTable.RankColumnName()).Value))
+            item.SetLength(ToInt(row.Cells(StringTable.GetCachedString4208()).Value))
+            item.SetLeftover(ToInt(row.Cells(StringTable.OrdinalColumnName()).Value))
+            ' A row counts as a remnant only when its Tag equals the active tag exactly (ordinal
             ' comparison).
-            item.SetActive(String.Equals(CType(row.Tag, String), StringTable.ActiveTag(), StringComparison.Ordinal))
+            item.SetRemnant(String.Equals(CType(row.Tag, String), StringTable.ActiveTag(), StringComparison.Ordinal))
             Dim memberCount As Integer = ToInt(row.Cells(StringTable.GetCachedString4169()).Value)
             ' Member cells are named by prefix plus 1 to memberCount. A count of 0 or less reads
             ' none, and non-positive members are dropped.
             For index As Integer = 1 To memberCount
                 Dim cellValue As Object = row.Cells(StringTable.ColumnNamePrefix() & index).Value
                 Dim memberValue As Integer = ToInt(cellValue)
-                If memberValue > 0 Then item.GetMembers().Add(memberValue)
+                If memberValue > 0 Then item.GetPieces().Add(memberValue)
             Next
             items.Add(item)
         Next

@@ -1,60 +1,60 @@
 Friend NotInheritable Class Node
-    Private _children As List(Of Record)
-    Private _id As Long
-    Private _depth As Integer
-    Private _weight As Double
-    Private _timestamp As Long
+    Private _bars As List(Of Record)
+    Private _totalLeftover As Long
+    Private _leftoverBarCount As Integer
+    Private _yield As Double
+    Private _stepCount As Long
 
     ''' <summary>
-    ''' Id, depth, weight and timestamp start at zero.
+    ''' Total leftover, leftover bar count, yield and step count start at zero.
     ''' </summary>
     Public Sub New()
-        Me.SetChildren(New List(Of Record)())
+        Me.SetBars(New List(Of Record)())
     End Sub
 
     ''' <summary>
-    ''' Returns the stored list itself, so caller edits change this node's children.
+    ''' Returns the stored list itself, so caller edits change this node's bars.
     ''' </summary>
-    Public Function GetChildren() As List(Of Record)
-        Return _children
+    Public Function GetBars() As List(Of Record)
+        Return _bars
     End Function
 
     ''' <summary>
-    ''' Stores the reference as given; Nothing is accepted and then returned by GetChildren.
+    ''' Stores the reference as given; Nothing is accepted and then returned by GetBars.
     ''' </summary>
-    Public Sub SetChildren(n As List(Of Record))
-        _children = n
+    Public Sub SetBars(n As List(Of Record))
+        _bars = n
     End Sub
 
-    Public Function GetId() As Long
-        Return _id
+    Public Function GetTotalLeftover() As Long
+        Return _totalLeftover
     End Function
 
-    Public Sub SetId(n As Long)
-        _id = n
+    Public Sub SetTotalLeftover(n As Long)
+        _totalLeftover = n
     End Sub
 
-    Public Function GetDepth() As Integer
-        Return _depth
+    Public Function GetLeftoverBarCount() As Integer
+        Return _leftoverBarCount
     End Function
 
-    Public Sub SetDepth(n As Integer)
-        _depth = n
+    Public Sub SetLeftoverBarCount(n As Integer)
+        _leftoverBarCount = n
     End Sub
 
-    Public Function GetWeight() As Double
-        Return _weight
+    Public Function GetYield() As Double
+        Return _yield
     End Function
 
-    Public Sub SetWeight(n As Double)
-        _weight = n
+    Public Sub SetYield(n As Double)
+        _yield = n
     End Sub
 
-    Public Function GetTimestamp() As Long
-        Return _timestamp
+    Public Function GetStepCount() As Long
+        Return _stepCount
     End Function
 
-    Public Sub SetTimestamp(n As Long)
-        _timestamp = n
+    Public Sub SetStepCount(n As Long)
+        _stepCount = n
     End Sub
 End Class

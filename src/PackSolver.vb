@@ -67,7 +67,7 @@ Friend NotInheritable Class PackSolver
      Throw New OperationCanceledException()
     End If
 
-    ' Reserved bins are rebuilt for every run because filling and merging change their members
+    ' Reserved bins are rebuilt for every run because filling and merging change their pieces
     ' and leftovers in place.
     Dim reserved As List(Of Record) = BuildReservedBins(stock)
     Dim rest As List(Of Integer)
@@ -75,11 +75,11 @@ Friend NotInheritable Class PackSolver
     Select Case orderMode
      Case 1
       rest = FillReservedBinsKnapsack(lengths, reserved.
-               OrderByDescending(Function(bin) bin.GetDepth()).
+               OrderByDescending(Function(bin) bin.GetLength()).
                ToList(), overhead, cancel)
      Case 2
       rest = FillReservedBinsKnapsack(lengths, reserved.
-               OrderBy(Function(bin) bin.GetDepth()).
+               OrderBy(Function(bin) bin.GetLength()).
                ToList(), overhead, cancel)
      Case Else
       rest = FillReservedBinsGreedy(lengths, reserved, overhead, cancel)
@@ -129,15 +129,15 @@ Friend NotInheritable Class PackSolver
     If packed Is Nothing Then
      done += 1
     Else
-     nodeCount += packed.GetTimestamp()
+     nodeCount += packed.GetStepCount()
 
      Dim combined As Node = CombineResults(lengths, MergeReservedBins(reserved, overhead), packed, capacity)
-     Dim openCount As Integer = combined.GetChildren().Where(Function(bin) Not bin.IsActive()).Sum(Function(bin) bin.GetRank())
-     Dim closedLoad As Long = combined.GetChildren().Where(Function(bin) bin.IsActive()).Sum(Function(bin) CLng(bin.GetMembers().Sum()) * bin.GetRank())
+     Dim openCount As Integer = combined.GetBars().Where(Function(bin) Not bin.IsRemnant()).Sum(Function(bin) bin.GetCount())
+     Dim closedLoad As Long = combined.GetBars().Where(Function(bin) bin.IsRemnant()).Sum(Function(bin) CLng(bin.GetPieces().Sum()) * bin.GetCount())
      ' Lower is better in every field. The order is fewest bars not taken from leftover stock,
      ' then most length cut from leftover stock (negated), then least total offcut.
-     ' Leftover-stock bins are the ones marked active.
-     Dim score As Tuple(Of Integer, Long, Long) = Tuple.Create(openCount, -closedLoad, combined.GetId())
+     ' Leftover-stock bins are the ones marked as remnants.
+     Dim score As Tuple(Of Integer, Long, Long) = Tuple.Create(openCount, -closedLoad, combined.GetTotalLeftover())
 
      If best Is Nothing OrElse CompareScores(score, bestScore) < 0 Then
       best = combined
@@ -154,7 +154,7 @@ Friend NotInheritable Class PackSolver
   Next
 
   ' nodeCount sums search steps over all runs.
-  best.SetTimestamp(nodeCount)
+  best.SetStepCount(nodeCount)
   If progress IsNot Nothing Then
    progress.Report(100)
   End If
@@ -181,9 +181,9 @@ Friend NotInheritable Class PackSolver
    If item IsNot Nothing AndAlso item.Length > 0 AndAlso item.Quantity > 0 Then
     For i As Integer = 1 To item.Quantity
      Dim bin As New Record()
-     bin.SetRank(1)
-     bin.SetDepth(item.Length)
-     bin.SetActive(True)
+     bin.SetCount(1)
+     bin.SetLength(item.Length)
+     bin.SetRemnant(True)
      bins.Add(bin)
     Next
    End If
@@ -215,11 +215,11 @@ Friend NotInheritable Class PackSolver
     Dim bin As Record = bins(i)
 
     ' Same unit rule as elsewhere: the current pieces plus the new one, each with one kerf, must
-    ' fit within depth plus one kerf. Best fit applies: the bar left with the fewest free units
+    ' fit within its length plus one kerf. Best fit applies: the bar left with the fewest free units
     ' wins, and the earlier bar wins ties.
-    Dim needed As Long = bin.GetMembers().Sum(Function(pieceLength) CLng(pieceLength)) + CLng(bin.GetMembers().Count) * overhead + length + overhead
-    If needed <= CLng(bin.GetDepth()) + overhead Then
-     Dim free As Long = CLng(bin.GetDepth()) + overhead - needed
+    Dim needed As Long = bin.GetPieces().Sum(Function(pieceLength) CLng(pieceLength)) + CLng(bin.GetPieces().Count) * overhead + length + overhead
+    If needed <= CLng(bin.GetLength()) + overhead Then
+     Dim free As Long = CLng(bin.GetLength()) + overhead - needed
 
      If free < bestFree Then
       bestFree = free
@@ -229,7 +229,7 @@ Friend NotInheritable Class PackSolver
    Next
 
    If bestIndex >= 0 Then
-    bins(bestIndex).GetMembers().Add(length)
+    bins(bestIndex).GetPieces().Add(length)
     ' Remove drops one occurrence, so duplicate lengths are placed one piece at a time. Lengths
     ' of zero or less are never placed and stay in rest.
     rest.Remove(length)
@@ -261,16 +261,16 @@ Friend NotInheritable Class PackSolver
     Throw New OperationCanceledException()
    End If
 
-   ' Bounded knapsack per leftover bar, in units of length plus kerf against depth plus one kerf.
+   ' Bounded knapsack per leftover bar, in units of length plus kerf against the bar length plus one kerf.
    ' Each length is split into chunks of 1, 2, 4, ... copies so a 0/1 pass can pick any count.
    ' For example, 6 available becomes chunks 1, 2 and 3.
-   Dim room As Integer = bin.GetDepth() + overhead
+   Dim room As Integer = bin.GetLength() + overhead
 
    Dim parts As New List(Of Integer)()
    Dim multiples As New List(Of Integer)()
 
    For Each entry In From kv In counts
-                     Where kv.Value > 0 AndAlso Not kv.Key > bin.GetDepth()
+                     Where kv.Value > 0 AndAlso Not kv.Key > bin.GetLength()
                      Order By kv.Key Descending
     Dim unit As Integer = entry.Key + overhead
     Dim available As Integer = Math.Min(entry.Value, room \ unit)
@@ -324,7 +324,7 @@ Friend NotInheritable Class PackSolver
     If remaining <= 0 OrElse Not added(i)(remaining) Then Continue For
 
     For j As Integer = 1 To multiples(i)
-     bin.GetMembers().Add(parts(i))
+     bin.GetPieces().Add(parts(i))
     Next
 
     ' Taken counts leave the pool, so later bars only see what is left.
@@ -343,9 +343,9 @@ Friend NotInheritable Class PackSolver
  End Function
 
  ''' <summary>
- ''' Drops unused leftover bars and sorts pieces longest first. It sets the leftover to depth minus
- ''' the pieces minus one kerf per gap. Identical bars (same depth, pieces and leftover) fold into
- ''' one record whose Rank is their count. The input bins are changed in place.
+ ''' Drops unused leftover bars and sorts pieces longest first. It sets the leftover to length minus
+ ''' the pieces minus one kerf per gap. Identical bars (same length, pieces and leftover) fold into
+ ''' one record whose Count is their number. The input bins are changed in place.
  ''' </summary>
  Private Shared Function MergeReservedBins(bins As List(Of Record),
   overhead As Integer) As List(Of Record)
@@ -353,26 +353,26 @@ Friend NotInheritable Class PackSolver
   Dim merged As New Dictionary(Of String, Record)(StringComparer.Ordinal)
 
   For Each bin As Record In From currentBin In bins
-                            Where currentBin.GetMembers().Count > 0
+                            Where currentBin.GetPieces().Count > 0
 
    Dim current As Record = bin
-   current.SetMembers((From pieceLength In bin.GetMembers()
+   current.SetPieces((From pieceLength In bin.GetPieces()
                        Order By pieceLength Descending).ToList())
 
-   bin.SetOrdinal(bin.GetDepth() - bin.GetMembers().Sum() - overhead * Math.Max(0, bin.GetMembers().Count - 1))
+   bin.SetLeftover(bin.GetLength() - bin.GetPieces().Sum() - overhead * Math.Max(0, bin.GetPieces().Count - 1))
 
-   Dim key As String = bin.GetDepth().ToString() & StringTable.CachedString1130 & String.Join(StringTable.GetCachedString4282(), bin.GetMembers()) & StringTable.CachedString1130 & bin.GetOrdinal().ToString()
+   Dim key As String = bin.GetLength().ToString() & StringTable.CachedString1130 & String.Join(StringTable.GetCachedString4282(), bin.GetPieces()) & StringTable.CachedString1130 & bin.GetLeftover().ToString()
 
    If merged.ContainsKey(key) Then
     Dim existing As Record = merged(key)
-    existing.SetRank(existing.GetRank() + 1)
+    existing.SetCount(existing.GetCount() + 1)
    Else
     Dim copy As New Record()
-    copy.SetRank(1)
-    copy.SetDepth(bin.GetDepth())
-    copy.SetActive(True)
-    copy.SetOrdinal(bin.GetOrdinal())
-    copy.SetMembers(New List(Of Integer)(bin.GetMembers()))
+    copy.SetCount(1)
+    copy.SetLength(bin.GetLength())
+    copy.SetRemnant(True)
+    copy.SetLeftover(bin.GetLeftover())
+    copy.SetPieces(New List(Of Integer)(bin.GetPieces()))
     merged.Add(key, copy)
    End If
   Next
@@ -402,9 +402,9 @@ Friend NotInheritable Class PackSolver
  End Function
 
  ''' <summary>
- ''' Joins leftover-stock bars and new bars. A bar without a depth is a standard bar of capacity
- ''' length. Id is total offcut and Depth the number of bars with offcut. Weight is the percentage
- ''' of stock length used: 10,800 in two 6000 bars gives 90.
+ ''' Joins leftover-stock bars and new bars. A bar without a length is a standard bar of capacity
+ ''' length. TotalLeftover is the total offcut and LeftoverBarCount the number of bars with offcut.
+ ''' Yield is the percentage of stock length used: 10,800 in two 6000 bars gives 90.
  ''' </summary>
  Private Shared Function CombineResults(lengths As List(Of Integer),
   reserved As List(Of Record),
@@ -413,25 +413,25 @@ Friend NotInheritable Class PackSolver
 
   Dim result As New Node()
 
-  result.GetChildren().AddRange(reserved)
-  result.GetChildren().AddRange(packed.GetChildren())
+  result.GetBars().AddRange(reserved)
+  result.GetBars().AddRange(packed.GetBars())
 
   Dim totalLength As Long = 0
-  For Each bin As Record In result.GetChildren()
-   Dim size As Integer = If(bin.GetDepth() > 0, bin.GetDepth(), capacity)
+  For Each bin As Record In result.GetBars()
+   Dim size As Integer = If(bin.GetLength() > 0, bin.GetLength(), capacity)
 
-   totalLength += CLng(size) * bin.GetRank()
+   totalLength += CLng(size) * bin.GetCount()
 
-   result.SetId(result.GetId() + CLng(Math.Max(0, bin.GetOrdinal())) * bin.GetRank())
-   If bin.GetOrdinal() > 0 Then
-    result.SetDepth(result.GetDepth() + bin.GetRank())
+   result.SetTotalLeftover(result.GetTotalLeftover() + CLng(Math.Max(0, bin.GetLeftover())) * bin.GetCount())
+   If bin.GetLeftover() > 0 Then
+    result.SetLeftoverBarCount(result.GetLeftoverBarCount() + bin.GetCount())
    End If
   Next bin
 
   ' Used length is the sum of all positive input lengths, not of what the bars hold.
   Dim used As Long = lengths.Where(Function(pieceLength) pieceLength > 0).Sum(Function(pieceLength) CLng(pieceLength))
-  result.SetWeight(If(totalLength = 0, 0.0, 100.0 * used / totalLength))
-  result.SetTimestamp(packed.GetTimestamp())
+  result.SetYield(If(totalLength = 0, 0.0, 100.0 * used / totalLength))
+  result.SetStepCount(packed.GetStepCount())
 
   Return result
  End Function
@@ -570,17 +570,17 @@ Friend NotInheritable Class PackSolver
     If pick < 0 Then Exit While
 
     Dim lone As New Record()
-    lone.SetRank(1)
-    lone.GetMembers().Add(sizes(pick))
-    lone.SetOrdinal(capacity - sizes(pick))
+    lone.SetCount(1)
+    lone.GetPieces().Add(sizes(pick))
+    lone.SetLeftover(capacity - sizes(pick))
     bins.Add(lone)
     remaining(pick) -= 1
     placed += 1
    Else
     Dim bin As New Record()
-    bin.SetRank(1)
-    bin.SetMembers(chosen.ExpandByCounts(sizes))
-    bin.SetOrdinal(chosen.Penalty)
+    bin.SetCount(1)
+    bin.SetPieces(chosen.ExpandByCounts(sizes))
+    bin.SetLeftover(chosen.Penalty)
     bins.Add(bin)
     For i As Integer = 0 To remaining.Length - 1
      remaining(i) -= chosen.Counts(i)
@@ -596,7 +596,7 @@ Friend NotInheritable Class PackSolver
 
   Dim usedLengths As New List(Of Long)(bins.Count)
   For Each bin As Record In bins
-   usedLengths.Add(UsedLength(bin.GetMembers(), overhead))
+   usedLengths.Add(UsedLength(bin.GetPieces(), overhead))
   Next
 
   ' Each pass empties at most one bar and then starts over, so at most 12 bars are removed.
@@ -614,7 +614,7 @@ Friend NotInheritable Class PackSolver
     If bins.Count <= 1 Then Exit For
 
     ' moving is a copy, so on failure the bar still holds all its pieces.
-    Dim moving As List(Of Integer) = bins(b).GetMembers().OrderByDescending(Function(size) size).ToList()
+    Dim moving As List(Of Integer) = bins(b).GetPieces().OrderByDescending(Function(size) size).ToList()
     Dim targets As New List(Of Integer)()
     Dim failed As Boolean = False
 
@@ -626,7 +626,7 @@ Friend NotInheritable Class PackSolver
       If t <> b Then
        ' These are real used lengths: adding a piece costs its length plus one kerf, checked
        ' against capacity, not room.
-       Dim newUsed As Long = If(bins(t).GetMembers().Count = 0, piece, usedLengths(t) + overhead + piece)
+       Dim newUsed As Long = If(bins(t).GetPieces().Count = 0, piece, usedLengths(t) + overhead + piece)
        Dim free As Long = capacity - newUsed
        If free >= 0 AndAlso free < bestFree Then
         bestFree = free
@@ -640,8 +640,8 @@ Friend NotInheritable Class PackSolver
       Exit For
      End If
 
-     usedLengths(target) = If(bins(target).GetMembers().Count = 0, piece, usedLengths(target) + overhead + piece)
-     bins(target).GetMembers().Add(piece)
+     usedLengths(target) = If(bins(target).GetPieces().Count = 0, piece, usedLengths(target) + overhead + piece)
+     bins(target).GetPieces().Add(piece)
      targets.Add(target)
     Next
 
@@ -650,9 +650,9 @@ Friend NotInheritable Class PackSolver
      ' restores it.
      For k As Integer = targets.Count - 1 To 0 Step -1
       Dim t As Integer = targets(k)
-      Dim last As Integer = bins(t).GetMembers()(bins(t).GetMembers().Count - 1)
-      bins(t).GetMembers().RemoveAt(bins(t).GetMembers().Count - 1)
-      usedLengths(t) = If(bins(t).GetMembers().Count = 0, 0, usedLengths(t) - overhead - last)
+      Dim last As Integer = bins(t).GetPieces()(bins(t).GetPieces().Count - 1)
+      bins(t).GetPieces().RemoveAt(bins(t).GetPieces().Count - 1)
+      usedLengths(t) = If(bins(t).GetPieces().Count = 0, 0, usedLengths(t) - overhead - last)
      Next
     Else
      bins.RemoveAt(b)
@@ -665,26 +665,26 @@ Friend NotInheritable Class PackSolver
 
   For Each bin As Record In bins
    Dim current As Record = bin
-   current.SetMembers((From size In current.GetMembers() Order By size Descending).ToList())
+   current.SetPieces((From size In current.GetPieces() Order By size Descending).ToList())
 
-   bin.SetOrdinal(FreeSpace(bin.GetMembers(), capacity, overhead))
+   bin.SetLeftover(FreeSpace(bin.GetPieces(), capacity, overhead))
   Next
 
   Dim merged As New Dictionary(Of String, Record)(StringComparer.Ordinal)
 
   For Each bin As Record In bins
 
-   ' The leftover follows from the pieces, so the key groups identical cutting lines; Rank counts
-   ' them.
-   Dim key As String = String.Join(StringTable.GetCachedString4282(), bin.GetMembers()) & StringTable.CachedString1130 & bin.GetOrdinal().ToString()
+   ' The leftover follows from the pieces, so the key groups identical cutting lines; Count says
+   ' how many.
+   Dim key As String = String.Join(StringTable.GetCachedString4282(), bin.GetPieces()) & StringTable.CachedString1130 & bin.GetLeftover().ToString()
    If merged.ContainsKey(key) Then
     Dim existing As Record = merged(key)
-    existing.SetRank(existing.GetRank() + 1)
+    existing.SetCount(existing.GetCount() + 1)
    Else
     Dim copy As New Record()
-    copy.SetRank(1)
-    copy.SetOrdinal(bin.GetOrdinal())
-    copy.SetMembers(New List(Of Integer)(bin.GetMembers()))
+    copy.SetCount(1)
+    copy.SetLeftover(bin.GetLeftover())
+    copy.SetPieces(New List(Of Integer)(bin.GetPieces()))
     merged.Add(key, copy)
    End If
   Next
@@ -693,18 +693,18 @@ Friend NotInheritable Class PackSolver
 
   ' Bars are sorted by leftover only when RegistrySettings.SortByWaste is set.
   If RegistrySettings.SortByWaste Then
-   ordered = ordered.OrderBy(Function(bin) bin.GetOrdinal())
+   ordered = ordered.OrderBy(Function(bin) bin.GetLeftover())
   End If
 
-  result.SetChildren(ordered.ToList())
+  result.SetBars(ordered.ToList())
 
-  result.SetId(result.GetChildren().Sum(Function(bin) CLng(Math.Max(0, bin.GetOrdinal())) * bin.GetRank()))
-  result.SetDepth(result.GetChildren().Sum(Function(bin) If(bin.GetOrdinal() > 0, bin.GetRank(), 0)))
+  result.SetTotalLeftover(result.GetBars().Sum(Function(bin) CLng(Math.Max(0, bin.GetLeftover())) * bin.GetCount()))
+  result.SetLeftoverBarCount(result.GetBars().Sum(Function(bin) If(bin.GetLeftover() > 0, bin.GetCount(), 0)))
   Dim usedTotal As Long = pieces.Sum(Function(size) CLng(size))
   ' This uses the bar count before merging.
   Dim stockTotal As Long = CLng(bins.Count) * capacity
-  result.SetWeight(If(stockTotal = 0, 0.0, 100.0 * usedTotal / stockTotal))
-  result.SetTimestamp(steps)
+  result.SetYield(If(stockTotal = 0, 0.0, 100.0 * usedTotal / stockTotal))
+  result.SetStepCount(steps)
 
   If progress IsNot Nothing Then
    progress.Report(100)
@@ -790,19 +790,19 @@ Friend NotInheritable Class PackSolver
 
     If target < 0 Then
      Dim newBin As New Record()
-     newBin.SetRank(1)
-     newBin.GetMembers().Add(length)
-     newBin.SetOrdinal(capacity - length)
+     newBin.SetCount(1)
+     newBin.GetPieces().Add(length)
+     newBin.SetLeftover(capacity - length)
 
      bins.Add(newBin)
      usedLengths.Add(CLng(length) + overhead)
     Else
-     bins(target).GetMembers().Add(length)
+     bins(target).GetPieces().Add(length)
      usedLengths(target) += CLng(length) + overhead
      ' usedLengths are in units, each piece with one kerf, so one kerf is added back to get the
      ' real leftover. For example, 2000 and 1500 with kerf 5 use 3510 units, leaving 6000 - 3510
      ' + 5 = 2495.
-     bins(target).SetOrdinal(CInt(capacity - usedLengths(target) + overhead))
+     bins(target).SetLeftover(CInt(capacity - usedLengths(target) + overhead))
     End If
 
     done += 1
@@ -812,7 +812,7 @@ Friend NotInheritable Class PackSolver
     End If
    Next
 
-   Dim waste As Long = bins.Sum(Function(bin) CLng(Math.Max(0, FreeSpace(bin.GetMembers(), capacity, overhead))))
+   Dim waste As Long = bins.Sum(Function(bin) CLng(Math.Max(0, FreeSpace(bin.GetPieces(), capacity, overhead))))
 
    ' AndAlso binds tighter than OrElse: the plan needs fewer bars, or equal bars with less
    ' offcut.
@@ -826,38 +826,38 @@ Friend NotInheritable Class PackSolver
 
   For Each bin As Record In best
    Dim current As Record = bin
-   current.SetMembers((From size In bin.GetMembers() Order By size Descending).ToList())
+   current.SetPieces((From size In bin.GetPieces() Order By size Descending).ToList())
 
-   bin.SetOrdinal(FreeSpace(bin.GetMembers(), capacity, overhead))
+   bin.SetLeftover(FreeSpace(bin.GetPieces(), capacity, overhead))
   Next
 
   Dim merged As New Dictionary(Of String, Record)(StringComparer.Ordinal)
 
   For Each bin As Record In best
 
-   Dim key As String = String.Join(StringTable.GetCachedString4282(), bin.GetMembers()) & StringTable.CachedString1130 & bin.GetOrdinal().ToString()
+   Dim key As String = String.Join(StringTable.GetCachedString4282(), bin.GetPieces()) & StringTable.CachedString1130 & bin.GetLeftover().ToString()
    If merged.ContainsKey(key) Then
     Dim existing As Record = merged(key)
-    existing.SetRank(existing.GetRank() + 1)
+    existing.SetCount(existing.GetCount() + 1)
    Else
     Dim copy As New Record()
-    copy.SetRank(1)
-    copy.SetOrdinal(bin.GetOrdinal())
-    copy.SetMembers(New List(Of Integer)(bin.GetMembers()))
+    copy.SetCount(1)
+    copy.SetLeftover(bin.GetLeftover())
+    copy.SetPieces(New List(Of Integer)(bin.GetPieces()))
     merged.Add(key, copy)
    End If
   Next
 
-  result.SetChildren(merged.Values.
-   OrderBy(Function(bin) bin.GetOrdinal()).
-   ThenByDescending(Function(bin) bin.GetMembers().Sum()).ToList())
+  result.SetBars(merged.Values.
+   OrderBy(Function(bin) bin.GetLeftover()).
+   ThenByDescending(Function(bin) bin.GetPieces().Sum()).ToList())
 
-  result.SetId(result.GetChildren().Sum(Function(bin) CLng(Math.Max(0, bin.GetOrdinal())) * bin.GetRank()))
-  result.SetDepth(result.GetChildren().Sum(Function(bin) If(bin.GetOrdinal() > 0, bin.GetRank(), 0)))
+  result.SetTotalLeftover(result.GetBars().Sum(Function(bin) CLng(Math.Max(0, bin.GetLeftover())) * bin.GetCount()))
+  result.SetLeftoverBarCount(result.GetBars().Sum(Function(bin) If(bin.GetLeftover() > 0, bin.GetCount(), 0)))
   Dim usedTotal As Long = pieces.Sum(Function(size) CLng(size))
   Dim stockTotal As Long = CLng(best.Count) * capacity
-  result.SetWeight(If(stockTotal = 0, 0.0, 100.0 * usedTotal / stockTotal))
-  result.SetTimestamp(steps)
+  result.SetYield(If(stockTotal = 0, 0.0, 100.0 * usedTotal / stockTotal))
+  result.SetStepCount(steps)
 
   If progress IsNot Nothing Then
    progress.Report(100)
@@ -993,9 +993,9 @@ Friend NotInheritable Class PackSolver
 
    Dim candidate As Candidate = candidates(index)
    Dim bin As New Record()
-   bin.SetRank(1)
-   bin.SetMembers(candidate.ExpandByCounts(sizes))
-   bin.SetOrdinal(candidate.Penalty)
+   bin.SetCount(1)
+   bin.SetPieces(candidate.ExpandByCounts(sizes))
+   bin.SetLeftover(candidate.Penalty)
    bins.Add(bin)
    For i As Integer = 0 To remaining.Length - 1
     remaining(i) -= candidate.Counts(i)
@@ -1009,38 +1009,38 @@ Friend NotInheritable Class PackSolver
 
   For Each bin As Record In bins
    Dim sorted As Record = bin
-   sorted.SetMembers((From size In bin.GetMembers()
+   sorted.SetPieces((From size In bin.GetPieces()
                       Order By size Descending).ToList())
 
-   bin.SetOrdinal(FreeSpace(bin.GetMembers(), capacity, overhead))
+   bin.SetLeftover(FreeSpace(bin.GetPieces(), capacity, overhead))
   Next
 
   Dim merged As New Dictionary(Of String, Record)(StringComparer.Ordinal)
 
   For Each bin As Record In bins
 
-   Dim key As String = String.Join(StringTable.GetCachedString4282(), bin.GetMembers()) & StringTable.CachedString1130 & bin.GetOrdinal().ToString()
+   Dim key As String = String.Join(StringTable.GetCachedString4282(), bin.GetPieces()) & StringTable.CachedString1130 & bin.GetLeftover().ToString()
    If merged.ContainsKey(key) Then
     Dim existing As Record = merged(key)
-    existing.SetRank(existing.GetRank() + 1)
+    existing.SetCount(existing.GetCount() + 1)
    Else
     Dim copy As New Record()
-    copy.SetRank(1)
-    copy.SetOrdinal(bin.GetOrdinal())
-    copy.SetMembers(New List(Of Integer)(bin.GetMembers()))
+    copy.SetCount(1)
+    copy.SetLeftover(bin.GetLeftover())
+    copy.SetPieces(New List(Of Integer)(bin.GetPieces()))
     merged.Add(key, copy)
    End If
   Next
 
-  result.SetChildren(merged.Values.
-  OrderBy(Function(bin) bin.GetOrdinal()).
-  ThenByDescending(Function(bin) bin.GetMembers().Sum()).ToList())
+  result.SetBars(merged.Values.
+  OrderBy(Function(bin) bin.GetLeftover()).
+  ThenByDescending(Function(bin) bin.GetPieces().Sum()).ToList())
 
-  result.SetId(result.GetChildren().Sum(Function(bin) CLng(Math.Max(0, bin.GetOrdinal())) * bin.GetRank()))
-  result.SetDepth(result.GetChildren().Sum(Function(bin) If(bin.GetOrdinal() > 0, bin.GetRank(), 0)))
+  result.SetTotalLeftover(result.GetBars().Sum(Function(bin) CLng(Math.Max(0, bin.GetLeftover())) * bin.GetCount()))
+  result.SetLeftoverBarCount(result.GetBars().Sum(Function(bin) If(bin.GetLeftover() > 0, bin.GetCount(), 0)))
   Dim stockTotal As Long = CLng(bins.Count) * capacity
-  result.SetWeight(If(stockTotal = 0, 0.0, 100.0 * totalLength / stockTotal))
-  result.SetTimestamp(steps)
+  result.SetYield(If(stockTotal = 0, 0.0, 100.0 * totalLength / stockTotal))
+  result.SetStepCount(steps)
 
   If progress IsNot Nothing Then
    progress.Report(100)

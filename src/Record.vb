@@ -1,60 +1,60 @@
 Friend NotInheritable Class Record
 
-    Private _rank As Integer
-    Private _ordinal As Integer
-    Private _depth As Integer
-    Private _isActive As Boolean
-    Private _members As List(Of Integer)
+    Private _count As Integer
+    Private _leftover As Integer
+    Private _length As Integer
+    Private _isRemnant As Boolean
+    Private _pieces As List(Of Integer)
 
     Public Sub New()
-        ' Starts empty so GetMembers never yields Nothing until SetMembers passes it.
-        SetMembers(New List(Of Integer)())
+        ' Starts empty so GetPieces never yields Nothing until SetPieces passes it.
+        SetPieces(New List(Of Integer)())
     End Sub
 
-    Public Function GetRank() As Integer
-        Return _rank
+    Public Function GetCount() As Integer
+        Return _count
     End Function
 
-    Public Sub SetRank(ByVal n As Integer)
-        _rank = n
+    Public Sub SetCount(ByVal n As Integer)
+        _count = n
     End Sub
 
-    Public Function GetOrdinal() As Integer
-        Return _ordinal
+    Public Function GetLeftover() As Integer
+        Return _leftover
     End Function
 
-    Public Sub SetOrdinal(ByVal n As Integer)
-        _ordinal = n
+    Public Sub SetLeftover(ByVal n As Integer)
+        _leftover = n
     End Sub
 
-    Public Function GetDepth() As Integer
-        Return _depth
+    Public Function GetLength() As Integer
+        Return _length
     End Function
 
-    Public Sub SetDepth(ByVal n As Integer)
-        _depth = n
+    Public Sub SetLength(ByVal n As Integer)
+        _length = n
     End Sub
 
-    Public Function IsActive() As Boolean
-        Return _isActive
+    Public Function IsRemnant() As Boolean
+        Return _isRemnant
     End Function
 
-    Public Sub SetActive(ByVal n As Boolean)
-        _isActive = n
+    Public Sub SetRemnant(ByVal n As Boolean)
+        _isRemnant = n
     End Sub
 
     ''' <summary>
     ''' Returns the live list, so edits by callers change this record.
     ''' </summary>
-    Public Function GetMembers() As List(Of Integer)
-        Return _members
+    Public Function GetPieces() As List(Of Integer)
+        Return _pieces
     End Function
 
     ''' <summary>
     ''' Keeps the caller's list itself, not a copy; Nothing is accepted and later returned.
     ''' </summary>
-    Public Sub SetMembers(ByVal n As List(Of Integer))
-        _members = n
+    Public Sub SetPieces(ByVal n As List(Of Integer))
+        _pieces = n
     End Sub
 
 End Class

@@ -29,7 +29,7 @@ Friend NotInheritable Class SearchState
     ''' 1500 with kerf 5 on 2 bars give 7010.
     ''' </summary>
     Public Function ComputeWeightedTotal(ByVal record As Record) As Long
-        Return record.GetMembers().Sum(Function(piece) CLng(piece) + Offset) * record.GetRank()
+        Return record.GetPieces().Sum(Function(piece) CLng(piece) + Offset) * record.GetCount()
     End Function
 
     ''' <summary>
@@ -37,6 +37,6 @@ Friend NotInheritable Class SearchState
     ''' bar the whole bar length with its end trim.
     ''' </summary>
     Public Function ComputeValue(ByVal record As Record) As Long
-        Return CLng(If(record.IsActive(), record.GetDepth(), TotalCount)) * record.GetRank()
+        Return CLng(If(record.IsRemnant(), record.GetLength(), TotalCount)) * record.GetCount()
     End Function
 End Class

@@ -8,10 +8,10 @@ Friend Module StockPlanner
     ''' </summary>
     Friend Function BuildRequests(ByVal root As Node, ByVal start As Integer, ByVal limit As Integer, ByVal chunkSize As Integer, ByVal name As String) As List(Of Options)
         Dim requests As New List(Of Options)
-        For Each bar As Record In root.GetChildren()
-            Dim length As Integer = bar.GetOrdinal() - start
+        For Each bar As Record In root.GetBars()
+            Dim length As Integer = bar.GetLeftover() - start
             If length > 0 AndAlso length < limit Then
-                requests.Add(New Options With {.Length = length, .Count = bar.GetRank(), .IsKept = length > chunkSize, .Name = name})
+                requests.Add(New Options With {.Length = length, .Count = bar.GetCount(), .IsKept = length > chunkSize, .Name = name})
             End If
         Next
         Return requests

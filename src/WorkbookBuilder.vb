@@ -128,7 +128,7 @@ Friend Module WorkbookBuilder
         Dim records As List(Of Record) = entry.Items
         Dim minimumMembers As Integer = 1
         ' Enumerable.Max throws on an empty list, so an empty record list counts as width 1.
-        Dim widestRecord As Integer = If(records.Count = 0, 1, records.Max(Function(rec) rec.GetMembers().Count))
+        Dim widestRecord As Integer = If(records.Count = 0, 1, records.Max(Function(rec) rec.GetPieces().Count))
         Dim memberColumns As Integer = Math.Max(minimumMembers, widestRecord)
         ' A minimum of 18 columns keeps the header, cards and tables from overlapping.
         ' Example: 3 members give 18 columns and 15 members give 22. Member columns run from 7
@@ -193,8 +193,8 @@ Friend Module WorkbookBuilder
             sheet.AddMergeRange(pathRow, 4, pathRow, lastColumn - 5)
         End If
 
-        Dim openTotal As Integer = records.Where(Function(rec) Not rec.IsActive()).Sum(Function(rec) rec.GetRank())
-        Dim activeTotal As Integer = records.Where(Function(rec) rec.IsActive()).Sum(Function(rec) rec.GetRank())
+        Dim openTotal As Integer = records.Where(Function(rec) Not rec.IsRemnant()).Sum(Function(rec) rec.GetCount())
+        Dim activeTotal As Integer = records.Where(Function(rec) rec.IsRemnant()).Sum(Function(rec) rec.GetCount())
         Dim cards As New List(Of (String, String, Boolean)) From {
             (Localize(StringTable.OpenSumCaptionKey()), openTotal.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.UnitKey()), True),
             (Localize(StringTable.ActiveSumCaptionKey()), activeTotal.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.UnitKey()), False),
@@ -260,27 +260,27 @@ Friend Module WorkbookBuilder
             Dim cellStyle As Integer = styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023())
             Dim amountStyle As Integer = styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, stripe, cellBorder, StringTable.GetCachedString1038(), 3, False, StringTable.GetCachedString1023())
             sheet.SetDecimal(row, 2, index + 1, cellStyle)
-            sheet.SetDecimal(row, 3, current.GetRank(), styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
-            ' Records without a depth show entry.Count, the same fallback the chart uses.
-            sheet.SetDecimal(row, 4, If(current.GetDepth() > 0, current.GetDepth(), entry.Count), amountStyle)
+            sheet.SetDecimal(row, 3, current.GetCount(), styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
+            ' Records without a length show entry.Count, the same fallback the chart uses.
+            sheet.SetDecimal(row, 4, If(current.GetLength() > 0, current.GetLength(), entry.Count), amountStyle)
 
-            If current.IsActive() Then
+            If current.IsRemnant() Then
                 sheet.SetText(row, 5, Localize(StringTable.GetCachedString814()), styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1024(), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
             Else
                 sheet.SetText(row, 5, Localize(StringTable.GetCachedString812()), cellStyle)
             End If
 
             ' The colour test uses the remainder clamped at zero, while the cell shows
-            ' GetOrdinal unchanged. The chart uses the same comparison with entry.Total for
+            ' GetLeftover unchanged. The chart uses the same comparison with entry.Total for
             ' its remainder kind and caption colour.
-            Dim remainder As Integer = Math.Max(0, current.GetOrdinal())
-            sheet.SetDecimal(row, 6, current.GetOrdinal(), styles.GetStyleIndex(10.0, False, If(remainder > entry.Total, StringTable.GetCachedString1024(), StringTable.GetCachedString1021()), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
+            Dim remainder As Integer = Math.Max(0, current.GetLeftover())
+            sheet.SetDecimal(row, 6, current.GetLeftover(), styles.GetStyleIndex(10.0, False, If(remainder > entry.Total, StringTable.GetCachedString1024(), StringTable.GetCachedString1021()), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
 
             For column As Integer = 7 To totalColumn - 1
                 Dim member As Integer = column - 7
 
-                If member < current.GetMembers().Count Then
-                    sheet.SetDecimal(row, column, current.GetMembers()(member), cellStyle)
+                If member < current.GetPieces().Count Then
+                    sheet.SetDecimal(row, column, current.GetPieces()(member), cellStyle)
                 Else
                     ' Unused member columns are still styled so the borders and stripes run
                     ' across the whole row.
@@ -296,7 +296,7 @@ Friend Module WorkbookBuilder
         Dim totalStyle As Integer = styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1025(), False, StringTable.GetCachedString1037(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023())
         sheet.SetStyleRange(row, 2, lastColumn, totalStyle)
         sheet.SetText(row, 2, Localize(StringTable.GetCachedString794()), totalStyle)
-        sheet.SetDecimal(row, 3, records.Sum(Function(rec) rec.GetRank()), styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, StringTable.GetCachedString1037(), StringTable.EmptyText(), StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
+        sheet.SetDecimal(row, 3, records.Sum(Function(rec) rec.GetCount()), styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, StringTable.GetCachedString1037(), StringTable.EmptyText(), StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
         Dim requiredTotal As Integer = entry.Ranges.Sum(Function(range) range.Value)
         sheet.SetText(row, 7, requiredTotal.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.GetCachedString808()) & StringTable.GetCachedString1042() & entry.Tag, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1021(), False, StringTable.GetCachedString1037(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
         sheet.SetRowHeight(row, 18.0)
@@ -367,17 +367,17 @@ Friend Module WorkbookBuilder
             headerIndex += 1
         Loop While headerIndex <= 2
 
-        ' For each member value, this adds up the ranks of the records containing it, once per
-        ' occurrence. Example: a record of rank 3 containing 1200 twice adds 6 to
+        ' For each member value, this adds up the counts of the records containing it, once per
+        ' occurrence. Example: a record of count 3 containing 1200 twice adds 6 to
         ' produced(1200).
         Dim produced As New Dictionary(Of Integer, Integer)
 
         For Each current As Record In records
-            For Each member As Integer In current.GetMembers()
+            For Each member As Integer In current.GetPieces()
                 If produced.ContainsKey(member) Then
-                    produced(member) += current.GetRank()
+                    produced(member) += current.GetCount()
                 Else
-                    produced(member) = current.GetRank()
+                    produced(member) = current.GetCount()
                 End If
             Next
         Next
@@ -472,14 +472,14 @@ Friend Module WorkbookBuilder
             Return sheet
         End If
 
-        ' The longest length maps to 100 columns. Records without a depth use entry.Count, the
+        ' The longest length maps to 100 columns. Records without a length use entry.Count, the
         ' same fallback as the bar loop and the summary table. Example: a longest length of
         ' 6000 gives scale 60, so a 3000 bar gets 50 columns.
-        Dim scale As Double = records.Max(Function(rec) If(rec.GetDepth() > 0, rec.GetDepth(), entry.Count)) / BarColumns
+        Dim scale As Double = records.Max(Function(rec) If(rec.GetLength() > 0, rec.GetLength(), entry.Count)) / BarColumns
         ' Colours follow the distinct member values sorted largest first, so a value has the
         ' same colour on every bar. After 12 values the palette repeats, and the 13th value
         ' shares the first colour.
-        Dim memberValues As List(Of Integer) = records.SelectMany(Function(rec) rec.GetMembers()).Distinct().OrderByDescending(Function(value) value).ToList()
+        Dim memberValues As List(Of Integer) = records.SelectMany(Function(rec) rec.GetPieces()).Distinct().OrderByDescending(Function(value) value).ToList()
         Dim memberColors As New Dictionary(Of Integer, String)
 
         For index As Integer = 0 To memberValues.Count - 1
@@ -490,36 +490,36 @@ Friend Module WorkbookBuilder
         Dim row As Integer = 6
 
         For Each current As Record In records
-            Dim length As Integer = If(current.GetDepth() > 0, current.GetDepth(), entry.Count)
+            Dim length As Integer = If(current.GetLength() > 0, current.GetLength(), entry.Count)
             ' CInt rounds to nearest with ties to even. Clamping to 1..100 gives every record
             ' a visible bar that stays within the bar columns.
             Dim barWidth As Integer = Math.Min(BarColumns, Math.Max(1, CInt(length / scale)))
-            Dim remainder As Integer = Math.Max(0, current.GetOrdinal())
+            Dim remainder As Integer = Math.Max(0, current.GetLeftover())
             Dim weights As New List(Of Double)
             Dim minimums As New List(Of Integer)
             Dim labels As New List(Of String)
             Dim kinds As New List(Of String)
 
-            ' The leading entry.Level segment is added only for records that are not active,
+            ' The leading entry.Level segment is added only for records that are not remnants,
             ' and only when Level is positive.
-            If Not current.IsActive() AndAlso entry.Level > 0 Then
+            If Not current.IsRemnant() AndAlso entry.Level > 0 Then
                 weights.Add(entry.Level)
                 minimums.Add(0)
                 labels.Add(StringTable.EmptyText())
                 kinds.Add(StringTable.GetCachedString1051())
             End If
 
-            For member As Integer = 0 To current.GetMembers().Count - 1
+            For member As Integer = 0 To current.GetPieces().Count - 1
                 ' entry.Index is added to each member's weight except the last, and to the
                 ' last as well when a remainder segment follows. This puts the gap between
                 ' neighbouring segments. Example: members 1000 and 1000 with Index 3 and
                 ' remainder 500 weigh 1003, 1003 and 500.
-                Dim withGap As Boolean = member < current.GetMembers().Count - 1 OrElse remainder > 0
-                weights.Add(current.GetMembers()(member) + If(withGap, entry.Index, 0))
+                Dim withGap As Boolean = member < current.GetPieces().Count - 1 OrElse remainder > 0
+                weights.Add(current.GetPieces()(member) + If(withGap, entry.Index, 0))
                 ' The minimum is the label length plus one column, so 1250 asks for 5 columns.
-                minimums.Add(current.GetMembers()(member).ToString(Invariant).Length + 1)
-                labels.Add(current.GetMembers()(member).ToString(Invariant))
-                kinds.Add(StringTable.GetCachedString1052() & current.GetMembers()(member).ToString(Invariant))
+                minimums.Add(current.GetPieces()(member).ToString(Invariant).Length + 1)
+                labels.Add(current.GetPieces()(member).ToString(Invariant))
+                kinds.Add(StringTable.GetCachedString1052() & current.GetPieces()(member).ToString(Invariant))
             Next
 
             ' When the labels cannot fit, runs of equal members collapse into one segment with
@@ -581,7 +581,7 @@ Friend Module WorkbookBuilder
             ' kinds(segment) describe the same segment.
             Dim widths As Integer() = DistributeWidths(weights, minimums, barWidth)
             sheet.SetRowHeight(row, 22.0)
-            sheet.SetText(row, 2, current.GetRank().ToString(Invariant) & StringTable.RankSuffix(), styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1027(), 0, False, StringTable.GetCachedString1023()))
+            sheet.SetText(row, 2, current.GetCount().ToString(Invariant) & StringTable.RankSuffix(), styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1027(), 0, False, StringTable.GetCachedString1023()))
             Dim nextColumn As Integer = firstBarColumn
 
             For segment As Integer = 0 To widths.Length - 1
@@ -632,7 +632,7 @@ Friend Module WorkbookBuilder
                 caption = Localize(StringTable.GetCachedString806())
             End If
 
-            If current.IsActive() Then
+            If current.IsRemnant() Then
                 caption &= StringTable.GetCachedString1042() & Localize(StringTable.GetCachedString816())
             End If
 

@@ -12,7 +12,7 @@ Public Class OptimisationTests
     End Function
 
     Private Shared Function Placed(result As App.Node) As List(Of Integer)
-        Return result.GetChildren().SelectMany(Function(bar) Enumerable.Repeat(bar.GetMembers(), bar.GetRank()).SelectMany(Function(m) m)).OrderBy(Function(x) x).ToList()
+        Return result.GetBars().SelectMany(Function(bar) Enumerable.Repeat(bar.GetPieces(), bar.GetCount()).SelectMany(Function(m) m)).OrderBy(Function(x) x).ToList()
     End Function
 
     <Fact>
@@ -22,12 +22,12 @@ Public Class OptimisationTests
                 Dim request = NewRequest(level, skipped)
                 Dim result = request.Build()
                 Assert.Equal(request.State.SelectedIds.OrderBy(Function(x) x), Placed(result))
-                For Each bar In result.GetChildren()
-                    Assert.False(bar.IsActive())
-                    Assert.Equal(6000, bar.GetMembers().Sum() + 6 * (bar.GetMembers().Count - 1) + bar.GetOrdinal() + skipped)
+                For Each bar In result.GetBars()
+                    Assert.False(bar.IsRemnant())
+                    Assert.Equal(6000, bar.GetPieces().Sum() + 6 * (bar.GetPieces().Count - 1) + bar.GetLeftover() + skipped)
                 Next
                 ' 16200 of pieces and 13 kerfs need at least 3 bars; the list packs into 3.
-                Assert.Equal(3, result.GetChildren().Sum(Function(bar) bar.GetRank()))
+                Assert.Equal(3, result.GetBars().Sum(Function(bar) bar.GetCount()))
             Next
         Next
     End Sub
@@ -38,11 +38,11 @@ Public Class OptimisationTests
             Dim request = NewRequest(level, 0)
             request.Items.Add(New App.StockItem With {.Length = 4100, .Quantity = 1})
             Dim result = request.Build()
-            Dim stock = result.GetChildren().Where(Function(bar) bar.IsActive()).ToList()
+            Dim stock = result.GetBars().Where(Function(bar) bar.IsRemnant()).ToList()
             Assert.Single(stock)
-            Assert.Equal(4100, stock(0).GetDepth())
-            Assert.Equal(4100, stock(0).GetMembers().Sum() + 6 * (stock(0).GetMembers().Count - 1) + stock(0).GetOrdinal())
-            Assert.True(stock(0).GetOrdinal() < 700)
+            Assert.Equal(4100, stock(0).GetLength())
+            Assert.Equal(4100, stock(0).GetPieces().Sum() + 6 * (stock(0).GetPieces().Count - 1) + stock(0).GetLeftover())
+            Assert.True(stock(0).GetLeftover() < 700)
             Assert.Equal(request.State.SelectedIds.OrderBy(Function(x) x), Placed(result))
         Next
     End Sub
@@ -58,9 +58,9 @@ Public Class OptimisationTests
     Public Sub WeightedTotalAndValueOfAKnownResult()
         Dim state As New App.SearchState With {.Offset = 5, .TotalCount = 6000, .SkippedCount = 20}
         Dim bars As New App.Record()
-        bars.SetRank(2) : bars.SetMembers(New List(Of Integer) From {2000, 2000, 1500})
+        bars.SetCount(2) : bars.SetPieces(New List(Of Integer) From {2000, 2000, 1500})
         Dim remnant As New App.Record()
-        remnant.SetRank(1) : remnant.SetDepth(4000) : remnant.SetActive(True) : remnant.SetMembers(New List(Of Integer) From {1500, 1500})
+        remnant.SetCount(1) : remnant.SetLength(4000) : remnant.SetRemnant(True) : remnant.SetPieces(New List(Of Integer) From {1500, 1500})
         ' Pieces with one kerf each, times the count of bars.
         Assert.Equal(11030L, state.ComputeWeightedTotal(bars))
         ' Stock taken: a standard bar its whole length with the trim, a leftover bar its own.

@@ -8,10 +8,10 @@ Public Class PackSolverTests
         Dim result As App.Node = App.PackSolver.Solve(lengths, 6000, 0, 0, True, New List(Of App.StockItem), Nothing, Nothing)
 
         Dim placed As New List(Of Integer)
-        For Each bar As App.Record In result.GetChildren()
-            Assert.True(bar.GetMembers().Sum() <= 6000)
-            For i = 1 To bar.GetRank()
-                placed.AddRange(bar.GetMembers())
+        For Each bar As App.Record In result.GetBars()
+            Assert.True(bar.GetPieces().Sum() <= 6000)
+            For i = 1 To bar.GetCount()
+                placed.AddRange(bar.GetPieces())
             Next
         Next
         Assert.Equal(lengths.OrderBy(Function(x) x), placed.OrderBy(Function(x) x))

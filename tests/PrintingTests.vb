@@ -18,11 +18,11 @@ Public Class PrintingTests
         Dim plan As New App.Node()
         For i = 1 To bars
             Dim bar As New App.Record()
-            bar.SetRank(1)
-            bar.SetDepth(6000)
-            bar.SetOrdinal(1000)
-            bar.SetMembers(New List(Of Integer) From {3000, 2000 - i})
-            plan.GetChildren().Add(bar)
+            bar.SetCount(1)
+            bar.SetLength(6000)
+            bar.SetLeftover(1000)
+            bar.SetPieces(New List(Of Integer) From {3000, 2000 - i})
+            plan.GetBars().Add(bar)
         Next
         [Call](form, "AddRow", 3000, bars)
         [Call](form, "PopulateGrid", plan, "")

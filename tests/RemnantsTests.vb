@@ -26,9 +26,9 @@ Public Class RemnantsTests
         Dim root As New Node()
         For Each bar In {(2500, 1, 506, True), (0, 2, 156, False), (0, 1, 4, False), (0, 1, 0, False)}
             Dim r As New Record()
-            r.SetDepth(bar.Item1) : r.SetRank(bar.Item2) : r.SetOrdinal(bar.Item3) : r.SetActive(bar.Item4)
-            r.GetMembers().Add(1994)
-            root.GetChildren().Add(r)
+            r.SetLength(bar.Item1) : r.SetCount(bar.Item2) : r.SetLeftover(bar.Item3) : r.SetRemnant(bar.Item4)
+            r.GetPieces().Add(1994)
+            root.GetBars().Add(r)
         Next
         Return root
     End Function

@@ -6,12 +6,12 @@ Public Class WorkbookTests
     Private Shared ReadOnly Main As XNamespace = "http://schemas.openxmlformats.org/spreadsheetml/2006/main"
     Private Shared ReadOnly Pkg As XNamespace = "http://schemas.openxmlformats.org/package/2006/relationships"
 
-    Private Shared Function Bar(rank As Integer, remainder As Integer, ParamArray pieces As Integer()) As App.Record
+    Private Shared Function Bar(count As Integer, remainder As Integer, ParamArray pieces As Integer()) As App.Record
         Dim r As New App.Record()
-        r.SetRank(rank)
-        r.SetDepth(6000)
-        r.SetOrdinal(remainder)
-        r.SetMembers(pieces.ToList())
+        r.SetCount(count)
+        r.SetLength(6000)
+        r.SetLeftover(remainder)
+        r.SetPieces(pieces.ToList())
         Return r
     End Function
 
