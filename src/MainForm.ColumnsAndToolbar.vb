@@ -8,7 +8,7 @@ Partial Public Class MainForm
         Dim report As AllocationResult = BuildOffcutAllocation()
         Dim result As New List(Of String())
         result.Add({StringTable.GetCachedString576(), GetOffcutSummaryLine(report)})
-        ' The filter line is added only when its text differs from the default string; the count
+        ' The note line is added only when its text differs from the default string; the count
         ' and discount lines only when positive.
         If GetOffcutNote(report) <> StringTable.GetCachedString41() Then
             result.Add({StringTable.GetCachedString4162(), GetOffcutNote(report)})
