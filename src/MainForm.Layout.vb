@@ -29,7 +29,7 @@ Partial Public Class MainForm
         mainTlp.Controls.Add(BuildOrderGroup(), 1, 0)
         mainTlp.Controls.Add(BuildInputGroup(), 2, 0)
         Dim gbOut = New GroupBox With {.Text = StringTable.ResultGroupTitle(), .Dock = DockStyle.Fill, .Padding = New Padding(8, 12, 8, 8), .Font = New Font(StringTable.FontName(), 9, FontStyle.Bold)}
-        ConfigureSummaryGrid()
+        ConfigureResultGrid()
         Me.GridResult.Font = New Font(StringTable.FontName(), 9)
         gbOut.Controls.Add(Me.GridResult)
         tlp.Controls.Add(gbOut, 0, 1)
@@ -151,7 +151,7 @@ Partial Public Class MainForm
         Dim gbTlp = New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .RowCount = 1}
         gbTlp.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100.0!))
         gbTlp.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 100.0!))
-        Me.ConfigureDataGrid()
+        Me.ConfigureInputGrid()
         gbTlp.Controls.Add(Me.GridInput, 0, 0)
         Dim rightPanel = New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .Padding = New Padding(8, 2, 0, 0)}
         Me.ConfigureButton(Me.BtnRemove, StringTable.RemoveText(), AddressOf Me.DeleteSelectedRows)
@@ -312,7 +312,7 @@ Partial Public Class MainForm
     ''' The grid has no new-row line, so rows come only from the Add button. Single full-row
     ''' selection means delete and move act on one row at a time.
     ''' </summary>
-    Private Sub ConfigureDataGrid()
+    Private Sub ConfigureInputGrid()
         Me.GridInput.Dock = DockStyle.None
         Me.GridInput.AllowUserToAddRows = False
         Me.GridInput.AllowUserToDeleteRows = False
@@ -350,7 +350,7 @@ Partial Public Class MainForm
     ''' must run once per form. HookGridEvents comes last because it runs after the columns
     ''' exist.
     ''' </summary>
-    Private Sub ConfigureSummaryGrid()
+    Private Sub ConfigureResultGrid()
         Me.GridResult.Dock = DockStyle.Fill
         Me.GridResult.AllowUserToAddRows = False
         Me.GridResult.AllowUserToDeleteRows = False

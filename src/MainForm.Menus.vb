@@ -183,8 +183,8 @@ Partial Public Class MainForm
 
         ' Everything from here on runs only at run time, after the designer has created the
         ' controls.
-        ConfigureDataGrid()
-        ConfigureSummaryGrid()
+        ConfigureInputGrid()
+        ConfigureResultGrid()
         ApplyAnchors()
         UiHelpers.ConfigureTextBox(TxtDimension, 6)
         UiHelpers.ConfigureTextBox(TxtQuantity, 5)
