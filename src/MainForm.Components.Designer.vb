@@ -59,7 +59,7 @@ Partial Class MainForm
         Me.KerfLabel = New System.Windows.Forms.Label()
         Me.MinWasteLabel = New System.Windows.Forms.Label()
         Me.MaxWasteLabel = New System.Windows.Forms.Label()
-        Me.EvalTyceCaptionLabel = New System.Windows.Forms.Label()
+        Me.EvalBarsCaptionLabel = New System.Windows.Forms.Label()
         Me.EvalWasteCaptionLabel = New System.Windows.Forms.Label()
         Me.EvalWasteCountCaptionLabel = New System.Windows.Forms.Label()
         Me.EvalYieldCaptionLabel = New System.Windows.Forms.Label()
@@ -141,7 +141,7 @@ Partial Class MainForm
         Me.NewToolButton = New System.Windows.Forms.ToolStripButton(StringTable.GetNewText())
         Me.OpenToolButton = New System.Windows.Forms.ToolStripButton(StringTable.GetOpenText())
         Me.SaveToolButton = New System.Windows.Forms.ToolStripButton(StringTable.GetSaveText())
-        Me.tbExcel = New System.Windows.Forms.ToolStripButton(StringTable.GetExcelButtonText())
+        Me.ExcelToolButton = New System.Windows.Forms.ToolStripButton(StringTable.GetExcelButtonText())
         Me.printButton = New System.Windows.Forms.ToolStripButton(StringTable.GetPrintButtonText())
         Me.OptToolButton = New System.Windows.Forms.ToolStripButton(StringTable.GetOptimizeStartText())
         Me.AI2ToolButton = New System.Windows.Forms.ToolStripButton(StringTable.GetOptimizeAI2Text())
@@ -153,7 +153,7 @@ Partial Class MainForm
         Me.ToolStrip.Items.Add(Me.OpenToolButton)
         Me.ToolStrip.Items.Add(Me.SaveToolButton)
         Me.ToolStrip.Items.Add(New System.Windows.Forms.ToolStripSeparator())
-        Me.ToolStrip.Items.Add(Me.tbExcel)
+        Me.ToolStrip.Items.Add(Me.ExcelToolButton)
         Me.ToolStrip.Items.Add(Me.printButton)
         Me.ToolStrip.Items.Add(New System.Windows.Forms.ToolStripSeparator())
         Me.ToolStrip.Items.Add(Me.OptToolButton)
@@ -168,10 +168,10 @@ Partial Class MainForm
         Me.EvaluationGroup.Size = New System.Drawing.Size(350, 245)
         Me.EvaluationGroup.Name = StringTable.GetCachedString4125()
 
-        'EvalTyceCaptionLabel
-        Me.EvalTyceCaptionLabel.Text = StringTable.GetBarsCaptionText()
-        Me.EvalTyceCaptionLabel.Location = New System.Drawing.Point(12, 32)
-        Me.EvalTyceCaptionLabel.Size = New System.Drawing.Size(205, 28)
+        'EvalBarsCaptionLabel
+        Me.EvalBarsCaptionLabel.Text = StringTable.GetBarsCaptionText()
+        Me.EvalBarsCaptionLabel.Location = New System.Drawing.Point(12, 32)
+        Me.EvalBarsCaptionLabel.Size = New System.Drawing.Size(205, 28)
         'LblBarCount
         Me.LblBarCount.Text = StringTable.GetCachedString1032()
         Me.LblBarCount.Location = New System.Drawing.Point(220, 32)
@@ -218,7 +218,7 @@ Partial Class MainForm
         Me.CalculationsLabel.Size = New System.Drawing.Size(105, 28)
         Me.CalculationsLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
 
-        Me.EvaluationGroup.Controls.Add(Me.EvalTyceCaptionLabel)
+        Me.EvaluationGroup.Controls.Add(Me.EvalBarsCaptionLabel)
         Me.EvaluationGroup.Controls.Add(Me.LblBarCount)
         Me.EvaluationGroup.Controls.Add(Me.EvalWasteCaptionLabel)
         Me.EvaluationGroup.Controls.Add(Me.LblWaste)

@@ -47,8 +47,8 @@ Partial Public Class MainForm
         Return EvalCalcCaptionLabel
     End Function
 
-    Friend Function GetEvalTyceCaptionLabel() As Label
-        Return EvalTyceCaptionLabel
+    Friend Function GetEvalBarsCaptionLabel() As Label
+        Return EvalBarsCaptionLabel
     End Function
 
     Friend Function GetEvalWasteCaptionLabel() As Label
@@ -72,7 +72,7 @@ Partial Public Class MainForm
     End Function
 
     Friend Function GetExcelToolButton() As ToolStripButton
-        Return tbExcel
+        Return ExcelToolButton
     End Function
 
     Friend Function GetFileMenuItem() As ToolStripMenuItem

@@ -13,7 +13,7 @@ Partial Class MainForm
     Friend WithEvents OrderGroup As GroupBox
     Friend WithEvents InputGroup As GroupBox
     Friend WithEvents ResultGroup As GroupBox
-    Friend WithEvents EvalTyceCaptionLabel As Label
+    Friend WithEvents EvalBarsCaptionLabel As Label
     Friend WithEvents EvalWasteCaptionLabel As Label
     Friend WithEvents EvalWasteCountCaptionLabel As Label
     Friend WithEvents EvalYieldCaptionLabel As Label
@@ -46,5 +46,5 @@ Partial Class MainForm
     Friend WithEvents OptToolButton As ToolStripButton
     Friend WithEvents AI2ToolButton As ToolStripButton
     Friend WithEvents MaxToolButton As ToolStripButton
-    Friend WithEvents tbExcel As ToolStripButton
+    Friend WithEvents ExcelToolButton As ToolStripButton
 End Class

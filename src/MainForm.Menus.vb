@@ -131,7 +131,7 @@ Partial Public Class MainForm
         SaveFile(True)
     End Sub
 
-    Private Sub OnExcelClick(sender As Object, e As EventArgs) Handles ExcelMenuItem.Click, tbExcel.Click
+    Private Sub OnExcelClick(sender As Object, e As EventArgs) Handles ExcelMenuItem.Click, ExcelToolButton.Click
         OpenInViewer()
     End Sub
 
@@ -148,11 +148,11 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnOptimizeStartClick(sender As Object, e As EventArgs) Handles OptimizeStartMenuItem.Click
-        OnStartAsync(sender, e)
+        OnRunPreviewSearchAsync(sender, e)
     End Sub
 
     Private Sub OnOptimizeAI2Click(sender As Object, e As EventArgs) Handles OptimizeAI2MenuItem.Click
-        OnRefreshAsync2(sender, e)
+        OnRunCompactSearchAsync(sender, e)
     End Sub
 
     Private Sub OnAboutClick(sender As Object, e As EventArgs) Handles AboutMenuItem.Click, aboutButton.Click
@@ -487,11 +487,11 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OptimizeStartFromMenu()
-        OnStartAsync(Nothing, EventArgs.Empty)
+        OnRunPreviewSearchAsync(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub OptimizeAI2FromMenu()
-        OnRefreshAsync2(Nothing, EventArgs.Empty)
+        OnRunCompactSearchAsync(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub ShowAboutFromMenu()
@@ -511,8 +511,8 @@ Partial Public Class MainForm
         AddToolbarButton(StringTable.ViewText(), Sub() OpenInViewer(), False)
         AddToolbarButton(StringTable.PrintText(), Sub() Print(False), False)
         ToolStrip.Items.Add(New ToolStripSeparator())
-        AddToolbarButton(StringTable.StartText(), Sub() OnStartAsync(Nothing, EventArgs.Empty), True)
-        AddToolbarButton(StringTable.ReportText(), Sub() OnRefreshAsync2(Nothing, EventArgs.Empty), True)
+        AddToolbarButton(StringTable.StartText(), Sub() OnRunPreviewSearchAsync(Nothing, EventArgs.Empty), True)
+        AddToolbarButton(StringTable.ReportText(), Sub() OnRunCompactSearchAsync(Nothing, EventArgs.Empty), True)
         ToolStrip.Items.Add(New ToolStripSeparator())
         AddToolbarButton(StringTable.ToolsText(), Sub() OpenSettings(), False)
         ToolStrip.Items.Add(New ToolStripSeparator())

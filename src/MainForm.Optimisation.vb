@@ -94,7 +94,7 @@ Partial Public Class MainForm
         If _elapsedTimer Is Nothing Then _elapsedTimer = New Timer With {.Interval = 250} : AddHandler _elapsedTimer.Tick, AddressOf OnProgressTick
         _elapsedTimer.Start()
         ' The Progress is created on the UI thread, so its callbacks run there.
-        state.Progress = New Progress(Of Integer)(Sub(value) Progress_(value))
+        state.Progress = New Progress(Of Integer)(Sub(value) ShowProgress(value))
 
         Dim result As Node = Nothing
         Try

@@ -7,7 +7,7 @@ Partial Public Class MainForm
     ''' A progress report of the solver (0 to 100) moves the bar and the percent label. Like the
     ''' timer's curve, it never moves the bar backwards.
     ''' </summary>
-    Private Sub Progress_(ByVal value As Integer)
+    Private Sub ShowProgress(ByVal value As Integer)
         If Not _isBusy Then Return
         Me.ProgressBar.Value = Math.Max(Me.ProgressBar.Value, Math.Min(100, Math.Max(0, value)))
         LblPercent.Text = Me.ProgressBar.Value.ToString & StringTable.PercentSuffix()
@@ -17,14 +17,14 @@ Partial Public Class MainForm
     ''' The Start item of the Optimise menu runs the preview mode, the one mode no tool button
     ''' offers.
     ''' </summary>
-    Private Async Sub OnStartAsync(ByVal sender As Object, ByVal e As EventArgs)
+    Private Async Sub OnRunPreviewSearchAsync(ByVal sender As Object, ByVal e As EventArgs)
         Await RunOptimisationAsync(True, False, False)
     End Sub
 
     ''' <summary>
     ''' The AI2 item of the Optimise menu runs the compact mode, like the AI2 tool button.
     ''' </summary>
-    Private Async Sub OnRefreshAsync2(ByVal sender As Object, ByVal e As EventArgs)
+    Private Async Sub OnRunCompactSearchAsync(ByVal sender As Object, ByVal e As EventArgs)
         Await RunOptimisationAsync(False, True, False)
     End Sub
 End Class

@@ -319,7 +319,7 @@ Partial Public Class MainForm
         ' repeated calls from adding duplicates.
         If _lblHoverTarget IsNot Nothing Then Exit Sub
 
-        For Each caption As Label In {GetEvalTyceCaptionLabel(), GetEvalWasteCaptionLabel(), GetEvalWasteCountCaptionLabel(), GetEvalYieldCaptionLabel(), GetEvalCalcCaptionLabel()}
+        For Each caption As Label In {GetEvalBarsCaptionLabel(), GetEvalWasteCaptionLabel(), GetEvalWasteCountCaptionLabel(), GetEvalYieldCaptionLabel(), GetEvalCalcCaptionLabel()}
             caption.TextAlign = ContentAlignment.MiddleLeft
             caption.Height = LblBarCount.Height
         Next
@@ -408,11 +408,11 @@ Partial Public Class MainForm
     End Function
 
     Private Sub UpdateActionButtons(ByVal usesLeftovers As Boolean)
-        If GetEvalTyceCaptionLabel() Is Nothing Then Exit Sub
+        If GetEvalBarsCaptionLabel() Is Nothing Then Exit Sub
 
         Dim key As String = If(usesLeftovers, StringTable.FilterOnKey(), StringTable.FilterOffKey())
-        GetEvalTyceCaptionLabel().Tag = StringTable.GetCachedString4120() & key
-        GetEvalTyceCaptionLabel().Text = Translation.Translate(key)
+        GetEvalBarsCaptionLabel().Tag = StringTable.GetCachedString4120() & key
+        GetEvalBarsCaptionLabel().Text = Translation.Translate(key)
 
         ' Buttons are enabled when the grid holds a result row (tagged with its kind);
         ' usesLeftovers only chooses the caption.
