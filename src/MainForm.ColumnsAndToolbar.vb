@@ -55,7 +55,7 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Lays group columns out left to right and wraps them under the tallest column. pageNumber is
-    ''' the page number stored in Order, Weight holds x and Spacing holds y. pageCount returns the
+    ''' the page number stored in Page, and X and Y hold the position. pageCount returns the
     ''' page number of the last entry.
     ''' </summary>
     Private Function LayoutPage(
@@ -106,7 +106,7 @@ Partial Public Class MainForm
             End Sub
         Dim addEntry As Action(Of String, String, String, Single) =
             Sub(kind As String, text As String, extra As String, height As Single)
-                entries.Add(New MenuEntry() With {.Order = pageNumber, .Title = kind, .Weight = cursorX, .Spacing = lineBaseY, .Hint = text, .Key = extra})
+                entries.Add(New MenuEntry() With {.Page = pageNumber, .Kind = kind, .X = cursorX, .Y = lineBaseY, .Text = text, .Value = extra})
                 lineBaseY += height
                 If lineBaseY > maxY Then maxY = lineBaseY
             End Sub
@@ -173,7 +173,7 @@ Partial Public Class MainForm
         End If
 
         For Each detailRow In detailRows
-            entries.Add(New MenuEntry() With {.Order = pageNumber, .Title = detailRow(0), .Weight = bounds.Left, .Spacing = lineBaseY, .Hint = detailRow(1)})
+            entries.Add(New MenuEntry() With {.Page = pageNumber, .Kind = detailRow(0), .X = bounds.Left, .Y = lineBaseY, .Text = detailRow(1)})
             lineBaseY += If(detailRow(0) = StringTable.GetCachedString576(), 18, 17)
         Next
         pageCount = pageNumber

@@ -116,7 +116,7 @@ Partial Public Class MainForm
             _mnuLastItem.DropDownItems.Add(recentItem)
         Next
         If RegistrySettings.RecentItems.Count > 0 Then _mnuLastItem.DropDownItems.Add(New ToolStripSeparator())
-        _mnuLastItem.DropDownItems.Add(New ToolStripMenuItem(Translation.Translate(StringTable.ClearRecentFilesText()), Nothing, AddressOf ResetAndReload) With {.Enabled = RegistrySettings.RecentItems.Count > 0})
+        _mnuLastItem.DropDownItems.Add(New ToolStripMenuItem(Translation.Translate(StringTable.ClearRecentFilesText()), Nothing, AddressOf ClearRecentFiles) With {.Enabled = RegistrySettings.RecentItems.Count > 0})
     End Sub
 
     Private Sub OpenRecentFile(ByVal filePath As String)
@@ -164,7 +164,7 @@ Partial Public Class MainForm
     ''' Completes once no other modal window and no tour balloon is open, checking twice a second.
     ''' </summary>
     Private Async Function WaitForDismissAsync() As Task
-        Do While _solverContext IsNot Nothing OrElse Application.OpenForms.Cast(Of Form)().Any(Function(openForm) openForm IsNot Me AndAlso openForm.Visible AndAlso openForm.Modal)
+        Do While _balloon IsNot Nothing OrElse Application.OpenForms.Cast(Of Form)().Any(Function(openForm) openForm IsNot Me AndAlso openForm.Visible AndAlso openForm.Modal)
             Await Task.Delay(500)
         Loop
     End Function

@@ -214,7 +214,7 @@ Partial Public Class MainForm
         AddHandler GetInputGroup().Resize, AddressOf HandleResize
 
         AddHandler FormClosing, AddressOf HandleFormClosing
-        AddHandler Shown, AddressOf OpenExistingFile
+        AddHandler Shown, AddressOf OpenPendingFile
         AddHandler Shown, AddressOf ShowReleaseNotes
 
         ' Settings are loaded before the first RefreshCaptions and ClearAll. They are also loaded
@@ -228,7 +228,7 @@ Partial Public Class MainForm
         EnsureRecentFilesMenu()
         CreatePasteButton()
         AddMenuItems()
-        AddHelpMenuItem()
+        AddTutorialMenuItem()
         InitializeStartupOption()
         AddPrintMenuItems()
 

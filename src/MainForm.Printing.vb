@@ -213,35 +213,35 @@ Partial Public Class MainForm
                 _barCount = 0
             End If
 
-            ' Entries are grouped by Order: each page draws those whose Order equals _barCount.
+            ' Entries are grouped by Page: each page draws those whose Page equals _barCount.
             ' Pages 0 through _itemPageCount inclusive are printed this way.
             If _barCount <= _itemPageCount Then
-                For Each entry In (From item In _barList Where item.Order = _barCount)
-                    Select Case entry.Title
+                For Each entry In (From item In _barList Where item.Page = _barCount)
+                    Select Case entry.Kind
                         Case StringTable.GetCachedString4166()
-                            g.DrawString(entry.Hint, headerFont, textBrush, entry.Weight, entry.Spacing)
+                            g.DrawString(entry.Text, headerFont, textBrush, entry.X, entry.Y)
                         Case StringTable.GetCachedString4167()
-                            Dim boxRect = New RectangleF(entry.Weight, entry.Spacing, ColumnWidthScale, 20)
+                            Dim boxRect = New RectangleF(entry.X, entry.Y, ColumnWidthScale, 20)
                             g.FillRectangle(headerBrush, boxRect)
                             g.DrawRectangle(gridPen, boxRect.X, boxRect.Y, boxRect.Width, boxRect.Height)
-                            g.DrawString(entry.Hint, boldFont, textBrush, New RectangleF(entry.Weight + 4, entry.Spacing, 120, 20), leftFormat)
-                            g.DrawString(entry.Key, boldFont, textBrush, New RectangleF(entry.Weight + 125, entry.Spacing, 60, 20), centerFormat)
+                            g.DrawString(entry.Text, boldFont, textBrush, New RectangleF(entry.X + 4, entry.Y, 120, 20), leftFormat)
+                            g.DrawString(entry.Value, boldFont, textBrush, New RectangleF(entry.X + 125, entry.Y, 60, 20), centerFormat)
                         Case StringTable.GetCachedString4164()
-                            g.DrawRectangle(gridPen, entry.Weight, entry.Spacing, ColumnWidthScale, 19)
-                            g.DrawString(entry.Hint, textFont, textBrush, New RectangleF(entry.Weight + 4, entry.Spacing, 120, 19), leftFormat)
-                            g.DrawString(entry.Key, textFont, textBrush, New RectangleF(entry.Weight + 125, entry.Spacing, 60, 19), centerFormat)
+                            g.DrawRectangle(gridPen, entry.X, entry.Y, ColumnWidthScale, 19)
+                            g.DrawString(entry.Text, textFont, textBrush, New RectangleF(entry.X + 4, entry.Y, 120, 19), leftFormat)
+                            g.DrawString(entry.Value, textFont, textBrush, New RectangleF(entry.X + 125, entry.Y, 60, 19), centerFormat)
                         Case StringTable.GetCachedString4165()
-                            g.DrawString(entry.Hint, boldFont, textBrush, New RectangleF(entry.Weight + 4, entry.Spacing, 120, 19), leftFormat)
-                            g.DrawString(entry.Key, boldFont, textBrush, New RectangleF(entry.Weight + 125, entry.Spacing, 60, 19), centerFormat)
+                            g.DrawString(entry.Text, boldFont, textBrush, New RectangleF(entry.X + 4, entry.Y, 120, 19), leftFormat)
+                            g.DrawString(entry.Value, boldFont, textBrush, New RectangleF(entry.X + 125, entry.Y, 60, 19), centerFormat)
                         Case StringTable.fC()
-                            g.DrawString(entry.Hint, headerFont, textBrush, New RectangleF(entry.Weight, entry.Spacing, area.Width, 18), leftFormat)
+                            g.DrawString(entry.Text, headerFont, textBrush, New RectangleF(entry.X, entry.Y, area.Width, 18), leftFormat)
                         Case StringTable.GetCachedString4162()
-                            g.DrawString(entry.Hint, textFont, textBrush, New RectangleF(entry.Weight, entry.Spacing, area.Width, 17), leftFormat)
+                            g.DrawString(entry.Text, textFont, textBrush, New RectangleF(entry.X, entry.Y, area.Width, 17), leftFormat)
                     End Select
 
-                    ' Weight and Spacing serve as the x and y of each entry. y follows the lowest
+                    ' X and Y are the position of each entry. y follows the lowest
                     ' entry plus one line (19), so later sections start below it.
-                    y = Math.Max(y, entry.Spacing + 19.0F)
+                    y = Math.Max(y, entry.Y + 19.0F)
                     _hasContent = True
                 Next
 

@@ -25,7 +25,7 @@ Partial Public Class MainForm
         If _currentDocument Is Nothing Then Return
         Dim requests As List(Of Options) = StockPlanner.BuildRequests(_currentDocument, _inputRowCount, _pageEnd, RegistrySettings.MinimumRemnant, TxtOrderNumber.Text.Trim())
         Dim used As List(Of KeyValuePair(Of Integer, Integer)) = GetGroupedCounts(_currentDocument)
-        Dim stock As Playlist = PlaylistStore.LoadAll().FirstOrDefault(AddressOf MatchesFilter)
+        Dim stock As Playlist = PlaylistStore.LoadAll().FirstOrDefault(AddressOf IsResultSourceList)
         Dim message As String
         Dim icon As MessageBoxIcon = MessageBoxIcon.Warning
 

@@ -5,9 +5,9 @@ Imports App.Text
 Partial Public Class MainForm
     Inherits Form
 
-    Private _blinkTimer As Timer
+    Private _checkBoxTimer As Timer
 
-    Private Sub AddHelpMenuItem()
+    Private Sub AddTutorialMenuItem()
         Dim tutorialItem = New ToolStripMenuItem(Translation.Translate(StringTable.TutorialMenuText()), Nothing, Sub(sender, e) StartTutorial(True)) With {.Tag = StringTable.GetCachedString4152()}
         ' Math.Min keeps the insert index valid when the drop-down is still empty.
         CType(GetInfoMenuItem(), ToolStripDropDownItem).DropDownItems.Insert(Math.Min(1, CType(GetInfoMenuItem(), ToolStripDropDownItem).DropDownItems.Count), tutorialItem)
@@ -15,7 +15,7 @@ Partial Public Class MainForm
         AddHandler Shown, Sub(sender, e)
                               Dim startTimer As New Timer With {.Interval = 1500}
                               AddHandler startTimer.Tick, Sub(tickSender, tickArgs)
-                                                              If ShouldAutoShow() Then
+                                                              If TryAutoShowTutorial() Then
                                                                   startTimer.Stop()
                                                                   startTimer.Dispose()
                                                               End If
@@ -33,15 +33,15 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Returning True stops the polling timer in AddHelpMenuItem; it does not mean "show". False
+    ''' Returning True stops the polling timer in AddTutorialMenuItem; it does not mean "show". False
     ''' means try again on the next 1.5 s tick. The tour is opened only at the end, once every check
     ''' has passed.
     ''' </summary>
-    Private Function ShouldAutoShow() As Boolean
-        _attempts += 1
+    Private Function TryAutoShowTutorial() As Boolean
+        _autoShowAttempts += 1
         ' Stops polling after 20 ticks, about 30 seconds, so a window that stays hidden or blocked
         ' by a modal form never gets the tour.
-        If _attempts > 20 Then Return True
+        If _autoShowAttempts > 20 Then Return True
 
         If IsRegistryFlagSet(StringTable.GetCachedString4153()) Then
             Return True
@@ -99,10 +99,10 @@ Partial Public Class MainForm
 
     Private Sub StartTutorial(fromMenu As Boolean)
         ' Only one tour can run at a time, and none starts while _isBusy is set.
-        If _solverContext IsNot Nothing OrElse _isBusy Then Return
+        If _balloon IsNot Nothing OrElse _isBusy Then Return
 
         If WindowState = FormWindowState.Minimized Then WindowState = FormWindowState.Normal ' Can't display anything if minimized
-        _currentIndex = 0 ' Set the step to 0 (before the first step), so the next tooltip will properly show
+        _tourStep = 0 ' Set the step to 0 (before the first step), so the next tooltip will properly show
 
         ' Creates the dimming overlay if needed, with no cut-outs, and closes any highlight frames
         ' left from before.
@@ -124,7 +124,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub CompleteTutorial(loadSample As Boolean)
-        _isFinalStep = loadSample
+        _isSampleTour = loadSample
         If loadSample Then
             ' In the sample path, a failed edit commit or a declined save ends the tour instead of
             ' clearing the grid.
@@ -142,7 +142,7 @@ Partial Public Class MainForm
         ' The old values are saved only when they differ from the sample values. A second call
         ' therefore never overwrites the user's originals with 6000/6/0.
         If RegistrySettings.BarLength <> 6000 OrElse RegistrySettings.Kerf <> 6 OrElse RegistrySettings.EndTrim <> 0 Then
-            _resultTriple = Tuple.Create(RegistrySettings.BarLength, RegistrySettings.Kerf, RegistrySettings.EndTrim)
+            _savedSettings = Tuple.Create(RegistrySettings.BarLength, RegistrySettings.Kerf, RegistrySettings.EndTrim)
             RegistrySettings.BarLength = 6000
             RegistrySettings.Kerf = 6
             RegistrySettings.EndTrim = 0
@@ -154,35 +154,35 @@ Partial Public Class MainForm
         TxtName.Text = Translation.Translate(StringTable.SampleName())
         TxtColor.Text = StringTable.GetCachedString4156()
 
-        For Each entry In LengthYieldTable
+        For Each entry In SampleCuttingList
             AddRow(entry.Item1, entry.Item2)
         Next
 
         RefreshCaptions()
         _isDirty = False
 
-        SetTextProvider(Function() $"{LengthYieldTable.Count} topics")
+        SetTextProvider(Function() $"{SampleCuttingList.Count} topics")
     End Sub
 
     Private Sub RestoreSettings()
-        If _resultTriple IsNot Nothing Then
+        If _savedSettings IsNot Nothing Then
             ' The saved values are restored only if the sample values are still in place. If the
             ' user changed settings during the tour, those changes are kept, and the saved triple
             ' is dropped either way.
             If RegistrySettings.BarLength = 6000 AndAlso RegistrySettings.Kerf = 6 AndAlso RegistrySettings.EndTrim = 0 Then
-                RegistrySettings.BarLength = _resultTriple.Item1
-                RegistrySettings.Kerf = _resultTriple.Item2
-                RegistrySettings.EndTrim = _resultTriple.Item3
+                RegistrySettings.BarLength = _savedSettings.Item1
+                RegistrySettings.Kerf = _savedSettings.Item2
+                RegistrySettings.EndTrim = _savedSettings.Item3
                 RegistrySettings.SaveSettings()
             End If
 
-            _resultTriple = Nothing
+            _savedSettings = Nothing
             RefreshCaptions()
         End If
     End Sub
 
     Private Sub ShowStep(stepNumber As Integer)
-        _currentIndex = stepNumber
+        _tourStep = stepNumber
 
         Dim title As String = StringTable.EmptyText(), text As String = StringTable.EmptyText(), note As String = StringTable.EmptyText()
         Select Case stepNumber
@@ -194,7 +194,7 @@ Partial Public Class MainForm
                 text = Translation.Translate(StringTable.Step2Text())
             Case 3
                 title = Translation.Translate(StringTable.Step3Title())
-                text = If(_isFinalStep, Translation.Translate(StringTable.Step3SampleText()), Translation.Translate(StringTable.Step3Text()))
+                text = If(_isSampleTour, Translation.Translate(StringTable.Step3SampleText()), Translation.Translate(StringTable.Step3Text()))
                 note = Translation.Translate(StringTable.Step3Note())
             Case 4
                 title = Translation.Translate(StringTable.Step4Title())
@@ -210,7 +210,7 @@ Partial Public Class MainForm
                 text = Translation.Translate(StringTable.Step7Text())
             Case Else
                 title = Translation.Translate(StringTable.FinishTitle())
-                text = If(_isFinalStep, Translation.Translate(StringTable.FinishSampleText()) & StringTable.Separator(), StringTable.EmptyText()) & Translation.Translate(StringTable.FinishText())
+                text = If(_isSampleTour, Translation.Translate(StringTable.FinishSampleText()) & StringTable.Separator(), StringTable.EmptyText()) & Translation.Translate(StringTable.FinishText())
         End Select
 
 
@@ -221,87 +221,87 @@ Partial Public Class MainForm
         If stepNumber > 7 Then ' let retry
             balloon.AddButton(Translation.Translate(StringTable.RestartText()), True, Sub() EndTutorial(True))
         Else
-            ' Reads _currentIndex when clicked, not the captured stepNumber. Going back from step
+            ' Reads _tourStep when clicked, not the captured stepNumber. Going back from step
             ' 1 returns to the welcome dialog.
-            balloon.AddButton(Translation.Translate(StringTable.BackText()), False, Sub() If _currentIndex > 1 Then ShowStep(_currentIndex - 1) Else CloseAndRestart())
+            balloon.AddButton(Translation.Translate(StringTable.BackText()), False, Sub() If _tourStep > 1 Then ShowStep(_tourStep - 1) Else CloseAndRestart())
             Dim hasRows = GridInput.Rows.Cast(Of DataGridViewRow).Any(Function(row) Not row.IsNewRow)
             ' On step 4, once rows exist and no result has been produced, Next is replaced by a
             ' button that runs the optimisation for the user.
             If stepNumber = 4 AndAlso hasRows AndAlso Not _hasAnswer Then
-                balloon.AddButton(Translation.Translate(StringTable.TryItText()), True, Sub() ReopenFromMenu())
+                balloon.AddButton(Translation.Translate(StringTable.TryItText()), True, Sub() RunTourOptimisation())
             Else
-                balloon.AddButton(Translation.Translate(StringTable.NextText()), True, Sub() ShowStep(_currentIndex + 1))
+                balloon.AddButton(Translation.Translate(StringTable.NextText()), True, Sub() ShowStep(_tourStep + 1))
             End If
         End If
         ShowBalloon(balloon)
         PositionBalloon() ' recentre window
         balloon.Show(Me)
 
-        If stepNumber = 4 Then StartBlinking()
+        If stepNumber = 4 Then WatchTourCheckBox()
     End Sub
 
     Private Sub CloseAndRestart()
         ' CloseAllPopups has to run before StartTutorial, whose guard returns early while a
-        ' balloon exists. _isFinalStep is put back because the restart path would otherwise lose
+        ' balloon exists. _isSampleTour is put back because the restart path would otherwise lose
         ' the sample choice.
-        Dim finalStep = _isFinalStep
+        Dim sampleTour = _isSampleTour
         CloseAllPopups()
         StartTutorial(True)
-        _isFinalStep = finalStep
+        _isSampleTour = sampleTour
     End Sub
 
-    Private Sub ReopenFromMenu()
-        If _solverContext IsNot Nothing Then _solverContext.SetLastButtonText(Translation.Translate(StringTable.CloseText()))
+    Private Sub RunTourOptimisation()
+        If _balloon IsNot Nothing Then _balloon.SetLastButtonText(Translation.Translate(StringTable.CloseText()))
         GetMaxToolButton().PerformClick()
-        _blinkPending = True
+        _optimisationPending = True
     End Sub
 
     ''' <summary>
     ''' The timer does a single delayed check. The first tick, about 300 ms after step 4 opens,
-    ''' looks at the balloon checkbox. The second tick stops the timer and, if _blinkPending was set
-    ''' in the meantime, runs ReopenFromMenu again.
+    ''' looks at the balloon checkbox. The second tick stops the timer and, if _optimisationPending
+    ''' was set in the meantime, runs RunTourOptimisation again.
     ''' </summary>
-    Private Sub StartBlinking()
-        _blinkTimer?.Stop()
-        _blinkTimer?.Dispose()
+    Private Sub WatchTourCheckBox()
+        _checkBoxTimer?.Stop()
+        _checkBoxTimer?.Dispose()
         ' The old timer is stopped and disposed first, so only one timer exists. The handler reads
         ' the field, not a local, so replacing the field also changes which timer it stops.
-        _blinkTimer = New Timer With {.Interval = 300}
-        Dim messageShown = False
+        _checkBoxTimer = New Timer With {.Interval = 300}
+        Dim firstTickDone = False
         ' Captured once when step 4 opens, so a result produced after this point does not change
         ' how the checkbox is handled.
-        Dim warningShown = _hasAnswer
-        _blinkPending = False
-        AddHandler _blinkTimer.Tick, Sub(sender, e)
-                                         If messageShown Then
-                                             _blinkTimer.Stop()
-                                             If _blinkPending Then
-                                                 ReopenFromMenu()
+        Dim hadResult = _hasAnswer
+        _optimisationPending = False
+        AddHandler _checkBoxTimer.Tick, Sub(sender, e)
+                                         If firstTickDone Then
+                                             _checkBoxTimer.Stop()
+                                             If _optimisationPending Then
+                                                 RunTourOptimisation()
                                              End If
                                              Return
                                          End If
 
-                                         If _solverContext IsNot Nothing AndAlso _solverContext.IsChecked Then
-                                             If warningShown Then
-                                                 _blinkPending = True
-                                                 _solverContext.SetLastButtonText(Translation.Translate(StringTable.CloseText()))
+                                         If _balloon IsNot Nothing AndAlso _balloon.IsChecked Then
+                                             If hadResult Then
+                                                 _optimisationPending = True
+                                                 _balloon.SetLastButtonText(Translation.Translate(StringTable.CloseText()))
                                              Else
                                                  EndTutorial(False)
                                              End If
                                          End If
 
-                                         messageShown = True
+                                         firstTickDone = True
                                      End Sub
 
-        _blinkTimer.Start()
+        _checkBoxTimer.Start()
     End Sub
 
     Private Sub EndTutorial(restart As Boolean)
-        _blinkTimer?.Stop()
+        _checkBoxTimer?.Stop()
 
-        ' This must run before CloseAllPopups, which sets _solverContext to Nothing and would hide
+        ' This must run before CloseAllPopups, which sets _balloon to Nothing and would hide
         ' the checkbox state.
-        If _solverContext IsNot Nothing AndAlso _solverContext.IsChecked Then SetRegistryFlag(StringTable.GetCachedString4153())
+        If _balloon IsNot Nothing AndAlso _balloon.IsChecked Then SetRegistryFlag(StringTable.GetCachedString4153())
         If restart Then
             SetRegistryFlag(StringTable.GetCachedString4154())
         End If
@@ -311,12 +311,12 @@ Partial Public Class MainForm
 
 
     Private Sub CloseAllPopups()
-        If _solverContext IsNot Nothing Then
+        If _balloon IsNot Nothing Then
             ' The field is cleared before Close. If Close raises the dismiss handler added in
             ' ShowBalloon, the EndTutorial it calls finds no dialog and does not close this one a
             ' second time.
-            Dim dialog = _solverContext
-            _solverContext = Nothing
+            Dim dialog = _balloon
+            _balloon = Nothing
             dialog.Close()
             dialog.Dispose()
         End If
@@ -328,10 +328,10 @@ Partial Public Class MainForm
 
         _highlightFrames.Clear()
 
-        If _optimizer IsNot Nothing Then
-            _optimizer.Close()
-            _optimizer.Dispose()
-            _optimizer = Nothing
+        If _overlay IsNot Nothing Then
+            _overlay.Close()
+            _overlay.Dispose()
+            _overlay = Nothing
         End If
     End Sub
 
@@ -340,14 +340,14 @@ Partial Public Class MainForm
     Private Sub ShowBalloon(balloon As ConfirmDialog)
         ' The checkbox state is carried over to the next balloon, so ticking it on any step still
         ' counts when the tour ends.
-        Dim wasChecked = _solverContext IsNot Nothing AndAlso _solverContext.IsChecked
-        If _solverContext IsNot Nothing Then
-            Dim previous = _solverContext
-            _solverContext = Nothing
+        Dim wasChecked = _balloon IsNot Nothing AndAlso _balloon.IsChecked
+        If _balloon IsNot Nothing Then
+            Dim previous = _balloon
+            _balloon = Nothing
             previous.Close()
             previous.Dispose()
         End If
-        _solverContext = balloon
+        _balloon = balloon
         balloon.IsChecked = wasChecked
         ' Dismissing any balloon ends the whole tour.
         balloon.AddDismissHandler(Sub() EndTutorial(False))
@@ -356,7 +356,7 @@ Partial Public Class MainForm
     Private Function GetHighlightBounds() As List(Of Rectangle)
         Dim bounds As New List(Of Rectangle)
 
-        Select Case _currentIndex
+        Select Case _tourStep
             Case 1
                 bounds.Add(UnionScreenBounds(New Control() {GetBarLengthLabel(), GetKerfLabel()}))
                 bounds.Add(GetItemBounds(GetParamsButton()))
@@ -419,14 +419,14 @@ Partial Public Class MainForm
 
     Private Sub AddRangeSection(regions As List(Of Rectangle))
         Dim client = RectangleToScreen(ClientRectangle)
-        If _optimizer Is Nothing Then
-            _optimizer = New DimmingOverlay()
-            _optimizer.Bounds = client
-            _optimizer.ExcludeRegions(regions)
-            _optimizer.Show(Me)
+        If _overlay Is Nothing Then
+            _overlay = New DimmingOverlay()
+            _overlay.Bounds = client
+            _overlay.ExcludeRegions(regions)
+            _overlay.Show(Me)
         Else
-            _optimizer.Bounds = client
-            _optimizer.ExcludeRegions(regions)
+            _overlay.Bounds = client
+            _overlay.ExcludeRegions(regions)
         End If
 
         ' The frame list is trimmed from the end, then reused or grown so there is exactly one
@@ -450,14 +450,14 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub PositionBalloon()
-        If _solverContext Is Nothing OrElse IsDisposed OrElse WindowState = FormWindowState.Minimized Then Return
+        If _balloon Is Nothing OrElse IsDisposed OrElse WindowState = FormWindowState.Minimized Then Return
 
         ' Index 0 is the welcome dialog. It gets no highlights and is recentred the same way
         ' StartTutorial placed it.
-        If _currentIndex = 0 Then
+        If _tourStep = 0 Then
             AddRangeSection(New List(Of Rectangle)())
             Dim clientArea As Rectangle = RectangleToScreen(ClientRectangle)
-            _solverContext.Location = New Point(clientArea.Left + (clientArea.Width - _solverContext.Width) \ 2, clientArea.Top + (clientArea.Height - _solverContext.Height) \ 3)
+            _balloon.Location = New Point(clientArea.Left + (clientArea.Width - _balloon.Width) \ 2, clientArea.Top + (clientArea.Height - _balloon.Height) \ 3)
             Return
         End If
 
@@ -470,7 +470,7 @@ Partial Public Class MainForm
         Dim target = regions.Item(0)
 
         Dim client As Rectangle = RectangleToScreen(ClientRectangle)
-        Dim gap As Integer = ScaleValue(12), tipWidth As Integer = _solverContext.Width, tipHeight As Integer = _solverContext.Height
+        Dim gap As Integer = ScaleValue(12), tipWidth As Integer = _balloon.Width, tipHeight As Integer = _balloon.Height
         ' The balloon goes centred below the first region, or above it if it would pass the bottom
         ' margin of 8 scaled pixels. If it would also pass the top, it goes beside the region,
         ' preferring the right. For a target at x 100, width 200, with a 360-wide tip, x is 20
@@ -487,8 +487,8 @@ Partial Public Class MainForm
         ' x is clamped last so the balloon stays at least 8 scaled pixels inside the client area
         ' on both sides.
         x = Math.Max(client.Left + ScaleValue(8), Math.Min(x, client.Right - tipWidth - ScaleValue(8)))
-        _solverContext.Location = New Point(x, y)
-        _solverContext.BringToFront()
+        _balloon.Location = New Point(x, y)
+        _balloon.BringToFront()
     End Sub
 
     Private Sub AddMenuItems()

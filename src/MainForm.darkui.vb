@@ -6,21 +6,21 @@ Imports App.Text
 Partial Public Class MainForm
     Inherits Form
 
-    Private Sub OpenExistingFile(sender As Object, e As EventArgs)
+    Private Sub OpenPendingFile(sender As Object, e As EventArgs)
         ' A blank or missing pending path is ignored silently, and no file is loaded.
         If Not String.IsNullOrWhiteSpace(Me.PendingFilePath) AndAlso File.Exists(Me.PendingFilePath) Then
             Me.LoadFile(Me.PendingFilePath)
         End If
     End Sub
 
-    Private Sub ResetAndReload(sender As Object, e As EventArgs)
+    Private Sub ClearRecentFiles(sender As Object, e As EventArgs)
         RegistrySettings.RecentItems.Clear()
         ' The cleared list is saved before the menu is rebuilt.
         RegistrySettings.SaveSettings()
         RebuildRecentFilesMenu()
     End Sub
 
-    Private Function MatchesFilter(item As Playlist) As Boolean
+    Private Function IsResultSourceList(item As Playlist) As Boolean
         ' This is an exact ordinal match of the full path, ignoring case. Relative and absolute
         ' spellings of the same file do not match, and a Nothing path matches a Nothing filter.
         Return String.Equals(item.FilePath, _filterText, StringComparison.OrdinalIgnoreCase)
@@ -321,12 +321,12 @@ Partial Public Class MainForm
 
     Private NotInheritable Class MenuEntry
 
-        Public Title As String = StringTable.u()
-        Public Weight As Single
-        Public Order As Int32
-        Public Spacing As Single
-        Public Hint As String = StringTable.u()
-        Public Key As String = StringTable.u()
+        Public Kind As String = StringTable.u()
+        Public X As Single
+        Public Page As Int32
+        Public Y As Single
+        Public Text As String = StringTable.u()
+        Public Value As String = StringTable.u()
 
     End Class
 

@@ -37,11 +37,11 @@ Partial Public Class MainForm
     ''' </summary>
     Private Const SettingsRegistryPath As String = "Software\DRARILIX\pipe-tunes\nastavenia"
     Private Const SettingsVersion As Integer = 7
-    Private _optimizer As DimmingOverlay
-    Private _solverContext As ConfirmDialog
-    Private _currentIndex As Integer
-    Private _isFinalStep As Boolean
-    Private _attempts As Integer
+    Private _overlay As DimmingOverlay
+    Private _balloon As ConfirmDialog
+    Private _tourStep As Integer
+    Private _isSampleTour As Boolean
+    Private _autoShowAttempts As Integer
     ''' <summary>
     ''' Windows Forms timers raise Tick on the UI thread, so handlers may touch controls directly.
     ''' Ticks are delayed while that thread is busy.
@@ -50,8 +50,8 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Tuple is immutable, so changing any one value means replacing the whole tuple.
     ''' </summary>
-    Private _resultTriple As Tuple(Of Integer, Integer, Integer)
-    Private _blinkPending As Boolean
+    Private _savedSettings As Tuple(Of Integer, Integer, Integer)
+    Private _optimisationPending As Boolean
     Private _statusLabel As ToolStripLabel
     Private _statusTimer As System.Windows.Forms.Timer
     Private _isLoading As Boolean
@@ -120,7 +120,7 @@ Partial Public Class MainForm
     ''' Entries run in descending Length order. Totals: 6 + 4 + 12 + 14 + 4 = 40 pieces, and 2160*6
     ''' + 2110*4 + 1490*12 + 850*14 + 620*4 = 53660 length units.
     ''' </summary>
-    Private Shared ReadOnly LengthYieldTable As (Length As Integer, Qty As Integer)() = {
+    Private Shared ReadOnly SampleCuttingList As (Length As Integer, Qty As Integer)() = {
         (2160, 6),
         (2110, 4),
         (1490, 12),
