@@ -188,7 +188,7 @@ Friend NotInheritable Class ReportPrinter
     Private Shared Function GetSortedItems(ByVal playlist As Playlist) As List(Of StockItem)
         ' Each page sorts the group again, and itemIndex points into this sorted list. The
         ' order must therefore be the same on every page. OrderBy and ThenBy are stable, so
-        ' rows that tie on both Number and Label keep their source order. A null Label sorts
+        ' rows that tie on both Length and Label keep their source order. A null Label sorts
         ' as the fallback text, which is also what gets printed for it.
         Return playlist.Items.OrderByDescending(Function(entry As StockItem) entry.Length).ThenBy(Function(entry As StockItem) If(entry.Label, StringTable.FallbackText())).ToList()
     End Function
@@ -342,7 +342,7 @@ Friend NotInheritable Class ReportPrinter
                                                         ' so a total above Integer.MaxValue throws
                                                         ' OverflowException instead of wrapping.
                                                         Dim unitCount As Integer = items.Sum(Function(entry As StockItem) entry.Quantity)
-                                                        ' Multiplies in Long so that Number times Quantity
+                                                        ' Multiplies in Long so that Length times Quantity
                                                         ' cannot overflow Integer. The result is in
                                                         ' thousandths and is scaled by FormatAmount.
                                                         Dim amountSum As Long = items.Sum(Function(entry As StockItem) CLng(entry.Length) * CLng(entry.Quantity))
