@@ -17,7 +17,7 @@ Partial Public Class MainForm
         If _bottomCount > 0 Then
             result.Add({StringTable.GetCachedString4162(), FormatCountText()})
         End If
-        If _discountAmount > 0 Then
+        If _resultEndTrim > 0 Then
             result.Add({StringTable.GetCachedString576(), FormatEndTrimText()})
         End If
         Return result
@@ -33,8 +33,8 @@ Partial Public Class MainForm
         ' The first pass numbers pages from 0, so a count of 0 means everything fit on the first
         ' page below firstTop, and no second pass is run.
         If Not tryCompact OrElse pageCount = 0 Then
-            _barList = entries
-            _itemPageCount = pageCount
+            _printLayout = entries
+            _printLayoutLastPage = pageCount
             Exit Sub
         End If
 
@@ -45,11 +45,11 @@ Partial Public Class MainForm
         ' between firstTop and pageBottom, e.g. 150.
         Dim secondEntries As List(Of MenuEntry) = LayoutPage(graphics, sections, detailRows, bounds, 1, pageTop, pageTop, pageBottom, listFont, secondCount)
         If secondCount = 1 OrElse pageBottom - firstTop < 180 Then
-            _barList = secondEntries
-            _itemPageCount = secondCount
+            _printLayout = secondEntries
+            _printLayoutLastPage = secondCount
         Else
-            _barList = entries
-            _itemPageCount = pageCount
+            _printLayout = entries
+            _printLayoutLastPage = pageCount
         End If
     End Sub
 
@@ -196,12 +196,12 @@ Partial Public Class MainForm
     Private Sub QueueAutoSize()
         ' BeginInvoke needs a window handle, so events before it exists are dropped. A burst of
         ' row events queues only one call.
-        If _isModified OrElse Not IsHandleCreated Then Exit Sub
-        _isModified = True
+        If _autoSizeQueued OrElse Not IsHandleCreated Then Exit Sub
+        _autoSizeQueued = True
         BeginInvoke(New MethodInvoker(Sub()
                                           ' Cleared before sizing so row changes made during or
                                           ' after it queue a fresh call.
-                                          _isModified = False
+                                          _autoSizeQueued = False
                                           AutoSizeColumns()
                                       End Sub))
     End Sub
@@ -351,10 +351,10 @@ Partial Public Class MainForm
             _itemIconKeys(GetOptToolButton()) = StringTable.GetCachedString4180()
             _itemIconKeys(GetAI2ToolButton()) = StringTable.GetCachedString4181()
             _itemIconKeys(GetMaxToolButton()) = StringTable.GetCachedString4182()
-            If _nextButton IsNot Nothing Then _itemIconKeys(_nextButton) = StringTable.GetCachedString4183()
+            If _chartButton IsNot Nothing Then _itemIconKeys(_chartButton) = StringTable.GetCachedString4183()
             Dim firstItem = FindFirstStripItem()
             If firstItem IsNot Nothing Then _itemIconKeys(firstItem) = StringTable.GetCachedString1055()
-            If _primaryButton IsNot Nothing Then _itemIconKeys(_primaryButton) = StringTable.GetCachedString4184()
+            If _saveToStockButton IsNot Nothing Then _itemIconKeys(_saveToStockButton) = StringTable.GetCachedString4184()
             _itemIconKeys(GetParamsButton()) = StringTable.GetCachedString4185()
 
             _groupCaptionKeys.Clear()
@@ -391,7 +391,7 @@ Partial Public Class MainForm
 
             If _fileLabel IsNot Nothing Then _fileLabel.Margin = New Padding(ScaleValue(8), 0, ScaleValue(8), 0)
 
-            _isCancelRequested = True
+            _toolbarStyled = True
             ApplyLabelLayout()
         Finally
             ' In Finally so layout resumes even if styling throws.
@@ -402,7 +402,7 @@ Partial Public Class MainForm
     ' Sets button texts and tooltips, then widens item groups whose caption needs more room.
     Private Sub ApplyLabelLayout()
         ' Runs only after ApplyToolbarStyle has filled _itemIconKeys and set the flag.
-        If _isCancelRequested = False Then Exit Sub
+        If _toolbarStyled = False Then Exit Sub
         GetAI2ToolButton().Text = StringTable.GetCachedString4173()
         GetMaxToolButton().Text = StringTable.GetCachedString4175()
         GetOptToolButton().ToolTipText = Translation.Translate(StringTable.GetCachedString297())
@@ -432,9 +432,9 @@ Partial Public Class MainForm
 
         ' The natural width is measured in full mode after layout, so it includes the widened
         ' padding.
-        _isPrinting = False
+        _isToolbarCompact = False
         ToolStrip.PerformLayout()
-        _printPageIndex = MeasureToolbarWidth()
+        _toolbarFullWidth = MeasureToolbarWidth()
         ToolStrip.Invalidate()
     End Sub
 
@@ -449,14 +449,14 @@ Partial Public Class MainForm
         Return w
     End Function
     Private Sub UpdateWrapLayout()
-        If Not _isCancelRequested OrElse ToolStrip Is Nothing Then Exit Sub
-        ' _printPageIndex is measured only in full mode, so compact mode returns to full only once
+        If Not _toolbarStyled OrElse ToolStrip Is Nothing Then Exit Sub
+        ' _toolbarFullWidth is measured only in full mode, so compact mode returns to full only once
         ' the full width fits again.
-        Dim needsCollapse As Boolean = _printPageIndex > ToolStrip.Width
+        Dim needsCollapse As Boolean = _toolbarFullWidth > ToolStrip.Width
         ' Nothing changes while the mode stays the same, so resizing within one mode does no
         ' layout.
-        If needsCollapse = _isPrinting Then Exit Sub
-        _isPrinting = needsCollapse
+        If needsCollapse = _isToolbarCompact Then Exit Sub
+        _isToolbarCompact = needsCollapse
 
         If needsCollapse Then
             For Each item In _itemIconKeys.Keys

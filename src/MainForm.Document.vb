@@ -45,7 +45,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' True lets the caller go on: the list was unchanged, saved, or the user chose to discard it.
     ''' </summary>
-    Private Function ConfirmRowSave() As Boolean
+    Private Function ConfirmSaveChanges() As Boolean
         If Not _isDirty Then Return True
         Select Case MessageBox.Show(Me, Translation.Translate(StringTable.SaveChangesPrompt()), StringTable.MessageCaption(), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             Case DialogResult.Yes
@@ -58,7 +58,7 @@ Partial Public Class MainForm
     End Function
 
     Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
-        If Not TryCommitEdit() OrElse Not ConfirmRowSave() Then e.Cancel = True
+        If Not TryCommitEdit() OrElse Not ConfirmSaveChanges() Then e.Cancel = True
     End Sub
 
     ''' <summary>
@@ -90,33 +90,33 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub CreatePasteButton()
-        If ResetButton IsNot Nothing Then Exit Sub
+        If PasteButton IsNot Nothing Then Exit Sub
         ' HandleResize places it under the move-down button; TranslateControl translates its text.
-        ResetButton = New Button With {.Text = StringTable.PasteButtonText(), .FlatStyle = BtnDown.FlatStyle, .Anchor = BtnDown.Anchor}
-        AddHandler ResetButton.Click, Sub(sender As Object, e As EventArgs) PasteFromClipboard()
-        GetInputGroup().Controls.Add(ResetButton)
+        PasteButton = New Button With {.Text = StringTable.PasteButtonText(), .FlatStyle = BtnDown.FlatStyle, .Anchor = BtnDown.Anchor}
+        AddHandler PasteButton.Click, Sub(sender As Object, e As EventArgs) PasteFromClipboard()
+        GetInputGroup().Controls.Add(PasteButton)
         HandleResize(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub EnsureRecentFilesMenu()
-        If _mnuLastItem IsNot Nothing Then Exit Sub
-        _mnuLastItem = New ToolStripMenuItem(Translation.Translate(StringTable.RecentFilesMenuText()))
+        If _recentFilesMenuItem IsNot Nothing Then Exit Sub
+        _recentFilesMenuItem = New ToolStripMenuItem(Translation.Translate(StringTable.RecentFilesMenuText()))
         ' Goes right after Open; without Open in the menu, IndexOf gives -1 and it goes first.
-        GetFileMenuItem().DropDownItems.Insert(GetFileMenuItem().DropDownItems.IndexOf(GetOpenMenuItem()) + 1, _mnuLastItem)
+        GetFileMenuItem().DropDownItems.Insert(GetFileMenuItem().DropDownItems.IndexOf(GetOpenMenuItem()) + 1, _recentFilesMenuItem)
         RebuildRecentFilesMenu()
     End Sub
 
     Private Sub RebuildRecentFilesMenu()
-        If _mnuLastItem Is Nothing Then Exit Sub
-        _mnuLastItem.DropDownItems.Clear()
+        If _recentFilesMenuItem Is Nothing Then Exit Sub
+        _recentFilesMenuItem.DropDownItems.Clear()
         For Each recentPath As String In RegistrySettings.RecentItems
             Dim filePath As String = recentPath
             Dim recentItem As New ToolStripMenuItem(filePath)
             AddHandler recentItem.Click, Sub(sender As Object, e As EventArgs) OpenRecentFile(filePath)
-            _mnuLastItem.DropDownItems.Add(recentItem)
+            _recentFilesMenuItem.DropDownItems.Add(recentItem)
         Next
-        If RegistrySettings.RecentItems.Count > 0 Then _mnuLastItem.DropDownItems.Add(New ToolStripSeparator())
-        _mnuLastItem.DropDownItems.Add(New ToolStripMenuItem(Translation.Translate(StringTable.ClearRecentFilesText()), Nothing, AddressOf ClearRecentFiles) With {.Enabled = RegistrySettings.RecentItems.Count > 0})
+        If RegistrySettings.RecentItems.Count > 0 Then _recentFilesMenuItem.DropDownItems.Add(New ToolStripSeparator())
+        _recentFilesMenuItem.DropDownItems.Add(New ToolStripMenuItem(Translation.Translate(StringTable.ClearRecentFilesText()), Nothing, AddressOf ClearRecentFiles) With {.Enabled = RegistrySettings.RecentItems.Count > 0})
     End Sub
 
     Private Sub OpenRecentFile(ByVal filePath As String)
@@ -126,7 +126,7 @@ Partial Public Class MainForm
             RegistrySettings.RemoveRecentItem(filePath)
             RebuildRecentFilesMenu()
             MessageBox.Show(Me, Translation.Translate(StringTable.RecentFileMissingMessage()) & Environment.NewLine & filePath, StringTable.MessageCaption(), MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        ElseIf TryCommitEdit() AndAlso ConfirmRowSave() Then
+        ElseIf TryCommitEdit() AndAlso ConfirmSaveChanges() Then
             LoadFile(filePath)
         End If
     End Sub
@@ -134,7 +134,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Called after a file was opened or saved: it goes to the top of the recent files.
     ''' </summary>
-    Private Sub RemoveRecentFile(ByVal path As String)
+    Private Sub AddRecentFile(ByVal path As String)
         RegistrySettings.AddRecentItem(path)
         RebuildRecentFilesMenu()
     End Sub
@@ -172,7 +172,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Forgets a result kept for writing back to a stock list.
     ''' </summary>
-    Private Sub ClearDocument()
+    Private Sub ClearKeptResult()
         _currentDocument = Nothing
         _filterText = Nothing
         _inputRowCount = 0
@@ -183,8 +183,8 @@ Partial Public Class MainForm
     Private Sub UpdateSaveEnabled()
         ' The button and its menu twin do not exist yet when the constructor first clears.
         Dim enabled As Boolean = _currentDocument IsNot Nothing
-        If _primaryButton IsNot Nothing Then _primaryButton.Enabled = enabled
-        If _mnuSaveItem IsNot Nothing Then _mnuSaveItem.Enabled = enabled
+        If _saveToStockButton IsNot Nothing Then _saveToStockButton.Enabled = enabled
+        If _saveToStockMenuItem IsNot Nothing Then _saveToStockMenuItem.Enabled = enabled
     End Sub
 
     ''' <summary>
@@ -192,7 +192,7 @@ Partial Public Class MainForm
     ''' again" for this version. Its option button starts the guided tour.
     ''' </summary>
     Private Sub ShowReleaseNotes(ByVal sender As Object, ByVal e As EventArgs)
-        Dim seenFlag As String = StringTable.ReleaseNotesSeenFlag() & LocalizedTitle
+        Dim seenFlag As String = StringTable.ReleaseNotesSeenFlag() & ReleaseVersion
         If IsRegistryFlagSet(seenFlag) Then Exit Sub
         BeginInvoke(New MethodInvoker(Sub()
                                           Using dialog As New ConfirmDialog2(Me, True)

@@ -32,8 +32,8 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub UpdateDeleteButtonState(sender As Object, e As EventArgs)
-        If SaveButton IsNot Nothing Then
-            SaveButton.Enabled = GridInput.SelectedRows.Count > 0 AndAlso Not GridInput.SelectedRows(0).IsNewRow
+        If DeleteRowsButton IsNot Nothing Then
+            DeleteRowsButton.Enabled = GridInput.SelectedRows.Count > 0 AndAlso Not GridInput.SelectedRows(0).IsNewRow
         End If
     End Sub
 
@@ -171,7 +171,7 @@ Partial Public Class MainForm
     Private Sub DiscardResults()
         ' And binds tighter than Or, so this exits when busy, or when there is neither an answer
         ' nor any result rows to discard.
-        If _isBusy OrElse Not _hasAnswer AndAlso GridResult.Rows.Count = 0 Then Exit Sub
+        If _isBusy OrElse Not _hasOptimisationResult AndAlso GridResult.Rows.Count = 0 Then Exit Sub
         ClearResults()
         GetElapsedLabel().Text = StringTable.GetCachedString4146()
     End Sub
@@ -192,7 +192,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub SetControlsBusy(busy As Boolean)
         Dim enabled As Boolean = Not busy
-        Dim fileItems As ToolStripItem() = {GetNewMenuItem(), GetNewToolButton(), GetOpenMenuItem(), GetOpenToolButton(), GetParametersMenuItem(), GetParamsButton(), _mnuLastItem}
+        Dim fileItems As ToolStripItem() = {GetNewMenuItem(), GetNewToolButton(), GetOpenMenuItem(), GetOpenToolButton(), GetParametersMenuItem(), GetParamsButton(), _recentFilesMenuItem}
         For Each item As ToolStripItem In fileItems
             If item IsNot Nothing Then item.Enabled = enabled
         Next
@@ -205,7 +205,7 @@ Partial Public Class MainForm
             If TypeOf item.Tag Is String AndAlso CType(item.Tag, String) = StringTable.GetCachedString4199() Then item.Enabled = enabled
         Next
 
-        Dim inputControls As Control() = {BtnAdd, BtnRemove, BtnUp, BtnDown, SaveButton, ResetButton, TxtDimension, TxtQuantity}
+        Dim inputControls As Control() = {BtnAdd, BtnRemove, BtnUp, BtnDown, DeleteRowsButton, PasteButton, TxtDimension, TxtQuantity}
         For Each item As Control In inputControls
             If item IsNot Nothing Then item.Enabled = enabled
         Next
@@ -221,12 +221,12 @@ Partial Public Class MainForm
     Private Function GetKerf() As Integer
         ' While a result is shown, the kerf and bar length stored with it are used instead of the
         ' current settings.
-        If _hasAnswer Then Return _overrideFirstLimit
+        If _hasOptimisationResult Then Return _resultKerf
         Return RegistrySettings.Kerf
     End Function
 
     Private Function GetBarLength() As Integer
-        If _hasAnswer Then Return _overrideSecondLimit
+        If _hasOptimisationResult Then Return _resultBarLength
         Return RegistrySettings.BarLength
     End Function
 
@@ -267,11 +267,11 @@ Partial Public Class MainForm
         Text = Translation.Translate(StringTable.DefaultTitle())
         Me.SetTextProvider(Function() "")
         GetStatusLabel().ForeColor = Color.DimGray
-        _hasAnswer = False
+        _hasOptimisationResult = False
         _hasResults = False
         _stockListName = StringTable.EmptyText()
         RefreshCaptions()
-        ClearDocument()
+        ClearKeptResult()
         _loadedRecords = Nothing
         UpdateActionButtons(False)
         _isDirty = False
@@ -298,10 +298,10 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub ClearResults()
 
-        ClearDocument()
+        ClearKeptResult()
 
         _loadedRecords = Nothing
-        _hasAnswer = False
+        _hasOptimisationResult = False
         _hasResults = False
         _stockListName = StringTable.EmptyText()
 
@@ -503,7 +503,7 @@ Partial Public Class MainForm
             Me.SetTextProvider(Function() "")
             ' Reset after the rows are added, so a freshly loaded file starts as unmodified.
             _isDirty = False
-            RemoveRecentFile(fileName)
+            AddRecentFile(fileName)
             If skipped.Count > 0 Then
                 ' At most 12 skipped lines are listed, with a trailing marker when there are more.
                 Dim shown As List(Of String) = skipped.Take(12).ToList

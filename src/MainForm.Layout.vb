@@ -135,9 +135,9 @@ Partial Public Class MainForm
         entryTlp.Controls.Add(Me.BtnAdd, 2, 1)
         ' Starts disabled because the grid has no selection yet. It shares DeleteSelectedRows
         ' with BtnRemove.
-        Me.SaveButton = New Button With {.Name = StringTable.GetCachedString4205(), .Text = StringTable.RemoveText(), .Dock = DockStyle.Fill, .FlatStyle = FlatStyle.System, .Enabled = False, .MinimumSize = New Size(0, 28), .Margin = New Padding(0, 2, 4, 0)}
-        AddHandler Me.SaveButton.Click, AddressOf Me.DeleteSelectedRows
-        entryTlp.Controls.Add(Me.SaveButton, 2, 2)
+        Me.DeleteRowsButton = New Button With {.Name = StringTable.GetCachedString4205(), .Text = StringTable.RemoveText(), .Dock = DockStyle.Fill, .FlatStyle = FlatStyle.System, .Enabled = False, .MinimumSize = New Size(0, 28), .Margin = New Padding(0, 2, 4, 0)}
+        AddHandler Me.DeleteRowsButton.Click, AddressOf Me.DeleteSelectedRows
+        entryTlp.Controls.Add(Me.DeleteRowsButton, 2, 2)
         AddHandler Me.GridInput.SelectionChanged, AddressOf Me.UpdateDeleteButtonState
         entryPanel.Controls.Add(entryTlp)
         tlp.Controls.Add(New Label With {.Text = StringTable.InputCaption(), .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.TopLeft}, 0, 3)
@@ -261,8 +261,8 @@ Partial Public Class MainForm
             Me.BtnRemove.SetBounds(buttonLeft, Me.ScaleValue(30), buttonWidth, Me.ScaleValue(32))
             Me.BtnUp.SetBounds(buttonLeft, Me.ScaleValue(70), buttonWidth, Me.ScaleValue(32))
             Me.BtnDown.SetBounds(buttonLeft, Me.ScaleValue(110), buttonWidth, Me.ScaleValue(32))
-            If ResetButton IsNot Nothing Then
-                ResetButton.SetBounds(buttonLeft, Me.ScaleValue(150), buttonWidth, Me.ScaleValue(32))
+            If PasteButton IsNot Nothing Then
+                PasteButton.SetBounds(buttonLeft, Me.ScaleValue(150), buttonWidth, Me.ScaleValue(32))
             End If
             Me.PositionLabels()
         End If

@@ -50,14 +50,14 @@ Partial Public Class MainForm
             Controls.Add(layout)
 
             layout.Controls.Add(New Label With {
-                .Text = String.Format(Translation.Translate(StringTable.GetVersionTitleFormat()), LocalizedTitle),
+                .Text = String.Format(Translation.Translate(StringTable.GetVersionTitleFormat()), ReleaseVersion),
                 .AutoSize = True,
                 .Font = New Font(StringTable.GetFontName(), 13, FontStyle.Bold),
                 .ForeColor = Color.FromArgb(15, 26, 36),
                 .Margin = New Padding(0, 0, 0, parentForm.ScaleValue(10))
             })
 
-            For Each note As String In ColumnHeaders
+            For Each note As String In ReleaseNotes
                 Dim row As New TableLayoutPanel With {
                     .AutoSize = True,
                     .ColumnCount = 2,

@@ -110,7 +110,7 @@ Partial Public Class MainForm
     Private Sub OnNewClick(sender As Object, e As EventArgs) Handles NewMenuItem.Click, NewToolButton.Click
         ' AndAlso short-circuits. Nothing happens while busy, and the save prompt appears only
         ' after the pending edit commits. Any False leaves the current list untouched.
-        If Not _isBusy AndAlso TryCommitEdit() AndAlso ConfirmRowSave() Then
+        If Not _isBusy AndAlso TryCommitEdit() AndAlso ConfirmSaveChanges() Then
             ClearAll()
         End If
     End Sub
@@ -118,7 +118,7 @@ Partial Public Class MainForm
     Private Sub OnOpenClick(sender As Object, e As EventArgs) Handles OpenMenuItem.Click, OpenToolButton.Click
         ' This uses the same guard chain as clearing, so an unsaved list is confirmed before
         ' another file replaces it.
-        If Not _isBusy AndAlso TryCommitEdit() AndAlso ConfirmRowSave() Then
+        If Not _isBusy AndAlso TryCommitEdit() AndAlso ConfirmSaveChanges() Then
             OpenFile()
         End If
     End Sub
@@ -272,51 +272,51 @@ Partial Public Class MainForm
             ToolStrip.Items.Insert(index + 1, libraryButton)
         End If
 
-        If _nextButton Is Nothing Then
-            _nextButton = New ToolStripButton(Translation.Translate(StringTable.NextText())) With {
+        If _chartButton Is Nothing Then
+            _chartButton = New ToolStripButton(Translation.Translate(StringTable.NextText())) With {
                 .Tag = StringTable.GetCachedString4200(),
                 .DisplayStyle = ToolStripItemDisplayStyle.Text,
                 .Enabled = False,
                 .ToolTipText = Translation.Translate(StringTable.NextToolTip())
             }
-            AddHandler _nextButton.Click, AddressOf OpenDetailsDialog
+            AddHandler _chartButton.Click, AddressOf OpenDetailsDialog
             ' Inserted at the same position as the library separator, so it lands between the max
             ' button and that separator.
-            ToolStrip.Items.Insert(ToolStrip.Items.IndexOf(GetMaxToolButton()) + 1, _nextButton)
+            ToolStrip.Items.Insert(ToolStrip.Items.IndexOf(GetMaxToolButton()) + 1, _chartButton)
         End If
 
-        If _nextMenuItem Is Nothing Then
-            _nextMenuItem = New ToolStripMenuItem(Translation.Translate(StringTable.NextToolTip())) With {
+        If _chartMenuItem Is Nothing Then
+            _chartMenuItem = New ToolStripMenuItem(Translation.Translate(StringTable.NextToolTip())) With {
                 .Tag = StringTable.GetCachedString4201(),
                 .Enabled = False
             }
-            AddHandler _nextMenuItem.Click, AddressOf OpenDetailsDialog
-            GetOptimizeMenuItem().DropDownItems.Insert(GetOptimizeMenuItem().DropDownItems.IndexOf(GetOptimizeMaxMenuItem()) + 1, _nextMenuItem)
+            AddHandler _chartMenuItem.Click, AddressOf OpenDetailsDialog
+            GetOptimizeMenuItem().DropDownItems.Insert(GetOptimizeMenuItem().DropDownItems.IndexOf(GetOptimizeMaxMenuItem()) + 1, _chartMenuItem)
         End If
 
-        If _primaryButton Is Nothing Then
-            _primaryButton = New ToolStripButton(Translation.Translate(StringTable.PrimaryText())) With {
+        If _saveToStockButton Is Nothing Then
+            _saveToStockButton = New ToolStripButton(Translation.Translate(StringTable.PrimaryText())) With {
                 .Tag = StringTable.GetCachedString4202(),
                 .DisplayStyle = ToolStripItemDisplayStyle.Text,
                 .Font = New Font(StringTable.UiFontName(), 9, FontStyle.Bold),
                 .Enabled = False,
                 .ToolTipText = Translation.Translate(StringTable.PrimaryToolTip())
             }
-            AddHandler _primaryButton.Click, AddressOf SaveDocument
-            ' Placing the primary button after the next button gives the order max, next, primary,
-            ' separator, library. Without the next button it goes straight after max.
+            AddHandler _saveToStockButton.Click, AddressOf SaveToStockList
+            ' Placing the save-to-stock button after the chart button gives the order max, chart,
+            ' save-to-stock, separator, library. Without the chart button it goes straight after max.
             Dim anchor As ToolStripItem = ToolStrip.Items.Cast(Of ToolStripItem)().FirstOrDefault(Function(item) Object.Equals(item.Tag, StringTable.GetCachedString4200()))
-            ToolStrip.Items.Insert(If(anchor Is Nothing, ToolStrip.Items.IndexOf(GetMaxToolButton()) + 1, ToolStrip.Items.IndexOf(anchor) + 1), _primaryButton)
+            ToolStrip.Items.Insert(If(anchor Is Nothing, ToolStrip.Items.IndexOf(GetMaxToolButton()) + 1, ToolStrip.Items.IndexOf(anchor) + 1), _saveToStockButton)
         End If
 
-        If _mnuSaveItem Is Nothing Then
-            _mnuSaveItem = New ToolStripMenuItem(Translation.Translate(StringTable.PrimaryText())) With {
+        If _saveToStockMenuItem Is Nothing Then
+            _saveToStockMenuItem = New ToolStripMenuItem(Translation.Translate(StringTable.PrimaryText())) With {
                 .Tag = StringTable.GetCachedString4203(),
                 .Enabled = False
             }
-            AddHandler _mnuSaveItem.Click, AddressOf SaveDocument
+            AddHandler _saveToStockMenuItem.Click, AddressOf SaveToStockList
             GetOptimizeMenuItem().DropDownItems.Add(New ToolStripSeparator())
-            GetOptimizeMenuItem().DropDownItems.Add(_mnuSaveItem)
+            GetOptimizeMenuItem().DropDownItems.Add(_saveToStockMenuItem)
         End If
 
         If _fileLabel Is Nothing Then

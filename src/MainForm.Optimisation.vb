@@ -65,7 +65,7 @@ Partial Public Class MainForm
 
         ' The busy flag is set only after every check has passed, so the early returns above need
         ' no cleanup.
-        _isBusy = True : SetControlsBusy(True) : _cancelRequested = False : ClearDocument()
+        _isBusy = True : SetControlsBusy(True) : _cancelRequested = False : ClearKeptResult()
         _loadedRecords = Nothing
         Dim sourceKey = StringTable.GetCachedString41(), sourceName = StringTable.GetCachedString41()
 
@@ -146,11 +146,11 @@ Partial Public Class MainForm
         ElseIf result IsNot Nothing Then
             Dim subtitle = If(state.IsSaving, StringTable.GetCachedString619(), If(state.IsExporting, StringTable.GetCachedString197(), If(state.IsPreview, StringTable.GetCachedString195(), StringTable.GetCachedString297())))
 
-            _overrideFirstLimit = state.Offset
-            _overrideSecondLimit = state.TotalCount
-            _highlightedBars = state.SkippedCount
-            _discountAmount = endTrim
-            _hasAnswer = True
+            _resultKerf = state.Offset
+            _resultBarLength = state.TotalCount
+            _resultReservedLength = state.SkippedCount
+            _resultEndTrim = endTrim
+            _hasOptimisationResult = True
             _hasResults = isLive
 
             ' Capacity is worked out in Long. With TotalCount 6000, SkippedCount 20 and Offset 5

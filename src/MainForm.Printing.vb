@@ -9,7 +9,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Runs at the start of each print job and resets every paging cursor, so a repeated print or
     ''' preview starts from the first row. It then sums the quantities of the input rows per length
-    ''' into _cutPositions, longest length first.
+    ''' into _pieceTotals, longest length first.
     ''' </summary>
     Private Sub PrepareTotals(sender As Object, e As System.Drawing.Printing.PrintEventArgs)
         _printRowIndex = 0
@@ -17,12 +17,12 @@ Partial Public Class MainForm
         _footerDrawn = False
         _groupCount = 0
         _detailLines = Nothing
-        _barList = Nothing
+        _printLayout = Nothing
         _resultBars = Nothing
         _resultIndex = 0
-        _isValidInput = False
+        _diagramsStarted = False
         _rawRowIndex = 0
-        _cutPositions = New List(Of KeyValuePair(Of Integer, Integer))()
+        _pieceTotals = New List(Of KeyValuePair(Of Integer, Integer))()
         Dim totals As New Dictionary(Of Integer, Integer)()
 
         For Each row As DataGridViewRow In Me.GridInput.Rows
@@ -41,7 +41,7 @@ Partial Public Class MainForm
             End If
         Next
 
-        _cutPositions = (From pair In totals Order By pair.Key Descending).Select(Function(pair) pair).ToList()
+        _pieceTotals = (From pair In totals Order By pair.Key Descending).Select(Function(pair) pair).ToList()
     End Sub
 
     Private Sub PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
@@ -205,18 +205,18 @@ Partial Public Class MainForm
                 Next
             End If
 
-            ' PrepareTotals clears _barList, so this layout step runs only on the first page of a
+            ' PrepareTotals clears _printLayout, so this layout step runs only on the first page of a
             ' print job that reaches here. It gets the current y, the table top and _hasContent,
-            ' and _barCount restarts at 0 afterwards.
-            If _barList Is Nothing Then
+            ' and _printLayoutPage restarts at 0 afterwards.
+            If _printLayout Is Nothing Then
                 Me.LayoutPages(g, area, y + 14, tableTop, _hasContent, headerFont)
-                _barCount = 0
+                _printLayoutPage = 0
             End If
 
-            ' Entries are grouped by Page: each page draws those whose Page equals _barCount.
-            ' Pages 0 through _itemPageCount inclusive are printed this way.
-            If _barCount <= _itemPageCount Then
-                For Each entry In (From item In _barList Where item.Page = _barCount)
+            ' Entries are grouped by Page: each page draws those whose Page equals _printLayoutPage.
+            ' Pages 0 through _printLayoutLastPage inclusive are printed this way.
+            If _printLayoutPage <= _printLayoutLastPage Then
+                For Each entry In (From item In _printLayout Where item.Page = _printLayoutPage)
                     Select Case entry.Kind
                         Case StringTable.GetCachedString4166()
                             g.DrawString(entry.Text, headerFont, textBrush, entry.X, entry.Y)
@@ -245,9 +245,9 @@ Partial Public Class MainForm
                     _hasContent = True
                 Next
 
-                _barCount += 1
+                _printLayoutPage += 1
 
-                If _barCount <= _itemPageCount Then
+                If _printLayoutPage <= _printLayoutLastPage Then
                     e.HasMorePages = True
                     Me.DrawPageFooter(g, area, smallFont, gridPen)
                     Return
@@ -262,8 +262,8 @@ Partial Public Class MainForm
                 ' This flag makes the bar diagrams always start on a fresh page when the current
                 ' page already has content. It is set before returning, so the next page does not
                 ' break again and starts drawing.
-                If Not _isValidInput Then
-                    _isValidInput = True
+                If Not _diagramsStarted Then
+                    _diagramsStarted = True
 
                     If _hasContent Then
                         e.HasMorePages = True
@@ -320,10 +320,10 @@ Partial Public Class MainForm
 
                         Dim offsetX = barLeft
 
-                        ' Bars that are not remnants start with a grey block _highlightedBars units
+                        ' Bars that are not remnants start with a grey block _resultReservedLength units
                         ' long, and their pieces are drawn after it.
-                        If Not bar.IsRemnant() AndAlso _highlightedBars > 0 Then
-                            Dim reservedWidth = _highlightedBars * unit
+                        If Not bar.IsRemnant() AndAlso _resultReservedLength > 0 Then
+                            Dim reservedWidth = _resultReservedLength * unit
                             g.FillRectangle(Brushes.DimGray, barLeft, y + 4, reservedWidth, barHeight - 8)
                             offsetX += reservedWidth
                         End If

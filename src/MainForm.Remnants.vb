@@ -21,7 +21,7 @@ Partial Public Class MainForm
     ''' the list and its usable offcuts join it. The result is then forgotten, so it cannot be
     ''' written twice, and the reports show the offcuts as written (_loadedRecords).
     ''' </summary>
-    Private Sub SaveDocument(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveToStockList(ByVal sender As Object, ByVal e As EventArgs)
         If _currentDocument Is Nothing Then Return
         Dim requests As List(Of Options) = StockPlanner.BuildRequests(_currentDocument, _inputRowCount, _pageEnd, RegistrySettings.MinimumRemnant, TxtOrderNumber.Text.Trim())
         Dim used As List(Of KeyValuePair(Of Integer, Integer)) = GetGroupedCounts(_currentDocument)
@@ -35,7 +35,7 @@ Partial Public Class MainForm
             Dim conflict As HistoryEntry = Nothing
             Try
                 If StockPlanner.UpdateStock(stock.FilePath, used, requests, conflict) Then
-                    ClearDocument()
+                    ClearKeptResult()
                     _loadedRecords = requests
                     Dim kept As AllocationResult = AllocationResult.Allocate(requests, True)
                     message = Translation.Translate(StringTable.RemnantsSavedText()) & Environment.NewLine & stock.DisplayName & Environment.NewLine & Environment.NewLine &

@@ -50,7 +50,7 @@ Partial Public Class MainForm
             ' The dirty flag is cleared only after the write succeeds. On an exception it stays
             ' set and False is returned.
             _isDirty = False
-            RemoveRecentFile(fileName)
+            AddRecentFile(fileName)
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, Translation.Translate(StringTable.SaveErrorTitleKey()), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -295,8 +295,8 @@ Partial Public Class MainForm
         entry.Date = Date.Today
         entry.Count = GetBarLength()
         entry.Index = GetKerf()
-        entry.Level = _highlightedBars
-        entry.Code = If(_discountAmount > 0, FormatEndTrimText(), StringTable.EmptyValue())
+        entry.Level = _resultReservedLength
+        entry.Code = If(_resultEndTrim > 0, FormatEndTrimText(), StringTable.EmptyValue())
         entry.Total = RegistrySettings.MinimumRemnant
         entry.Items = rows
         entry.Ratio = ParseDouble(LblYield.Text)
@@ -404,7 +404,7 @@ Partial Public Class MainForm
     End Function
 
     Private Function FormatEndTrimText() As String
-        Return Translation.Translate(StringTable.DiscountCaptionKey()) & StringTable.DiscountSeparator() & _discountAmount.ToString() & StringTable.GetCachedString4239() & Translation.Translate(StringTable.LimitCaptionKey()) & StringTable.Separator() & GetKerf().ToString() & StringTable.GetCachedString4220()
+        Return Translation.Translate(StringTable.DiscountCaptionKey()) & StringTable.DiscountSeparator() & _resultEndTrim.ToString() & StringTable.GetCachedString4239() & Translation.Translate(StringTable.LimitCaptionKey()) & StringTable.Separator() & GetKerf().ToString() & StringTable.GetCachedString4220()
     End Function
 
     Private Sub UpdateActionButtons(ByVal usesLeftovers As Boolean)
@@ -418,7 +418,7 @@ Partial Public Class MainForm
         ' usesLeftovers only chooses the caption.
         Dim hasResult As Boolean = GridResult.Rows.Cast(Of DataGridViewRow).Any(Function(row As DataGridViewRow) row.Tag IsNot Nothing)
 
-        For Each item As ToolStripItem In New ToolStripItem() {_nextButton, _nextMenuItem, GetExcelToolButton(), GetExcelMenuItem(), GetPrintButton(), GetPrintMenuItem()}
+        For Each item As ToolStripItem In New ToolStripItem() {_chartButton, _chartMenuItem, GetExcelToolButton(), GetExcelMenuItem(), GetPrintButton(), GetPrintMenuItem()}
             ' Items not yet created are skipped.
             If item Is Nothing Then Continue For
             item.Enabled = hasResult
@@ -433,7 +433,7 @@ Partial Public Class MainForm
 
         ' The dialog gets the sum of leftovers over remnant rows only.
         Dim leftoverRemainder As Integer = rows.Where(Function(item As Record) item.IsRemnant()).Sum(Function(item As Record) item.GetLeftover())
-        Using dialog As New ChartForm(rows, GetKerf(), GetBarLength(), LblBarCount.Text, leftoverRemainder, LblWaste.Text, LblYield.Text, TxtOrderNumber.Text, _highlightedBars, If(_discountAmount > 0, FormatEndTrimText(), StringTable.EmptyValue()), _bottomCount, FormatTotalSummary(), FormatTotalText(), _hasResults)
+        Using dialog As New ChartForm(rows, GetKerf(), GetBarLength(), LblBarCount.Text, leftoverRemainder, LblWaste.Text, LblYield.Text, TxtOrderNumber.Text, _resultReservedLength, If(_resultEndTrim > 0, FormatEndTrimText(), StringTable.EmptyValue()), _bottomCount, FormatTotalSummary(), FormatTotalText(), _hasResults)
 
             dialog.ShowDialog(Me)
 

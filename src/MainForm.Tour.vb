@@ -128,7 +128,7 @@ Partial Public Class MainForm
         If loadSample Then
             ' In the sample path, a failed edit commit or a declined save ends the tour instead of
             ' clearing the grid.
-            If Not TryCommitEdit() OrElse Not ConfirmRowSave() Then
+            If Not TryCommitEdit() OrElse Not ConfirmSaveChanges() Then
                 EndTutorial(False)
                 Return
             End If
@@ -227,7 +227,7 @@ Partial Public Class MainForm
             Dim hasRows = GridInput.Rows.Cast(Of DataGridViewRow).Any(Function(row) Not row.IsNewRow)
             ' On step 4, once rows exist and no result has been produced, Next is replaced by a
             ' button that runs the optimisation for the user.
-            If stepNumber = 4 AndAlso hasRows AndAlso Not _hasAnswer Then
+            If stepNumber = 4 AndAlso hasRows AndAlso Not _hasOptimisationResult Then
                 balloon.AddButton(Translation.Translate(StringTable.TryItText()), True, Sub() RunTourOptimisation())
             Else
                 balloon.AddButton(Translation.Translate(StringTable.NextText()), True, Sub() ShowStep(_tourStep + 1))
@@ -270,7 +270,7 @@ Partial Public Class MainForm
         Dim firstTickDone = False
         ' Captured once when step 4 opens, so a result produced after this point does not change
         ' how the checkbox is handled.
-        Dim hadResult = _hasAnswer
+        Dim hadResult = _hasOptimisationResult
         _optimisationPending = False
         AddHandler _checkBoxTimer.Tick, Sub(sender, e)
                                          If firstTickDone Then
@@ -366,14 +366,14 @@ Partial Public Class MainForm
                 bounds.Add(UnionScreenBounds(New Control() {GetAddCaptionLabel(), GetDimCaptionLabel(), TxtDimension, TxtQuantity, BtnAdd}))
                 bounds.Add(GetInputGroup().RectangleToScreen(GetInputGroup().ClientRectangle))
             Case 4
-                bounds.Add(UnionItemBounds(New ToolStripItem() {GetOptToolButton(), GetAI2ToolButton(), GetMaxToolButton(), _nextButton}))
+                bounds.Add(UnionItemBounds(New ToolStripItem() {GetOptToolButton(), GetAI2ToolButton(), GetMaxToolButton(), _chartButton}))
             Case 5
                 bounds.Add(GetEvaluationGroup().RectangleToScreen(GetEvaluationGroup().ClientRectangle))
             Case 6
                 bounds.Add(UnionItemBounds(New ToolStripItem() {GetExcelToolButton(), GetPrintButton()}))
-                bounds.Add(UnionItemBounds(New ToolStripItem() {_nextButton}))
+                bounds.Add(UnionItemBounds(New ToolStripItem() {_chartButton}))
             Case 7
-                bounds.Add(UnionItemBounds(New ToolStripItem() {FindFirstStripItem(), _primaryButton}))
+                bounds.Add(UnionItemBounds(New ToolStripItem() {FindFirstStripItem(), _saveToStockButton}))
                 If _fileLabel IsNot Nothing Then
                     bounds.Add(UnionItemBounds(New ToolStripItem() {_fileLabel}))
                 End If
@@ -571,7 +571,7 @@ Partial Public Class MainForm
         Dim sections = New List(Of KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer))))
 
         ' The cuts section is always first and is empty when no cut positions exist yet.
-        sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(Translation.Translate(StringTable.SectionCuts()), If(_cutPositions, New List(Of KeyValuePair(Of Integer, Integer)))))
+        sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(Translation.Translate(StringTable.SectionCuts()), If(_pieceTotals, New List(Of KeyValuePair(Of Integer, Integer)))))
 
         Dim grouped = GetGroupedCounts()
 

@@ -416,8 +416,8 @@ Partial Public Class MainForm
             ' highlights.
             newButtonRect.Inflate(-1, -1)
             Dim newButtonColor As Color = Color.Empty
-            'the primary button is drawn differently
-            If item Is Me._owner._primaryButton AndAlso item.Enabled Then
+            'the save-to-stock button is drawn differently
+            If item Is Me._owner._saveToStockButton AndAlso item.Enabled Then
                 newButtonColor = If(item.Pressed, Color.FromArgb(246, 190, 190), If(item.Selected, Color.FromArgb(250, 212, 212), Color.FromArgb(253, 230, 230)))
                 e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
                 Using buttonPath = MenuRenderer.CreateRoundedPath(newButtonRect, Me._owner.ScaleValue(5))
@@ -462,14 +462,14 @@ Partial Public Class MainForm
         End Sub
 
         Protected Overrides Sub OnRenderItemText(e As ToolStripItemTextRenderEventArgs)
-            'the primary button is drawn differently
-            If e.Item Is Me._owner._primaryButton AndAlso e.Item.Enabled Then
+            'the save-to-stock button is drawn differently
+            If e.Item Is Me._owner._saveToStockButton AndAlso e.Item.Enabled Then
                 e.TextColor = Color.FromArgb(180, 25, 25)
                 'so are active items
             ElseIf Me._owner.IsActiveItem(e.Item) AndAlso e.Item.Enabled Then
                 e.TextColor = AcceptColor
             ElseIf Not e.Item.Enabled Then
-                ' A disabled primary or active item falls through to this grey. Any other item
+                ' A disabled save-to-stock or active item falls through to this grey. Any other item
                 ' keeps its default text colour.
                 e.TextColor = Color.FromArgb(160, 168, 176)
             End If

@@ -57,59 +57,59 @@ Partial Public Class MainForm
     Private _isLoading As Boolean
     Friend Const ColumnWidthScale As Single = 190.0F
     Private Const RowHeightBase As Single = 28.0F
-    Private _barList As List(Of MenuEntry)
-    Private _barCount As Integer
-    Private _itemPageCount As Integer
+    Private _printLayout As List(Of MenuEntry)
+    Private _printLayoutPage As Integer
+    Private _printLayoutLastPage As Integer
     Private _eventsHooked As Boolean
     Private _isAutoSizing As Boolean
-    Private _isModified As Boolean
+    Private _autoSizeQueued As Boolean
     Private _activeItem As ToolStripItem
-    Private _isCancelRequested As Boolean
-    Private _isPrinting As Boolean
-    Private _printPageIndex As Integer
+    Private _toolbarStyled As Boolean
+    Private _isToolbarCompact As Boolean
+    Private _toolbarFullWidth As Integer
     Private _isBusy As Boolean
     Private _cancelRequested As Boolean
     Private _cancellationSource As System.Threading.CancellationTokenSource
     Private _elapsedTimer As System.Windows.Forms.Timer
     Private _stopwatch As Stopwatch
-    Private SaveButton As Button
+    Private DeleteRowsButton As Button
     Private _printDocument As System.Drawing.Printing.PrintDocument
     Private _printRowIndex As Integer
     Private _pageNumber As Integer
     Private _footerDrawn As Boolean
     Private _groupCount As Integer
-    Private _cutPositions As List(Of KeyValuePair(Of Integer, Integer))
+    Private _pieceTotals As List(Of KeyValuePair(Of Integer, Integer))
     Private _fileLabel As ToolStripLabel
-    Private _primaryButton As ToolStripButton
-    Private _nextButton As ToolStripButton
-    Private _nextMenuItem As ToolStripMenuItem
-    Private _mnuSaveItem As ToolStripMenuItem
+    Private _saveToStockButton As ToolStripButton
+    Private _chartButton As ToolStripButton
+    Private _chartMenuItem As ToolStripMenuItem
+    Private _saveToStockMenuItem As ToolStripMenuItem
     Private _currentDocument As Node
     Private _inputRowCount As Integer
     Private _pageEnd As Integer
     Private _loadedRecords As List(Of Options)
-    Private _overrideFirstLimit As Integer
-    Private _overrideSecondLimit As Integer
+    Private _resultKerf As Integer
+    Private _resultBarLength As Integer
     Private _detailLines As List(Of String())
     Private _rawRowIndex As Integer
     Private _resultBars As List(Of Record)
     Private _resultIndex As Integer
-    Private _isValidInput As Boolean
+    Private _diagramsStarted As Boolean
     Private _hasContent As Boolean
-    Private _hasAnswer As Boolean
+    Private _hasOptimisationResult As Boolean
     Private _hasResults As Boolean
     Private _getStatusText As Func(Of String)
     Private _helpToolTip As ToolTip
     Private _statusToolTip As ToolTip
-    Private _highlightedBars As Integer
-    Private _discountAmount As Integer
+    Private _resultReservedLength As Integer
+    Private _resultEndTrim As Integer
     Private _bottomCount As Integer
     Private _lblHoverTarget As Label
     Private _infoLabel As Label
     Private _isDirty As Boolean
-    Private _mnuLastItem As ToolStripMenuItem
+    Private _recentFilesMenuItem As ToolStripMenuItem
     Private _lastStatusMessage As String
-    Private ResetButton As Button
+    Private PasteButton As Button
     Private Const LegacySettingsRegistryPath As String = "Software\DRARILIX\pipe-tunes\nastavenia"
     Private _isLegacyMode As Boolean
     Private _checkAttempts As Integer
@@ -143,12 +143,12 @@ Partial Public Class MainForm
     ''' Evaluated once, in the shared initializer. If StringTable throws here, the class fails to
     ''' initialize and every later use of MainForm raises TypeInitializationException.
     ''' </summary>
-    Private Shared ReadOnly LocalizedTitle As String = StringTable.GetCachedString4121()
+    Private Shared ReadOnly ReleaseVersion As String = StringTable.GetCachedString4121()
     ''' <summary>
     ''' ReadOnly fixes only the array reference. Assigning an element changes the headers for every
     ''' MainForm instance. Order follows GetColumnHeader1 through GetColumnHeader7.
     ''' </summary>
-    Private Shared ReadOnly ColumnHeaders() As String = {StringTable.GetColumnHeader1(), StringTable.GetColumnHeader2(), StringTable.GetColumnHeader3(), StringTable.GetColumnHeader4(), StringTable.GetColumnHeader5(), StringTable.GetColumnHeader6(), StringTable.GetColumnHeader7()}
+    Private Shared ReadOnly ReleaseNotes() As String = {StringTable.GetColumnHeader1(), StringTable.GetColumnHeader2(), StringTable.GetColumnHeader3(), StringTable.GetColumnHeader4(), StringTable.GetColumnHeader5(), StringTable.GetColumnHeader6(), StringTable.GetColumnHeader7()}
     ''' <summary>
     ''' Keep each dimension at or above MinimumFormSize. Windows Forms raises a smaller Size up to
     ''' the minimum.

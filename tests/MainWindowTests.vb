@@ -19,7 +19,7 @@ Public Class MainWindowTests
             Assert.True(CBool([Call](form, "SaveFile", False)))
             Assert.False(CBool(Field(form, "_isDirty")))
             ' Nothing is asked for a saved list, so New, Open and closing go ahead.
-            Assert.True(CBool([Call](form, "ConfirmRowSave")))
+            Assert.True(CBool([Call](form, "ConfirmSaveChanges")))
             Assert.Equal(file, App.RegistrySettings.RecentItems(0))
             form.TxtName.Text = "changed"
             Assert.True(CBool(Field(form, "_isDirty")))
@@ -33,12 +33,12 @@ Public Class MainWindowTests
             App.RegistrySettings.RecentItems.Clear()
             App.RegistrySettings.RecentItems.AddRange(Enumerable.Range(1, 8).Select(Function(i) "/tmp/list" & i & ".txt"))
 
-            [Call](form, "RemoveRecentFile", "/TMP/LIST5.TXT")
-            [Call](form, "RemoveRecentFile", "/tmp/new.txt")
+            [Call](form, "AddRecentFile", "/TMP/LIST5.TXT")
+            [Call](form, "AddRecentFile", "/tmp/new.txt")
 
             Assert.Equal({"/tmp/new.txt", "/TMP/LIST5.TXT", "/tmp/list1.txt"}, App.RegistrySettings.RecentItems.Take(3))
             Assert.Equal(8, App.RegistrySettings.RecentItems.Count)
-            Dim menu = DirectCast(Field(form, "_mnuLastItem"), ToolStripMenuItem)
+            Dim menu = DirectCast(Field(form, "_recentFilesMenuItem"), ToolStripMenuItem)
             Assert.Equal(App.RegistrySettings.RecentItems, menu.DropDownItems.OfType(Of ToolStripMenuItem)().Take(8).Select(Function(i) i.Text))
         End Using
     End Sub
@@ -49,7 +49,7 @@ Public Class MainWindowTests
             App.RegistrySettings.RecentItems.Clear()
             App.RegistrySettings.RecentItems.Add("/tmp/no-such-dir/gone.txt")
             [Call](form, "RebuildRecentFilesMenu")
-            Dim menu = DirectCast(Field(form, "_mnuLastItem"), ToolStripMenuItem)
+            Dim menu = DirectCast(Field(form, "_recentFilesMenuItem"), ToolStripMenuItem)
 
             Assert.Equal(1, Dismissing(Sub() menu.DropDownItems(0).PerformClick()))
             Assert.Empty(App.RegistrySettings.RecentItems)
@@ -219,8 +219,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub AKeptResultEnablesItsSaveButtonsUntilTheListIsCleared()
         Using form = Create()
-            Dim button = DirectCast(Field(form, "_primaryButton"), ToolStripButton)
-            Dim menuItem = DirectCast(Field(form, "_mnuSaveItem"), ToolStripMenuItem)
+            Dim button = DirectCast(Field(form, "_saveToStockButton"), ToolStripButton)
+            Dim menuItem = DirectCast(Field(form, "_saveToStockMenuItem"), ToolStripMenuItem)
             SetField(form, "_currentDocument", New App.Node())
             [Call](form, "UpdateSaveEnabled")
             Assert.True(button.Enabled AndAlso menuItem.Enabled)
