@@ -126,14 +126,14 @@ Friend Module WorkbookBuilder
         sheet.FooterText = entry.Name
 
         Dim records As List(Of Record) = entry.Items
-        Dim minimumMembers As Integer = 1
+        Dim minimumPieceColumns As Integer = 1
         ' Enumerable.Max throws on an empty list, so an empty record list counts as width 1.
-        Dim widestRecord As Integer = If(records.Count = 0, 1, records.Max(Function(rec) rec.GetPieces().Count))
-        Dim memberColumns As Integer = Math.Max(minimumMembers, widestRecord)
+        Dim mostPieces As Integer = If(records.Count = 0, 1, records.Max(Function(rec) rec.GetPieces().Count))
+        Dim pieceColumns As Integer = Math.Max(minimumPieceColumns, mostPieces)
         ' A minimum of 18 columns keeps the header, cards and tables from overlapping.
-        ' Example: 3 members give 18 columns and 15 members give 22. Member columns run from 7
-        ' to lastColumn - 1, which is never fewer than memberColumns.
-        Dim lastColumn As Integer = Math.Max(7 + memberColumns, 18)
+        ' Example: 3 pieces give 18 columns and 15 pieces give 22. Piece columns run from 7
+        ' to lastColumn - 1, which is never fewer than pieceColumns.
+        Dim lastColumn As Integer = Math.Max(7 + pieceColumns, 18)
         Dim totalColumn As Integer = lastColumn
         sheet.ColumnWidths(1) = 2.0
         sheet.ColumnWidths(2) = 8.0
@@ -193,11 +193,11 @@ Friend Module WorkbookBuilder
             sheet.AddMergeRange(pathRow, 4, pathRow, lastColumn - 5)
         End If
 
-        Dim openTotal As Integer = records.Where(Function(rec) Not rec.IsRemnant()).Sum(Function(rec) rec.GetCount())
-        Dim activeTotal As Integer = records.Where(Function(rec) rec.IsRemnant()).Sum(Function(rec) rec.GetCount())
+        Dim newBarCount As Integer = records.Where(Function(rec) Not rec.IsRemnant()).Sum(Function(rec) rec.GetCount())
+        Dim remnantBarCount As Integer = records.Where(Function(rec) rec.IsRemnant()).Sum(Function(rec) rec.GetCount())
         Dim cards As New List(Of (String, String, Boolean)) From {
-            (Localize(StringTable.OpenSumCaptionKey()), openTotal.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.UnitKey()), True),
-            (Localize(StringTable.ActiveSumCaptionKey()), activeTotal.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.UnitKey()), False),
+            (Localize(StringTable.OpenSumCaptionKey()), newBarCount.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.UnitKey()), True),
+            (Localize(StringTable.ActiveSumCaptionKey()), remnantBarCount.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.UnitKey()), False),
             (Localize(StringTable.RatioCaptionKey()), entry.Ratio.ToString(StringTable.GetCachedString1031(), CultureInfo.CurrentCulture) & StringTable.RatioSuffix(), False),
             (Localize(StringTable.SizeCaptionKey()), FormatAmount(entry.Size), False),
             (Localize(StringTable.StepCaptionKey()), If(entry.Step <= 0, StringTable.GetCachedString1032(), entry.Step.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.UnitKey())), False)
@@ -240,8 +240,8 @@ Friend Module WorkbookBuilder
             Localize(StringTable.GetCachedString804())
         }
 
-        For member As Integer = 1 To memberColumns
-            headers.Add(Localize(StringTable.GetCachedString775()) & StringTable.SpaceText() & member.ToString(Invariant))
+        For pieceNumber As Integer = 1 To pieceColumns
+            headers.Add(Localize(StringTable.GetCachedString775()) & StringTable.SpaceText() & pieceNumber.ToString(Invariant))
         Next
 
         For index As Integer = 0 To headers.Count - 1
@@ -277,12 +277,12 @@ Friend Module WorkbookBuilder
             sheet.SetDecimal(row, 6, current.GetLeftover(), styles.GetStyleIndex(10.0, False, If(remainder > entry.Total, StringTable.GetCachedString1024(), StringTable.GetCachedString1021()), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
 
             For column As Integer = 7 To totalColumn - 1
-                Dim member As Integer = column - 7
+                Dim pieceIndex As Integer = column - 7
 
-                If member < current.GetPieces().Count Then
-                    sheet.SetDecimal(row, column, current.GetPieces()(member), cellStyle)
+                If pieceIndex < current.GetPieces().Count Then
+                    sheet.SetDecimal(row, column, current.GetPieces()(pieceIndex), cellStyle)
                 Else
-                    ' Unused member columns are still styled so the borders and stripes run
+                    ' Unused piece columns are still styled so the borders and stripes run
                     ' across the whole row.
                     sheet.SetStyle(row, column, cellStyle)
                 End If
@@ -367,17 +367,17 @@ Friend Module WorkbookBuilder
             headerIndex += 1
         Loop While headerIndex <= 2
 
-        ' For each member value, this adds up the counts of the records containing it, once per
+        ' For each piece length, this adds up the counts of the records containing it, once per
         ' occurrence. Example: a record of count 3 containing 1200 twice adds 6 to
         ' produced(1200).
         Dim produced As New Dictionary(Of Integer, Integer)
 
         For Each current As Record In records
-            For Each member As Integer In current.GetPieces()
-                If produced.ContainsKey(member) Then
-                    produced(member) += current.GetCount()
+            For Each piece As Integer In current.GetPieces()
+                If produced.ContainsKey(piece) Then
+                    produced(piece) += current.GetCount()
                 Else
-                    produced(member) = current.GetCount()
+                    produced(piece) = current.GetCount()
                 End If
             Next
         Next
@@ -407,9 +407,9 @@ Friend Module WorkbookBuilder
         row += 2
         Dim remarks As New List(Of String)
 
-        ' The format receives Step as argument 0 and openTotal as argument 1.
+        ' The format receives Step as argument 0 and newBarCount as argument 1.
         If entry.Step > 0 Then
-            remarks.Add(String.Format(Localize(StringTable.GetCachedString711()), entry.Step, openTotal))
+            remarks.Add(String.Format(Localize(StringTable.GetCachedString711()), entry.Step, newBarCount))
         End If
 
         If entry.Note <> StringTable.EmptyText() Then
@@ -476,14 +476,14 @@ Friend Module WorkbookBuilder
         ' same fallback as the bar loop and the summary table. Example: a longest length of
         ' 6000 gives scale 60, so a 3000 bar gets 50 columns.
         Dim scale As Double = records.Max(Function(rec) If(rec.GetLength() > 0, rec.GetLength(), entry.Count)) / BarColumns
-        ' Colours follow the distinct member values sorted largest first, so a value has the
+        ' Colours follow the distinct piece lengths sorted largest first, so a value has the
         ' same colour on every bar. After 12 values the palette repeats, and the 13th value
         ' shares the first colour.
-        Dim memberValues As List(Of Integer) = records.SelectMany(Function(rec) rec.GetPieces()).Distinct().OrderByDescending(Function(value) value).ToList()
-        Dim memberColors As New Dictionary(Of Integer, String)
+        Dim pieceLengths As List(Of Integer) = records.SelectMany(Function(rec) rec.GetPieces()).Distinct().OrderByDescending(Function(value) value).ToList()
+        Dim pieceColors As New Dictionary(Of Integer, String)
 
-        For index As Integer = 0 To memberValues.Count - 1
-            memberColors(memberValues(index)) = Palette(index Mod Palette.Length)
+        For index As Integer = 0 To pieceLengths.Count - 1
+            pieceColors(pieceLengths(index)) = Palette(index Mod Palette.Length)
         Next
 
         Dim barBorder As String = StringTable.GetCachedString1050()
@@ -509,22 +509,22 @@ Friend Module WorkbookBuilder
                 kinds.Add(StringTable.GetCachedString1051())
             End If
 
-            For member As Integer = 0 To current.GetPieces().Count - 1
-                ' entry.Index is added to each member's weight except the last, and to the
+            For pieceIndex As Integer = 0 To current.GetPieces().Count - 1
+                ' entry.Index is added to each piece's weight except the last, and to the
                 ' last as well when a remainder segment follows. This puts the gap between
-                ' neighbouring segments. Example: members 1000 and 1000 with Index 3 and
+                ' neighbouring segments. Example: pieces 1000 and 1000 with Index 3 and
                 ' remainder 500 weigh 1003, 1003 and 500.
-                Dim withGap As Boolean = member < current.GetPieces().Count - 1 OrElse remainder > 0
-                weights.Add(current.GetPieces()(member) + If(withGap, entry.Index, 0))
+                Dim withGap As Boolean = pieceIndex < current.GetPieces().Count - 1 OrElse remainder > 0
+                weights.Add(current.GetPieces()(pieceIndex) + If(withGap, entry.Index, 0))
                 ' The minimum is the label length plus one column, so 1250 asks for 5 columns.
-                minimums.Add(current.GetPieces()(member).ToString(Invariant).Length + 1)
-                labels.Add(current.GetPieces()(member).ToString(Invariant))
-                kinds.Add(StringTable.GetCachedString1052() & current.GetPieces()(member).ToString(Invariant))
+                minimums.Add(current.GetPieces()(pieceIndex).ToString(Invariant).Length + 1)
+                labels.Add(current.GetPieces()(pieceIndex).ToString(Invariant))
+                kinds.Add(StringTable.GetCachedString1052() & current.GetPieces()(pieceIndex).ToString(Invariant))
             Next
 
-            ' When the labels cannot fit, runs of equal members collapse into one segment with
+            ' When the labels cannot fit, runs of equal pieces collapse into one segment with
             ' their summed weight and the run length appended to the label. Example: three
-            ' members of 1250 become one segment of triple weight, labelled 1250 followed by
+            ' pieces of 1250 become one segment of triple weight, labelled 1250 followed by
             ' the repeat suffix and 3.
             If minimums.Sum() > barWidth Then
                 Dim mergedWeights As New List(Of Double)
@@ -534,7 +534,7 @@ Friend Module WorkbookBuilder
                 Dim position As Integer = 0
 
                 Do While position < weights.Count
-                    ' Only member kinds are merged, and the leading segment keeps its place.
+                    ' Only piece kinds are merged, and the leading segment keeps its place.
                     ' Runs match on the whole kind string, so only identical values join.
                     If Not kinds(position).StartsWith(StringTable.GetCachedString1052(), StringComparison.Ordinal) Then
                         mergedWeights.Add(weights(position))
@@ -601,12 +601,12 @@ Friend Module WorkbookBuilder
                         Case StringTable.GetCachedString1055()
                             segmentStyle = styles.GetStyleIndex(8.0, False, StringTable.GetCachedString1021(), False, StringTable.GetCachedString1037(), barBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023())
                         Case Else
-                            ' Substring(1) drops exactly one character, so the member-kind
+                            ' Substring(1) drops exactly one character, so the piece-kind
                             ' prefix must stay one character long. The other three kinds must
-                            ' never equal a member kind. memberColors holds every member value
+                            ' never equal a piece kind. pieceColors holds every piece length
                             ' because it was built from the same records.
-                            Dim memberValue As Integer = Integer.Parse(kind.Substring(1), Invariant)
-                            segmentStyle = styles.GetStyleIndex(9.0, True, StringTable.GetCachedString1025(), False, memberColors(memberValue), barBorder & StringTable.CachedString1059, StringTable.GetCachedString1038(), 0, True, StringTable.GetCachedString1023())
+                            Dim pieceLength As Integer = Integer.Parse(kind.Substring(1), Invariant)
+                            segmentStyle = styles.GetStyleIndex(9.0, True, StringTable.GetCachedString1025(), False, pieceColors(pieceLength), barBorder & StringTable.CachedString1059, StringTable.GetCachedString1038(), 0, True, StringTable.GetCachedString1023())
                     End Select
 
                     For cell As Integer = nextColumn To segmentEnd
@@ -804,7 +804,7 @@ Friend Module WorkbookBuilder
                 Dim sides As New Dictionary(Of String, String)
                 ' The spec is made of side:style:color parts separated by semicolons, and
                 ' parts that do not split into three are ignored. A later part for the same
-                ' side replaces an earlier one, which is how the member segments extend
+                ' side replaces an earlier one, which is how the piece segments extend
                 ' barBorder.
                 Dim parts As String() = border.Split(";"c)
 
