@@ -14,7 +14,7 @@ Partial Public Class MainForm
             result.Add({StringTable.GetCachedString4162(), GetOffcutNote(report)})
         End If
         result.Add({StringTable.GetCachedString4162(), Translation.Translate(StringTable.GetCachedString581())})
-        If _bottomCount > 0 Then
+        If _minimumBarCount > 0 Then
             result.Add({StringTable.GetCachedString4162(), FormatCountText()})
         End If
         If _resultEndTrim > 0 Then

@@ -171,7 +171,7 @@ Partial Public Class MainForm
         Return StatusLabel
     End Function
 
-    Friend Sub SetElapsedLabel(ByVal n As Label)
-        ElapsedLabel = n
+    Friend Sub SetElapsedLabel(ByVal label As Label)
+        ElapsedLabel = label
     End Sub
 End Class

@@ -109,8 +109,7 @@ Partial Public Class MainForm
     Private Sub RebuildRecentFilesMenu()
         If _recentFilesMenuItem Is Nothing Then Exit Sub
         _recentFilesMenuItem.DropDownItems.Clear()
-        For Each recentPath As String In RegistrySettings.RecentItems
-            Dim filePath As String = recentPath
+        For Each filePath As String In RegistrySettings.RecentItems
             Dim recentItem As New ToolStripMenuItem(filePath)
             AddHandler recentItem.Click, Sub(sender As Object, e As EventArgs) OpenRecentFile(filePath)
             _recentFilesMenuItem.DropDownItems.Add(recentItem)

@@ -259,8 +259,8 @@ Partial Public Class MainForm
         LblWasteCount.Text = StringTable.GetCachedString1032()
         LblYield.Text = StringTable.GetCachedString1032()
         GetCalculationsLabel().Text = StringTable.GetCachedString1032()
-        _bottomCount = 0
-        If _lblHoverTarget IsNot Nothing Then _lblHoverTarget.Text = StringTable.GetCachedString1032()
+        _minimumBarCount = 0
+        If _minimumBarCountLabel IsNot Nothing Then _minimumBarCountLabel.Text = StringTable.GetCachedString1032()
         Me.ProgressBar.Value = 0
         LblPercent.Text = StringTable.GetCachedString4148()
         RegistrySettings.CurrentFilePath = StringTable.EmptyText()
@@ -272,7 +272,7 @@ Partial Public Class MainForm
         _stockListName = StringTable.EmptyText()
         RefreshCaptions()
         ClearKeptResult()
-        _loadedRecords = Nothing
+        _writtenRequests = Nothing
         UpdateActionButtons(False)
         _isDirty = False
     End Sub
@@ -300,7 +300,7 @@ Partial Public Class MainForm
 
         ClearKeptResult()
 
-        _loadedRecords = Nothing
+        _writtenRequests = Nothing
         _hasOptimisationResult = False
         _hasResults = False
         _stockListName = StringTable.EmptyText()
@@ -313,8 +313,8 @@ Partial Public Class MainForm
         LblWasteCount.Text = StringTable.GetCachedString1032()
         LblYield.Text = StringTable.GetCachedString1032()
         GetCalculationsLabel().Text = StringTable.GetCachedString1032()
-        _bottomCount = 0
-        If _lblHoverTarget IsNot Nothing Then _lblHoverTarget.Text = StringTable.GetCachedString1032()
+        _minimumBarCount = 0
+        If _minimumBarCountLabel IsNot Nothing Then _minimumBarCountLabel.Text = StringTable.GetCachedString1032()
         Me.ProgressBar.Value = 0
         LblPercent.Text = StringTable.GetCachedString4148()
         If _stopwatch IsNot Nothing Then GetElapsedLabel().Text = FormatElapsed(_stopwatch.Elapsed)
@@ -385,7 +385,7 @@ Partial Public Class MainForm
 
         LblYield.Text = result.GetYield().ToString(StringTable.GetCachedString4221())
         GetCalculationsLabel().Text = result.GetStepCount().ToString(StringTable.GetCachedString4222())
-        If _lblHoverTarget IsNot Nothing Then _lblHoverTarget.Text = If(_bottomCount > 0, _bottomCount.ToString, StringTable.GetCachedString1032())
+        If _minimumBarCountLabel IsNot Nothing Then _minimumBarCountLabel.Text = If(_minimumBarCount > 0, _minimumBarCount.ToString, StringTable.GetCachedString1032())
 
         Me.ProgressBar.Value = 100
         LblPercent.Text = StringTable.GetCachedString4223()

@@ -66,7 +66,7 @@ Partial Public Class MainForm
         ' The busy flag is set only after every check has passed, so the early returns above need
         ' no cleanup.
         _isBusy = True : SetControlsBusy(True) : _cancelRequested = False : ClearKeptResult()
-        _loadedRecords = Nothing
+        _writtenRequests = Nothing
         Dim sourceKey = StringTable.GetCachedString41(), sourceName = StringTable.GetCachedString41()
 
         state.Offset = RegistrySettings.Kerf
@@ -158,7 +158,7 @@ Partial Public Class MainForm
             ' capacity is not positive or the total is zero, which avoids dividing by zero.
             Dim weightedTotal = result.GetBars().Where(Function(record) Not record.IsRemnant()).Sum(Function(record) state.ComputeWeightedTotal(record))
             Dim capacity = CLng(state.TotalCount - state.SkippedCount) + state.Offset
-            _bottomCount = If(capacity <= 0 OrElse weightedTotal = 0, 0, CInt(Math.Ceiling(weightedTotal / capacity)))
+            _minimumBarCount = If(capacity <= 0 OrElse weightedTotal = 0, 0, CInt(Math.Ceiling(weightedTotal / capacity)))
 
             If state.SkippedCount > 0 Then
                 Dim selectedTotal = state.SelectedIds.Sum(Function(id) CLng(id))

@@ -221,13 +221,13 @@ Partial Public Class MainForm
                         Case StringTable.GetCachedString4166()
                             g.DrawString(entry.Text, headerFont, textBrush, entry.X, entry.Y)
                         Case StringTable.GetCachedString4167()
-                            Dim boxRect = New RectangleF(entry.X, entry.Y, ColumnWidthScale, 20)
+                            Dim boxRect = New RectangleF(entry.X, entry.Y, SectionBoxWidth, 20)
                             g.FillRectangle(headerBrush, boxRect)
                             g.DrawRectangle(gridPen, boxRect.X, boxRect.Y, boxRect.Width, boxRect.Height)
                             g.DrawString(entry.Text, boldFont, textBrush, New RectangleF(entry.X + 4, entry.Y, 120, 20), leftFormat)
                             g.DrawString(entry.Value, boldFont, textBrush, New RectangleF(entry.X + 125, entry.Y, 60, 20), centerFormat)
                         Case StringTable.GetCachedString4164()
-                            g.DrawRectangle(gridPen, entry.X, entry.Y, ColumnWidthScale, 19)
+                            g.DrawRectangle(gridPen, entry.X, entry.Y, SectionBoxWidth, 19)
                             g.DrawString(entry.Text, textFont, textBrush, New RectangleF(entry.X + 4, entry.Y, 120, 19), leftFormat)
                             g.DrawString(entry.Value, textFont, textBrush, New RectangleF(entry.X + 125, entry.Y, 60, 19), centerFormat)
                         Case StringTable.GetCachedString4165()
@@ -471,8 +471,8 @@ Partial Public Class MainForm
     ''' are built with the bar length and the configured chunk size.
     ''' </summary>
     Private Function BuildOffcutAllocation() As AllocationResult
-        If _loadedRecords IsNot Nothing Then
-            Return AllocationResult.Allocate(_loadedRecords, True)
+        If _writtenRequests IsNot Nothing Then
+            Return AllocationResult.Allocate(_writtenRequests, True)
         End If
 
         Dim root As New Node()

@@ -19,7 +19,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Writes the kept result back to the stock list it was cut from: the remnants it used leave
     ''' the list and its usable offcuts join it. The result is then forgotten, so it cannot be
-    ''' written twice, and the reports show the offcuts as written (_loadedRecords).
+    ''' written twice, and the reports show the offcuts as written (_writtenRequests).
     ''' </summary>
     Private Sub SaveToStockList(ByVal sender As Object, ByVal e As EventArgs)
         If _currentDocument Is Nothing Then Return
@@ -36,7 +36,7 @@ Partial Public Class MainForm
             Try
                 If StockPlanner.UpdateStock(stock.FilePath, used, requests, conflict) Then
                     ClearKeptResult()
-                    _loadedRecords = requests
+                    _writtenRequests = requests
                     Dim kept As AllocationResult = AllocationResult.Allocate(requests, True)
                     message = Translation.Translate(StringTable.RemnantsSavedText()) & Environment.NewLine & stock.DisplayName & Environment.NewLine & Environment.NewLine &
                               Translation.Translate(StringTable.RemnantsRemovedText()) & StringTable.Separator() & used.Sum(Function(pair) pair.Value).ToString() & Environment.NewLine &

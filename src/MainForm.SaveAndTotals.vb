@@ -301,7 +301,7 @@ Partial Public Class MainForm
         entry.Items = rows
         entry.Ratio = ParseDouble(LblYield.Text)
         entry.Size = ParseLong(LblWaste.Text)
-        entry.Step = _bottomCount
+        entry.Step = _minimumBarCount
         entry.Pairs = GetGroupedCounts()
         entry.Options = allocation
         entry.Summary = GetKeptOffcutsTitle(allocation)
@@ -315,9 +315,9 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub EnsureSummaryLabels()
-        ' _lblHoverTarget is created last, so it marks that the labels already exist. This keeps
+        ' _minimumBarCountLabel is created last, so it marks that the labels already exist. This keeps
         ' repeated calls from adding duplicates.
-        If _lblHoverTarget IsNot Nothing Then Exit Sub
+        If _minimumBarCountLabel IsNot Nothing Then Exit Sub
 
         For Each caption As Label In {GetEvalBarsCaptionLabel(), GetEvalWasteCaptionLabel(), GetEvalWasteCountCaptionLabel(), GetEvalYieldCaptionLabel(), GetEvalCalcCaptionLabel()}
             caption.TextAlign = ContentAlignment.MiddleLeft
@@ -329,7 +329,7 @@ Partial Public Class MainForm
         Next
 
         ' Placed 38 scaled units below the calc caption, copying its size, font and colour.
-        _infoLabel = New Label() With {
+        _minimumBarCaptionLabel = New Label() With {
             .Text = Translation.Translate(StringTable.GetCachedString708()),
             .Location = New Point(GetEvalCalcCaptionLabel().Left, GetEvalCalcCaptionLabel().Top + ScaleValue(38)),
             .Size = GetEvalCalcCaptionLabel().Size,
@@ -340,7 +340,7 @@ Partial Public Class MainForm
             .AutoSize = False
         }
 
-        _lblHoverTarget = New Label() With {
+        _minimumBarCountLabel = New Label() With {
             .Text = StringTable.GetCachedString1032(),
             .Location = New Point(GetCalculationsLabel().Left, GetCalculationsLabel().Top + ScaleValue(38)),
             .Size = GetCalculationsLabel().Size,
@@ -351,11 +351,11 @@ Partial Public Class MainForm
             .AutoSize = False
         }
 
-        _statusToolTip = New ToolTip()
-        _statusToolTip.SetToolTip(_infoLabel, Translation.Translate(StringTable.GetCachedString713()))
+        _minimumBarToolTip = New ToolTip()
+        _minimumBarToolTip.SetToolTip(_minimumBarCaptionLabel, Translation.Translate(StringTable.GetCachedString713()))
 
-        GetEvaluationGroup().Controls.Add(_infoLabel)
-        GetEvaluationGroup().Controls.Add(_lblHoverTarget)
+        GetEvaluationGroup().Controls.Add(_minimumBarCaptionLabel)
+        GetEvaluationGroup().Controls.Add(_minimumBarCountLabel)
     End Sub
 
     Private Function ComputeTotals() As (UsedLength As Long, StartedMetres As Long)
@@ -400,7 +400,7 @@ Partial Public Class MainForm
     End Function
 
     Private Function FormatCountText() As String
-        Return String.Format(Translation.Translate(StringTable.GetCachedString711()), _bottomCount, LblBarCount.Text)
+        Return String.Format(Translation.Translate(StringTable.GetCachedString711()), _minimumBarCount, LblBarCount.Text)
     End Function
 
     Private Function FormatEndTrimText() As String
@@ -433,7 +433,7 @@ Partial Public Class MainForm
 
         ' The dialog gets the sum of leftovers over remnant rows only.
         Dim leftoverRemainder As Integer = rows.Where(Function(item As Record) item.IsRemnant()).Sum(Function(item As Record) item.GetLeftover())
-        Using dialog As New ChartForm(rows, GetKerf(), GetBarLength(), LblBarCount.Text, leftoverRemainder, LblWaste.Text, LblYield.Text, TxtOrderNumber.Text, _resultReservedLength, If(_resultEndTrim > 0, FormatEndTrimText(), StringTable.EmptyValue()), _bottomCount, FormatTotalSummary(), FormatTotalText(), _hasResults)
+        Using dialog As New ChartForm(rows, GetKerf(), GetBarLength(), LblBarCount.Text, leftoverRemainder, LblWaste.Text, LblYield.Text, TxtOrderNumber.Text, _resultReservedLength, If(_resultEndTrim > 0, FormatEndTrimText(), StringTable.EmptyValue()), _minimumBarCount, FormatTotalSummary(), FormatTotalText(), _hasResults)
 
             dialog.ShowDialog(Me)
 

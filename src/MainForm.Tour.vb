@@ -10,7 +10,7 @@ Partial Public Class MainForm
     Private Sub AddTutorialMenuItem()
         Dim tutorialItem = New ToolStripMenuItem(Translation.Translate(StringTable.TutorialMenuText()), Nothing, Sub(sender, e) StartTutorial(True)) With {.Tag = StringTable.GetCachedString4152()}
         ' Math.Min keeps the insert index valid when the drop-down is still empty.
-        CType(GetInfoMenuItem(), ToolStripDropDownItem).DropDownItems.Insert(Math.Min(1, CType(GetInfoMenuItem(), ToolStripDropDownItem).DropDownItems.Count), tutorialItem)
+        GetInfoMenuItem().DropDownItems.Insert(Math.Min(1, GetInfoMenuItem().DropDownItems.Count), tutorialItem)
 
         AddHandler Shown, Sub(sender, e)
                               Dim startTimer As New Timer With {.Interval = 1500}
@@ -499,11 +499,11 @@ Partial Public Class MainForm
         AddHandler helpItem.Click, AddressOf ShowAboutBox
         ' Fixed indices put help, sync and refresh at the top, in front of anything already in the
         ' menu.
-        CType(GetInfoMenuItem(), ToolStripDropDownItem).DropDownItems.Insert(0, helpItem)
-        CType(GetInfoMenuItem(), ToolStripDropDownItem).DropDownItems.Insert(1, New ToolStripSeparator())
-        CType(GetInfoMenuItem(), ToolStripDropDownItem).DropDownItems.Insert(2, syncItem)
-        CType(GetInfoMenuItem(), ToolStripDropDownItem).DropDownItems.Insert(3, refreshItem)
-        CType(GetInfoMenuItem(), ToolStripDropDownItem).DropDownItems.Insert(4, New ToolStripSeparator())
+        GetInfoMenuItem().DropDownItems.Insert(0, helpItem)
+        GetInfoMenuItem().DropDownItems.Insert(1, New ToolStripSeparator())
+        GetInfoMenuItem().DropDownItems.Insert(2, syncItem)
+        GetInfoMenuItem().DropDownItems.Insert(3, refreshItem)
+        GetInfoMenuItem().DropDownItems.Insert(4, New ToolStripSeparator())
 
         _statusLabel = New ToolStripLabel() With {.Alignment = ToolStripItemAlignment.Right, .IsLink = True, .Tag = StringTable.GetCachedString4161(),
                                                   .LinkBehavior = LinkBehavior.HoverUnderline}

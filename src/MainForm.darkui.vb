@@ -73,7 +73,7 @@ Partial Public Class MainForm
     Friend NotInheritable Class HighlightFrame
         Inherits Form
 
-        Private ReadOnly _margin As Integer
+        Private ReadOnly _borderWidth As Integer
 
         Protected Overrides ReadOnly Property ShowWithoutActivation As Boolean
             Get
@@ -84,7 +84,7 @@ Partial Public Class MainForm
         Public Sub New(borderWidth As Integer)
             ' The margin is at least 2 pixels, so the frame stays visible even for a border width
             ' of zero or less.
-            Me._margin = Math.Max(2, borderWidth)
+            Me._borderWidth = Math.Max(2, borderWidth)
             Me.FormBorderStyle = FormBorderStyle.None
             Me.ShowInTaskbar = False
             Me.StartPosition = FormStartPosition.Manual
@@ -94,9 +94,9 @@ Partial Public Class MainForm
 
         Public Sub SetHighlightBounds(target As Rectangle)
             ' Set the form size to fit the target and cut out its area by the border width.
-            Me.Bounds = Rectangle.Inflate(target, _margin, _margin)
+            Me.Bounds = Rectangle.Inflate(target, _borderWidth, _borderWidth)
             Dim newRegion As New Region(New Rectangle(Point.Empty, Me.Size))
-            newRegion.Exclude(New Rectangle(_margin, _margin, target.Width, target.Height))
+            newRegion.Exclude(New Rectangle(_borderWidth, _borderWidth, target.Width, target.Height))
             Dim oldRegion As Region = Me.Region
             Me.Region = newRegion
             oldRegion?.Dispose()
@@ -411,17 +411,17 @@ Partial Public Class MainForm
 
         Protected Overrides Sub OnRenderButtonBackground(e As ToolStripItemRenderEventArgs)
             Dim item As ToolStripItem = e.Item
-            Dim newButtonRect As Rectangle = New Rectangle(Point.Empty, item.Size)
+            Dim buttonRect As Rectangle = New Rectangle(Point.Empty, item.Size)
             ' Shrinking the rectangle by one pixel leaves a gap between neighbouring button
             ' highlights.
-            newButtonRect.Inflate(-1, -1)
-            Dim newButtonColor As Color = Color.Empty
+            buttonRect.Inflate(-1, -1)
+            Dim buttonColor As Color = Color.Empty
             'the save-to-stock button is drawn differently
             If item Is Me._owner._saveToStockButton AndAlso item.Enabled Then
-                newButtonColor = If(item.Pressed, Color.FromArgb(246, 190, 190), If(item.Selected, Color.FromArgb(250, 212, 212), Color.FromArgb(253, 230, 230)))
+                buttonColor = If(item.Pressed, Color.FromArgb(246, 190, 190), If(item.Selected, Color.FromArgb(250, 212, 212), Color.FromArgb(253, 230, 230)))
                 e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
-                Using buttonPath = MenuRenderer.CreateRoundedPath(newButtonRect, Me._owner.ScaleValue(5))
-                    Using buttonBrush As New SolidBrush(newButtonColor)
+                Using buttonPath = MenuRenderer.CreateRoundedPath(buttonRect, Me._owner.ScaleValue(5))
+                    Using buttonBrush As New SolidBrush(buttonColor)
                         ' The outline is at least one pixel wide at any scale.
                         Using buttonPen As New Pen(Color.FromArgb(200, 40, 40), Math.Max(1.0F, CSng(Me._owner.ScaleValue(1))))
                             e.Graphics.FillPath(buttonBrush, buttonPath)
@@ -437,23 +437,23 @@ Partial Public Class MainForm
             'active items get a green highlight, all others a blue one
             If Me._owner.IsActiveItem(item) Then
                 If item.Enabled AndAlso item.Pressed Then
-                    newButtonColor = Color.FromArgb(214, 230, 194)
+                    buttonColor = Color.FromArgb(214, 230, 194)
                 ElseIf item.Enabled AndAlso item.Selected Then
-                    newButtonColor = Color.FromArgb(234, 242, 223)
+                    buttonColor = Color.FromArgb(234, 242, 223)
                 End If
             Else
                 If item.Enabled AndAlso item.Pressed Then
-                    newButtonColor = Color.FromArgb(210, 224, 238)
+                    buttonColor = Color.FromArgb(210, 224, 238)
                 ElseIf item.Enabled AndAlso item.Selected Then
-                    newButtonColor = Color.FromArgb(227, 236, 245)
+                    buttonColor = Color.FromArgb(227, 236, 245)
                 End If
             End If
             ' Color.Empty means an idle item, and nothing is painted, so the toolbar background
             ' shows through.
-            If Not newButtonColor.IsEmpty Then
+            If Not buttonColor.IsEmpty Then
                 e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
-                Using buttonPath = MenuRenderer.CreateRoundedPath(newButtonRect, Me._owner.ScaleValue(5))
-                    Using buttonBrush As New SolidBrush(newButtonColor)
+                Using buttonPath = MenuRenderer.CreateRoundedPath(buttonRect, Me._owner.ScaleValue(5))
+                    Using buttonBrush As New SolidBrush(buttonColor)
                         e.Graphics.FillPath(buttonBrush, buttonPath)
                     End Using
                 End Using

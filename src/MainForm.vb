@@ -55,7 +55,7 @@ Partial Public Class MainForm
     Private _statusLabel As ToolStripLabel
     Private _statusTimer As System.Windows.Forms.Timer
     Private _isLoading As Boolean
-    Friend Const ColumnWidthScale As Single = 190.0F
+    Friend Const SectionBoxWidth As Single = 190.0F
     Private Const RowHeightBase As Single = 28.0F
     Private _printLayout As List(Of MenuEntry)
     Private _printLayoutPage As Integer
@@ -87,7 +87,7 @@ Partial Public Class MainForm
     Private _currentDocument As Node
     Private _inputRowCount As Integer
     Private _pageEnd As Integer
-    Private _loadedRecords As List(Of Options)
+    Private _writtenRequests As List(Of Options)
     Private _resultKerf As Integer
     Private _resultBarLength As Integer
     Private _detailLines As List(Of String())
@@ -100,12 +100,12 @@ Partial Public Class MainForm
     Private _hasResults As Boolean
     Private _getStatusText As Func(Of String)
     Private _helpToolTip As ToolTip
-    Private _statusToolTip As ToolTip
+    Private _minimumBarToolTip As ToolTip
     Private _resultReservedLength As Integer
     Private _resultEndTrim As Integer
-    Private _bottomCount As Integer
-    Private _lblHoverTarget As Label
-    Private _infoLabel As Label
+    Private _minimumBarCount As Integer
+    Private _minimumBarCountLabel As Label
+    Private _minimumBarCaptionLabel As Label
     Private _isDirty As Boolean
     Private _recentFilesMenuItem As ToolStripMenuItem
     Private _lastStatusMessage As String
