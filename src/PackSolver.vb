@@ -132,12 +132,12 @@ Friend NotInheritable Class PackSolver
      nodeCount += packed.GetStepCount()
 
      Dim combined As Node = CombineResults(lengths, MergeReservedBins(reserved, overhead), packed, capacity)
-     Dim openCount As Integer = combined.GetBars().Where(Function(bin) Not bin.IsRemnant()).Sum(Function(bin) bin.GetCount())
-     Dim closedLoad As Long = combined.GetBars().Where(Function(bin) bin.IsRemnant()).Sum(Function(bin) CLng(bin.GetPieces().Sum()) * bin.GetCount())
+     Dim standardBarCount As Integer = combined.GetBars().Where(Function(bin) Not bin.IsRemnant()).Sum(Function(bin) bin.GetCount())
+     Dim remnantLengthUsed As Long = combined.GetBars().Where(Function(bin) bin.IsRemnant()).Sum(Function(bin) CLng(bin.GetPieces().Sum()) * bin.GetCount())
      ' Lower is better in every field. The order is fewest bars not taken from leftover stock,
      ' then most length cut from leftover stock (negated), then least total offcut.
      ' Leftover-stock bins are the ones marked as remnants.
-     Dim score As Tuple(Of Integer, Long, Long) = Tuple.Create(openCount, -closedLoad, combined.GetTotalLeftover())
+     Dim score As Tuple(Of Integer, Long, Long) = Tuple.Create(standardBarCount, -remnantLengthUsed, combined.GetTotalLeftover())
 
      If best Is Nothing OrElse CompareScores(score, bestScore) < 0 Then
       best = combined
@@ -261,9 +261,9 @@ Friend NotInheritable Class PackSolver
     Throw New OperationCanceledException()
    End If
 
-   ' Bounded knapsack per leftover bar, in units of length plus kerf against the bar length plus one kerf.
-   ' Each length is split into chunks of 1, 2, 4, ... copies so a 0/1 pass can pick any count.
-   ' For example, 6 available becomes chunks 1, 2 and 3.
+   ' Bounded knapsack per leftover bar, in units of length plus kerf against the bar's length plus
+   ' one kerf. Each length is split into chunks of 1, 2, 4, ... copies so a 0/1 pass can pick any
+   ' count. For example, 6 available becomes chunks 1, 2 and 3.
    Dim room As Integer = bin.GetLength() + overhead
 
    Dim parts As New List(Of Integer)()
@@ -355,9 +355,8 @@ Friend NotInheritable Class PackSolver
   For Each bin As Record In From currentBin In bins
                             Where currentBin.GetPieces().Count > 0
 
-   Dim current As Record = bin
-   current.SetPieces((From pieceLength In bin.GetPieces()
-                       Order By pieceLength Descending).ToList())
+   bin.SetPieces((From pieceLength In bin.GetPieces()
+                   Order By pieceLength Descending).ToList())
 
    bin.SetLeftover(bin.GetLength() - bin.GetPieces().Sum() - overhead * Math.Max(0, bin.GetPieces().Count - 1))
 
@@ -537,12 +536,12 @@ Friend NotInheritable Class PackSolver
       End If
      Next
 
-     Dim penalty As Integer = candidate.Penalty
-     Dim score As Double = candidate.Value
+     Dim leftover As Integer = candidate.Leftover
+     Dim score As Double = candidate.UsedUnits
      score -= 10.0 * coverage
      score += 5.0 * kinds
-     If penalty < 0 Then
-      score -= 2.0 * Math.Abs(penalty)
+     If leftover < 0 Then
+      score -= 2.0 * Math.Abs(leftover)
      End If
      If descending AndAlso candidate.Counts(largestIndex) > 0 Then
       score += 0.5
@@ -580,7 +579,7 @@ Friend NotInheritable Class PackSolver
     Dim bin As New Record()
     bin.SetCount(1)
     bin.SetPieces(chosen.ExpandByCounts(sizes))
-    bin.SetLeftover(chosen.Penalty)
+    bin.SetLeftover(chosen.Leftover)
     bins.Add(bin)
     For i As Integer = 0 To remaining.Length - 1
      remaining(i) -= chosen.Counts(i)
@@ -664,8 +663,7 @@ Friend NotInheritable Class PackSolver
   End While
 
   For Each bin As Record In bins
-   Dim current As Record = bin
-   current.SetPieces((From size In current.GetPieces() Order By size Descending).ToList())
+   bin.SetPieces((From size In bin.GetPieces() Order By size Descending).ToList())
 
    bin.SetLeftover(FreeSpace(bin.GetPieces(), capacity, overhead))
   Next
@@ -825,8 +823,7 @@ Friend NotInheritable Class PackSolver
   If best Is Nothing Then Return result
 
   For Each bin As Record In best
-   Dim current As Record = bin
-   current.SetPieces((From size In bin.GetPieces() Order By size Descending).ToList())
+   bin.SetPieces((From size In bin.GetPieces() Order By size Descending).ToList())
 
    bin.SetLeftover(FreeSpace(bin.GetPieces(), capacity, overhead))
   Next
@@ -947,8 +944,8 @@ Friend NotInheritable Class PackSolver
 
    bySize(sizeIndex) =
    (From index In bySize(sizeIndex)
-      Order By candidates(index).Penalty).
-   ThenByDescending(Function(index) candidates(index).Value).
+      Order By candidates(index).Leftover).
+   ThenByDescending(Function(index) candidates(index).UsedUnits).
    ToList()
   Next
 
@@ -995,7 +992,7 @@ Friend NotInheritable Class PackSolver
    Dim bin As New Record()
    bin.SetCount(1)
    bin.SetPieces(candidate.ExpandByCounts(sizes))
-   bin.SetLeftover(candidate.Penalty)
+   bin.SetLeftover(candidate.Leftover)
    bins.Add(bin)
    For i As Integer = 0 To remaining.Length - 1
     remaining(i) -= candidate.Counts(i)
@@ -1008,9 +1005,8 @@ Friend NotInheritable Class PackSolver
   End If
 
   For Each bin As Record In bins
-   Dim sorted As Record = bin
-   sorted.SetPieces((From size In bin.GetPieces()
-                      Order By size Descending).ToList())
+   bin.SetPieces((From size In bin.GetPieces()
+                  Order By size Descending).ToList())
 
    bin.SetLeftover(FreeSpace(bin.GetPieces(), capacity, overhead))
   Next
@@ -1072,12 +1068,12 @@ Friend NotInheritable Class PackSolver
     steps += 1
     Dim candidate As Candidate = candidates(c)
     If Not Fits(candidate.Counts, remaining) OrElse
-    candidate.Penalty >= lowest Then
+    candidate.Leftover >= lowest Then
      ' Candidate is incompatible or more expensive.
      Continue For
     End If
 
-    lowest = candidate.Penalty
+    lowest = candidate.Leftover
     pick = c
    Next
    If pick < 0 Then
@@ -1125,11 +1121,11 @@ Friend NotInheritable Class PackSolver
     Dim free As Integer = room - used
     Dim candidate As New Candidate()
     candidate.Counts = CType(counts.Clone(), Integer())
-    candidate.Value = used
-    ' Penalty equals the real leftover: room - used = capacity - sum - (pieces - 1) * overhead.
-    ' With capacity 6000, overhead 5 and pieces 2000 and 1500, 6005 - 3510 = 2495, which is 6000
-    ' - 3500 - 5.
-    candidate.Penalty = free
+    candidate.UsedUnits = used
+    ' Leftover is what the bar really has left: room - used = capacity - sum - (pieces - 1) *
+    ' overhead. With capacity 6000, overhead 5 and pieces 2000 and 1500, 6005 - 3510 = 2495, which
+    ' is 6000 - 3500 - 5.
+    candidate.Leftover = free
     candidates.Add(candidate)
     steps += 1
     ' The check comes after adding, so the throw happens at limit + 1 patterns.
@@ -1190,13 +1186,13 @@ Friend NotInheritable Class PackSolver
  End Function
 
  ''' <summary>
- ''' One cutting pattern. Counts(i) is the number of pieces of sizes(i), Value is the units used
- ''' and Penalty the leftover.
+ ''' One cutting pattern. Counts(i) is the number of pieces of sizes(i), UsedUnits is the units
+ ''' used and Leftover what is left of the bar.
  ''' </summary>
  Private NotInheritable Class Candidate
   Private _counts As Integer()
-  Private _value As Integer
-  Private _penalty As Integer
+  Private _usedUnits As Integer
+  Private _leftover As Integer
 
   Public Property Counts As Integer()
    Get
@@ -1221,21 +1217,21 @@ Friend NotInheritable Class PackSolver
    Return result
   End Function
 
-  Public Property Value As Integer
+  Public Property UsedUnits As Integer
    Get
-    Return _value
+    Return _usedUnits
    End Get
    Set(value As Integer)
-    _value = value
+    _usedUnits = value
    End Set
   End Property
 
-  Public Property Penalty As Integer
+  Public Property Leftover As Integer
    Get
-    Return _penalty
+    Return _leftover
    End Get
    Set(value As Integer)
-    _penalty = value
+    _leftover = value
    End Set
   End Property
  End Class
@@ -1395,12 +1391,12 @@ Friend NotInheritable Class PackSolver
     End If
    Next i
 
-   ' Penalty is never negative here, since used never exceeds room. This tries the smallest
+   ' Leftover is never negative here, since used never exceeds room. This tries the smallest
    ' leftover first, then the fuller pattern; full ties keep the bySize order.
    options = options.
-    OrderBy(Function(index) Math.Abs(_candidates(index).Penalty)).
-    ThenBy(Function(index) _candidates(index).Penalty).
-    ThenByDescending(Function(index) _candidates(index).Value).
+    OrderBy(Function(index) Math.Abs(_candidates(index).Leftover)).
+    ThenBy(Function(index) _candidates(index).Leftover).
+    ThenByDescending(Function(index) _candidates(index).UsedUnits).
     ToList()
 
    For Each choice As Integer In options
