@@ -99,7 +99,7 @@ Friend NotInheritable Class FileLock
         If existingLockInfo IsNot Nothing OrElse rereadLockInfo IsNot Nothing Then
           If existingLockInfo Is Nothing OrElse
              rereadLockInfo Is Nothing OrElse
-             existingLockInfo._notes <> rereadLockInfo._notes Then
+             existingLockInfo._token <> rereadLockInfo._token Then
             Continue For
           End If
         End If
@@ -121,7 +121,7 @@ Friend NotInheritable Class FileLock
         If Not ((existingLockInfo Is Nothing AndAlso renamedOwnerLockInfo Is Nothing) OrElse
                 (existingLockInfo IsNot Nothing AndAlso
                  renamedOwnerLockInfo IsNot Nothing AndAlso
-                 StringComparer.Ordinal.Equals(existingLockInfo._notes, renamedOwnerLockInfo._notes))) Then
+                 StringComparer.Ordinal.Equals(existingLockInfo._token, renamedOwnerLockInfo._token))) Then
           ' The lock changed underneath us.  Restore the observed file if the
           ' target name is still free, then report its owner.
           Try
@@ -219,7 +219,7 @@ Friend NotInheritable Class FileLock
       ' We wrote the token, so a matching token is proof that this process still
       ' owns the lock object even if shared file names are ambiguous.
       Dim currentInfo = FileLock.ReadLockInfo(Me.LockPath)
-      Return currentInfo IsNot Nothing AndAlso StringComparer.Ordinal.Equals(currentInfo._notes, Me._token)
+      Return currentInfo IsNot Nothing AndAlso StringComparer.Ordinal.Equals(currentInfo._token, Me._token)
     Catch
       Return False
     End Try
@@ -273,9 +273,8 @@ Friend NotInheritable Class FileLock
   End Function
 
   ''' <summary>
-  ''' Returns Nothing for any unreadable or malformed record. HistoryEntry fields are reused:
-  ''' _notes holds the token, Title the machine name, Author the user name and Version the process
-  ''' id.
+  ''' Returns Nothing for any unreadable or malformed record. The HistoryEntry holds the token,
+  ''' the machine name, the user name and the process id.
   ''' </summary>
   Private Shared Function ReadLockInfo(lockPath As String) As HistoryEntry
     Try
@@ -294,14 +293,14 @@ Friend NotInheritable Class FileLock
       End If
 
       Dim lockInfo As New HistoryEntry With {
-        ._notes = lines(1)
+        ._token = lines(1)
       }
-      lockInfo.Title = lines(2)
-      lockInfo.Author = lines(3)
+      lockInfo.MachineName = lines(2)
+      lockInfo.UserName = lines(3)
 
       Dim processId As Integer
       If Integer.TryParse(lines(4), Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture, processId) Then
-        lockInfo.Version = processId
+        lockInfo.ProcessId = processId
       End If
 
       Dim createdUtc As DateTime
@@ -342,14 +341,14 @@ Friend NotInheritable Class FileLock
       ' here is reclaimed, but at 10 seconds it is kept. Locks from other machines wait the full
       ' 180 seconds.
       If lockAge.TotalSeconds > 15 AndAlso
-         StringComparer.OrdinalIgnoreCase.Equals(lockInfo.Title, Environment.MachineName) AndAlso
-         lockInfo.Version > 0 Then
-        If lockInfo.Version = Process.GetCurrentProcess().Id Then
+         StringComparer.OrdinalIgnoreCase.Equals(lockInfo.MachineName, Environment.MachineName) AndAlso
+         lockInfo.ProcessId > 0 Then
+        If lockInfo.ProcessId = Process.GetCurrentProcess().Id Then
           ' A lock left by this same process is never reclaimed by this check.
           Return False
         End If
 
-        Return Not IsProcessRunning(lockInfo.Version)
+        Return Not IsProcessRunning(lockInfo.ProcessId)
       End If
 
       Return False

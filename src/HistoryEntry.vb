@@ -1,19 +1,19 @@
 Imports App.Text
 
 Friend NotInheritable Class HistoryEntry
-    Public Property Title As String
-    Public Property Author As String
-    Public Property Version As Int32
+    Public Property MachineName As String
+    Public Property UserName As String
+    Public Property ProcessId As Int32
     Public Property Created As DateTime
-    Friend _notes As String
+    Friend _token As String
 
     Public Sub New()
-        Title = StringTable.GetEmptyString()
-        Author = StringTable.GetEmptyString()
+        MachineName = StringTable.GetEmptyString()
+        UserName = StringTable.GetEmptyString()
         ' MinValue means "no date". Describe shows the placeholder string instead of formatting
         ' it.
         Created = DateTime.MinValue
-        _notes = StringTable.GetEmptyString()
+        _token = StringTable.GetEmptyString()
     End Sub
 
     Friend Function Describe() As String
@@ -26,10 +26,9 @@ Friend NotInheritable Class HistoryEntry
             text = StringTable.GetCachedString4309()
         End If
 
-        Dim text2 As String = text
-        ' An empty title or author is shown with the same placeholder as a missing date.
-        Return String.Format(Translation.Translate(StringTable.GetCachedString733()), If(Title = StringTable.GetEmptyString(),
+        ' An empty machine or user name is shown with the same placeholder as a missing date.
+        Return String.Format(Translation.Translate(StringTable.GetCachedString733()), If(MachineName = StringTable.GetEmptyString(),
             StringTable.GetCachedString4309(),
-            Title), If(Author = StringTable.GetEmptyString(), StringTable.GetCachedString4309(), Author), text2)
+            MachineName), If(UserName = StringTable.GetEmptyString(), StringTable.GetCachedString4309(), UserName), text)
     End Function
 End Class

@@ -71,7 +71,7 @@ Public Class LibraryTests
         Using other = FileLock.Acquire(Path.GetFullPath(stock.FilePath), holder)
             Assert.NotNull(other)
             Assert.False(WindowPlacement.ChangeList(stock, Function(saved) saved.Items.Remove(saved.Items(0)), holder))
-            Assert.Equal(Environment.MachineName, holder.Title)
+            Assert.Equal(Environment.MachineName, holder.MachineName)
             Assert.False(WindowPlacement.DeleteList(stock, holder))
             Assert.NotNull(holder)
             ' Writing with a lock taken for another path is refused as well.

@@ -37,8 +37,8 @@ Public Class StringFormsTests
             Assert.NotNull(held)
             Dim second = FileLock.Acquire(listPath, conflict)
             Assert.Null(second)
-            Assert.Equal(Environment.MachineName, conflict.Title)
-            Assert.Equal(Environment.UserName, conflict.Author)
+            Assert.Equal(Environment.MachineName, conflict.MachineName)
+            Assert.Equal(Environment.UserName, conflict.UserName)
             Assert.NotEqual(DateTime.MinValue, conflict.Created)
             Assert.Contains(Environment.MachineName, FileLock.GetCurrentOwner(listPath).Describe())
         End Using
