@@ -57,7 +57,7 @@ Partial Class MainForm
         Me.StatusLabel = New System.Windows.Forms.Label()
         Me.BarLengthLabel = New System.Windows.Forms.Label()
         Me.KerfLabel = New System.Windows.Forms.Label()
-        Me.MinWasteLabel = New System.Windows.Forms.Label()
+        Me.MinRemnantLabel = New System.Windows.Forms.Label()
         Me.MaxWasteLabel = New System.Windows.Forms.Label()
         Me.EvalBarsCaptionLabel = New System.Windows.Forms.Label()
         Me.EvalWasteCaptionLabel = New System.Windows.Forms.Label()

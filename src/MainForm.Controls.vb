@@ -95,8 +95,8 @@ Partial Public Class MainForm
         Return MaxToolButton
     End Function
 
-    Friend Function GetMinWasteLabel() As Label
-        Return MinWasteLabel
+    Friend Function GetMinRemnantLabel() As Label
+        Return MinRemnantLabel
     End Function
 
     Friend Function GetNameCaptionLabel() As Label

@@ -7,7 +7,7 @@ Partial Class MainForm
     Friend WithEvents ElapsedLabel As Label
     Friend WithEvents BarLengthLabel As Label
     Friend WithEvents KerfLabel As Label
-    Friend WithEvents MinWasteLabel As Label
+    Friend WithEvents MinRemnantLabel As Label
     Friend WithEvents MaxWasteLabel As Label
     Friend WithEvents EvaluationGroup As GroupBox
     Friend WithEvents OrderGroup As GroupBox

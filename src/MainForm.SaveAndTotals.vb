@@ -157,7 +157,7 @@ Partial Public Class MainForm
         ' Text is set before fitting because fitting measures the current text.
         FitTitleFonts()
         FitLabelFonts()
-        If GetMinWasteLabel() IsNot Nothing Then GetMinWasteLabel().Text = Translation.Translate(StringTable.ChunkSizeCaptionKey()) & StringTable.Separator() & RegistrySettings.MinimumRemnant & StringTable.UnitSuffix()
+        If GetMinRemnantLabel() IsNot Nothing Then GetMinRemnantLabel().Text = Translation.Translate(StringTable.ChunkSizeCaptionKey()) & StringTable.Separator() & RegistrySettings.MinimumRemnant & StringTable.UnitSuffix()
     End Sub
 
     ''' <summary>เรียกใช้งาน แอพ ที่ติดตั้งในเครื่อง เพื่อเปิดไฟล์.</summary>
