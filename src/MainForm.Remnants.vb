@@ -7,7 +7,7 @@ Partial Public Class MainForm
     ''' The leftover-stock remnants a plan cut (remnant bars), as (length, count) pairs, longest
     ''' first: read from the result grid, or from root when one is given.
     ''' </summary>
-    Private Function GetGroupedCounts(Optional ByVal root As Node = Nothing) As List(Of KeyValuePair(Of Integer, Integer))
+    Private Function GetUsedRemnants(Optional ByVal root As Node = Nothing) As List(Of KeyValuePair(Of Integer, Integer))
         Dim bars As List(Of Record) = If(root Is Nothing, ReadRows(), root.GetBars())
         Return (From bar In bars
                 Where bar.IsRemnant()
@@ -24,7 +24,7 @@ Partial Public Class MainForm
     Private Sub SaveToStockList(ByVal sender As Object, ByVal e As EventArgs)
         If _currentDocument Is Nothing Then Return
         Dim requests As List(Of Options) = StockPlanner.BuildRequests(_currentDocument, _inputRowCount, _pageEnd, RegistrySettings.MinimumRemnant, TxtOrderNumber.Text.Trim())
-        Dim used As List(Of KeyValuePair(Of Integer, Integer)) = GetGroupedCounts(_currentDocument)
+        Dim used As List(Of KeyValuePair(Of Integer, Integer)) = GetUsedRemnants(_currentDocument)
         Dim stock As Playlist = PlaylistStore.LoadAll().FirstOrDefault(AddressOf IsResultSourceList)
         Dim message As String
         Dim icon As MessageBoxIcon = MessageBoxIcon.Warning

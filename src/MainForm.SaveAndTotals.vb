@@ -302,7 +302,7 @@ Partial Public Class MainForm
         entry.Ratio = ParseDouble(LblYield.Text)
         entry.Size = ParseLong(LblWaste.Text)
         entry.Step = _minimumBarCount
-        entry.Pairs = GetGroupedCounts()
+        entry.Pairs = GetUsedRemnants()
         entry.Options = allocation
         entry.Summary = GetKeptOffcutsTitle(allocation)
         entry.Note = GetOffcutNote(allocation)

@@ -570,15 +570,15 @@ Partial Public Class MainForm
     Private Function BuildReportSections() As List(Of KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer))))
         Dim sections = New List(Of KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer))))
 
-        ' The cuts section is always first and is empty when no cut positions exist yet.
+        ' The cuts section is always first and is empty when no piece totals exist yet.
         sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(Translation.Translate(StringTable.SectionCuts()), If(_pieceTotals, New List(Of KeyValuePair(Of Integer, Integer)))))
 
-        Dim grouped = GetGroupedCounts()
+        Dim usedRemnants = GetUsedRemnants()
 
-        ' The group section appears only when there is at least one group. The fulfilled and
-        ' unfulfilled sections are always added.
-        If grouped.Count > 0 Then
-            sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(Translation.Translate(StringTable.SectionGroups()), grouped))
+        ' The used-remnants section appears only when at least one remnant was used. The fulfilled
+        ' and unfulfilled sections are always added.
+        If usedRemnants.Count > 0 Then
+            sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(Translation.Translate(StringTable.SectionGroups()), usedRemnants))
         End If
 
         Dim data = BuildOffcutAllocation()
