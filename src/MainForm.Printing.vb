@@ -481,16 +481,16 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' A report is plain only when it is complete, no result flag is set, and no filter text is
+    ''' A report is plain only when it is not saved, no result flag is set, and no filter text is
     ''' present.
     ''' </summary>
     Private Function IsPlainReport(result As AllocationResult) As Boolean
-        Return Not result.IsPartial AndAlso Not _hasResults AndAlso String.IsNullOrEmpty(_filterText)
+        Return Not result.IsSaved AndAlso Not _hasResults AndAlso String.IsNullOrEmpty(_filterText)
     End Function
 
     Private Function GetOffcutNote(result As AllocationResult) As String
         ' The note appears only on a plain report that keeps some offcuts.
-        If Not Me.IsPlainReport(result) OrElse result.FulfilledTotal = 0 Then
+        If Not Me.IsPlainReport(result) OrElse result.KeptTotal = 0 Then
             Return StringTable.u()
         End If
 
@@ -498,9 +498,9 @@ Partial Public Class MainForm
     End Function
 
     Private Function GetKeptOffcutsTitle(result As AllocationResult) As String
-        ' A partial result is checked first, so its subtitle wins even when the other conditions
+        ' A saved result is checked first, so its subtitle wins even when the other conditions
         ' also hold.
-        If result.IsPartial Then
+        If result.IsSaved Then
             Return Translation.Translate(StringTable.Fu()) & StringTable.GetCachedString4168() & Translation.Translate(StringTable.Fz()) & StringTable.CachedString1067
         End If
 
@@ -512,8 +512,8 @@ Partial Public Class MainForm
     End Function
 
     Private Function GetOffcutSummaryLine(result As AllocationResult) As String
-        ' The first total is the sum of fulfilled and unfulfilled, so the three figures always add
+        ' The first total is the sum of kept and waste, so the three figures always add
         ' up.
-        Return Translation.Translate(StringTable.Fw()) & StringTable.au() & (result.FulfilledTotal + result.UnfulfilledTotal).ToString() & StringTable.k() & Translation.Translate(StringTable.aV2()) & StringTable.CachedString1066 & Translation.Translate(StringTable.Fx()) & StringTable.k() & result.FulfilledTotal.ToString() & StringTable.k() & Translation.Translate(StringTable.aV2()) & StringTable.GetCachedString4255() & Translation.Translate(StringTable.Fy()) & StringTable.k() & result.UnfulfilledTotal.ToString() & StringTable.k() & Translation.Translate(StringTable.aV2()) & StringTable.CachedString1067
+        Return Translation.Translate(StringTable.Fw()) & StringTable.au() & (result.KeptTotal + result.WasteTotal).ToString() & StringTable.k() & Translation.Translate(StringTable.aV2()) & StringTable.CachedString1066 & Translation.Translate(StringTable.Fx()) & StringTable.k() & result.KeptTotal.ToString() & StringTable.k() & Translation.Translate(StringTable.aV2()) & StringTable.GetCachedString4255() & Translation.Translate(StringTable.Fy()) & StringTable.k() & result.WasteTotal.ToString() & StringTable.k() & Translation.Translate(StringTable.aV2()) & StringTable.CachedString1067
     End Function
 End Class

@@ -40,7 +40,7 @@ Partial Public Class MainForm
                     Dim kept As AllocationResult = AllocationResult.Allocate(requests, True)
                     message = Translation.Translate(StringTable.RemnantsSavedText()) & Environment.NewLine & stock.DisplayName & Environment.NewLine & Environment.NewLine &
                               Translation.Translate(StringTable.RemnantsRemovedText()) & StringTable.Separator() & used.Sum(Function(pair) pair.Value).ToString() & Environment.NewLine &
-                              Translation.Translate(StringTable.RemnantsAddedText()) & StringTable.Separator() & kept.FulfilledTotal.ToString()
+                              Translation.Translate(StringTable.RemnantsAddedText()) & StringTable.Separator() & kept.KeptTotal.ToString()
                     icon = MessageBoxIcon.Information
                 ElseIf conflict IsNot Nothing Then
                     message = Translation.Translate(StringTable.RemnantsLockedText()) & Environment.NewLine & conflict.Describe()

@@ -582,8 +582,8 @@ Partial Public Class MainForm
         End If
 
         Dim data = BuildOffcutAllocation()
-        sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(GetKeptOffcutsTitle(data), data.Fulfilled()))
-        sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(Translation.Translate(StringTable.SectionUnfulfilled()), data.Unfulfilled()))
+        sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(GetKeptOffcutsTitle(data), data.Kept()))
+        sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(Translation.Translate(StringTable.SectionUnfulfilled()), data.Waste()))
 
         Return sections
     End Function

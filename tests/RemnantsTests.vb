@@ -38,17 +38,17 @@ Public Class RemnantsTests
     <Fact>
     Public Sub KeptAndWasteFollowChunkSize()
         Dim atDefault = AllocationResult.Allocate(StockPlanner.BuildRequests(Plan(), 6, 6000, 200, ""), False)
-        Assert.Equal({New KeyValuePair(Of Integer, Integer)(500, 1)}, atDefault.Fulfilled())
+        Assert.Equal({New KeyValuePair(Of Integer, Integer)(500, 1)}, atDefault.Kept())
         Assert.Equal({New KeyValuePair(Of Integer, Integer)(150, 2)}, atDefault.GetSecondaryPairs())
-        Assert.Equal((1, 2, False), (atDefault.FulfilledTotal, atDefault.UnfulfilledTotal, atDefault.IsPartial))
+        Assert.Equal((1, 2, False), (atDefault.KeptTotal, atDefault.WasteTotal, atDefault.IsSaved))
 
         ' An offcut as long as the minimum is waste; one longer is kept.
         Dim equal = AllocationResult.Allocate(StockPlanner.BuildRequests(Plan(), 6, 6000, 150, ""), False)
         Assert.Equal({New KeyValuePair(Of Integer, Integer)(150, 2)}, equal.GetSecondaryPairs())
         Dim lower = AllocationResult.Allocate(StockPlanner.BuildRequests(Plan(), 6, 6000, 149, ""), True)
         Assert.Equal({New KeyValuePair(Of Integer, Integer)(500, 1), New KeyValuePair(Of Integer, Integer)(150, 2)}, lower.GetPrimaryPairs())
-        Assert.Empty(lower.Unfulfilled())
-        Assert.True(lower.IsPartial)
+        Assert.Empty(lower.Waste())
+        Assert.True(lower.IsSaved)
     End Sub
 
     <Fact>
