@@ -1,17 +1,17 @@
 Friend Module StockPlanner
     ''' <summary>
     ''' One request per bar pattern with an offcut: Length is the offcut length (the bar's leftover
-    ''' less start, the kerf of the cut that frees it, or 0 where the leftover already has it taken
+    ''' less kerf, the kerf of the cut that frees it, or 0 where the leftover already has it taken
     ''' off, as in the result grid), Count the number of such bars, IsKept whether the offcut is
-    ''' long enough to keep (longer than chunkSize) and Name the label it gets in a stock list. An
-    ''' offcut of 0 or less is none, and one as long as a whole bar (limit) is no offcut.
+    ''' long enough to keep (longer than minimumRemnant) and Name the label it gets in a stock list.
+    ''' An offcut of 0 or less is none, and one as long as a whole bar (barLength) is no offcut.
     ''' </summary>
-    Friend Function BuildRequests(ByVal root As Node, ByVal start As Integer, ByVal limit As Integer, ByVal chunkSize As Integer, ByVal name As String) As List(Of Options)
+    Friend Function BuildRequests(ByVal plan As Node, ByVal kerf As Integer, ByVal barLength As Integer, ByVal minimumRemnant As Integer, ByVal name As String) As List(Of Options)
         Dim requests As New List(Of Options)
-        For Each bar As Record In root.GetBars()
-            Dim length As Integer = bar.GetLeftover() - start
-            If length > 0 AndAlso length < limit Then
-                requests.Add(New Options With {.Length = length, .Count = bar.GetCount(), .IsKept = length > chunkSize, .Name = name})
+        For Each bar As Record In plan.GetBars()
+            Dim length As Integer = bar.GetLeftover() - kerf
+            If length > 0 AndAlso length < barLength Then
+                requests.Add(New Options With {.Length = length, .Count = bar.GetCount(), .IsKept = length > minimumRemnant, .Name = name})
             End If
         Next
         Return requests
