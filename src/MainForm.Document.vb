@@ -197,7 +197,7 @@ Partial Public Class MainForm
                                           Using dialog As New ConfirmDialog2(Me, True)
                                               dialog.ShowDialog(Me)
                                               If dialog.DoNotShowAgain Then SetRegistryFlag(seenFlag)
-                                              If dialog.IsOptionSet Then StartTutorial(True)
+                                              If dialog.TourRequested Then StartTutorial(True)
                                           End Using
                                       End Sub))
     End Sub

@@ -103,14 +103,14 @@ Partial Public Class MainForm
             }
             buttons.Controls.Add(_dontShowCheckBox, 0, 0)
 
-            Dim optionButton As Button = CreateButton(parentForm, Translation.Translate(StringTable.GetOptionButtonText()), False)
-            AddHandler optionButton.Click, Sub()
-                                               ' Set before Close so the caller can read it after
-                                               ' ShowDialog returns.
-                                               IsOptionSet = True
-                                               Close()
-                                           End Sub
-            buttons.Controls.Add(optionButton, 1, 0)
+            Dim tourButton As Button = CreateButton(parentForm, Translation.Translate(StringTable.GetOptionButtonText()), False)
+            AddHandler tourButton.Click, Sub()
+                                             ' Set before Close so the caller can read it after
+                                             ' ShowDialog returns.
+                                             TourRequested = True
+                                             Close()
+                                         End Sub
+            buttons.Controls.Add(tourButton, 1, 0)
 
             Dim closeButton As Button = CreateButton(parentForm, Translation.Translate(StringTable.GetCloseButtonText()), True)
             AddHandler closeButton.Click, Sub() Close()

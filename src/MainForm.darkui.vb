@@ -333,15 +333,15 @@ Partial Public Class MainForm
     Partial Friend NotInheritable Class ConfirmDialog2
         Inherits Form
 
-        Private _optionValue As Boolean
+        Private _tourRequested As Boolean
 
         <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
-        Public Property IsOptionSet As Boolean
+        Public Property TourRequested As Boolean
             Get
-                Return Me._optionValue
+                Return Me._tourRequested
             End Get
             Set(ByVal value As Boolean)
-                Me._optionValue = value
+                Me._tourRequested = value
             End Set
         End Property
 
