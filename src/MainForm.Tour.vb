@@ -273,25 +273,25 @@ Partial Public Class MainForm
         Dim hadResult = _hasOptimisationResult
         _optimisationPending = False
         AddHandler _checkBoxTimer.Tick, Sub(sender, e)
-                                         If firstTickDone Then
-                                             _checkBoxTimer.Stop()
-                                             If _optimisationPending Then
-                                                 RunTourOptimisation()
-                                             End If
-                                             Return
-                                         End If
+                                            If firstTickDone Then
+                                                _checkBoxTimer.Stop()
+                                                If _optimisationPending Then
+                                                    RunTourOptimisation()
+                                                End If
+                                                Return
+                                            End If
 
-                                         If _balloon IsNot Nothing AndAlso _balloon.IsChecked Then
-                                             If hadResult Then
-                                                 _optimisationPending = True
-                                                 _balloon.SetLastButtonText(Translation.Translate(StringTable.CloseText()))
-                                             Else
-                                                 EndTutorial(False)
-                                             End If
-                                         End If
+                                            If _balloon IsNot Nothing AndAlso _balloon.IsChecked Then
+                                                If hadResult Then
+                                                    _optimisationPending = True
+                                                    _balloon.SetLastButtonText(Translation.Translate(StringTable.CloseText()))
+                                                Else
+                                                    EndTutorial(False)
+                                                End If
+                                            End If
 
-                                         firstTickDone = True
-                                     End Sub
+                                            firstTickDone = True
+                                        End Sub
 
         _checkBoxTimer.Start()
     End Sub
