@@ -575,8 +575,8 @@ Partial Public Class MainForm
 
         Dim usedRemnants = GetUsedRemnants()
 
-        ' The used-remnants section appears only when at least one remnant was used. The fulfilled
-        ' and unfulfilled sections are always added.
+        ' The used-remnants section appears only when at least one remnant was used. The kept-offcut
+        ' and waste sections are always added.
         If usedRemnants.Count > 0 Then
             sections.Add(New KeyValuePair(Of String, List(Of KeyValuePair(Of Integer, Integer)))(Translation.Translate(StringTable.SectionGroups()), usedRemnants))
         End If
