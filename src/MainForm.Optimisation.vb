@@ -24,8 +24,8 @@ Partial Public Class MainForm
 
         Dim state As New SearchState()
         state.IsPreview = isPreview
-        state.IsExporting = isCompact
-        state.IsSaving = isMax
+        state.IsCompact = isCompact
+        state.IsMax = isMax
 
         If _isBusy OrElse Not TryCommitEdit() Then Return
 
@@ -85,7 +85,7 @@ Partial Public Class MainForm
         state.CancelSource = _cancellationSource
 
         If BtnCancelOptimization IsNot Nothing Then BtnCancelOptimization.Enabled = True
-        BtnOptimize.Text = If(state.IsSaving, Translation.Translate(StringTable.GetCachedString621()), If(state.IsExporting, Translation.Translate(StringTable.GetCachedString430()), If(state.IsPreview, Translation.Translate(StringTable.GetCachedString428()), Translation.Translate(StringTable.GetCachedString426()))))
+        BtnOptimize.Text = If(state.IsMax, Translation.Translate(StringTable.GetCachedString621()), If(state.IsCompact, Translation.Translate(StringTable.GetCachedString430()), If(state.IsPreview, Translation.Translate(StringTable.GetCachedString428()), Translation.Translate(StringTable.GetCachedString426()))))
         BtnOptimize.Enabled = False
         ProgressBar.Value = 0 : LblPercent.Text = StringTable.GetCachedString4148() : ElapsedLabel.Text = StringTable.GetCachedString4146()
         SetTextProvider(AddressOf state.GetStatusMessage)
@@ -102,12 +102,12 @@ Partial Public Class MainForm
             Try
                 Dim request As New ProcessingRequest()
                 request.State = state
-                request.Items = New List(Of StockItem)
+                request.Stock = New List(Of StockItem)
 
                 If Not String.IsNullOrWhiteSpace(RegistrySettings.ChosenListPath) AndAlso File.Exists(RegistrySettings.ChosenListPath) Then
                     Dim playlist = PlaylistStore.LoadAll().FirstOrDefault(Function(entry) entry.FilePath = RegistrySettings.ChosenListPath)
                     If playlist IsNot Nothing Then
-                        request.Items = playlist.Items.Select(Function(item) New StockItem With {.Length = item.Length, .Quantity = item.Quantity, .Label = item.Label}).ToList()
+                        request.Stock = playlist.Items.Select(Function(item) New StockItem With {.Length = item.Length, .Quantity = item.Quantity, .Label = item.Label}).ToList()
                         sourceKey = playlist.FilePath
                         sourceName = playlist.DisplayName
                     End If
@@ -115,7 +115,7 @@ Partial Public Class MainForm
 
                 ' Saving beats Exporting, which beats Preview. This is the same order used for the
                 ' button text and the subtitle, giving levels 3, 2, 1 and 0.
-                request.Level = If(request.State.IsSaving, 3, If(request.State.IsExporting, 2, If(request.State.IsPreview, 1, 0)))
+                request.Mode = If(request.State.IsMax, 3, If(request.State.IsCompact, 2, If(request.State.IsPreview, 1, 0)))
 
                 ' The build runs on a worker thread, and the Await resumes on the UI thread.
                 result = Await Task.Run(Of Node)(AddressOf request.Build)
@@ -123,7 +123,7 @@ Partial Public Class MainForm
                 ' Cancellation is only recorded here and acted on after the Finally block.
                 _cancelRequested = True
             Catch ex As OutOfMemoryException
-                If Not state.IsExporting Then MessageBox.Show(Translation.Translate(StringTable.GetCachedString470()) & Environment.NewLine & Environment.NewLine & Translation.Translate(StringTable.GetCachedString472()), Translation.Translate(StringTable.GetCachedString448()), MessageBoxButtons.OK, MessageBoxIcon.Warning) Else MessageBox.Show(Translation.Translate(StringTable.GetCachedString474()), Translation.Translate(StringTable.GetCachedString450()), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                If Not state.IsCompact Then MessageBox.Show(Translation.Translate(StringTable.GetCachedString470()) & Environment.NewLine & Environment.NewLine & Translation.Translate(StringTable.GetCachedString472()), Translation.Translate(StringTable.GetCachedString448()), MessageBoxButtons.OK, MessageBoxIcon.Warning) Else MessageBox.Show(Translation.Translate(StringTable.GetCachedString474()), Translation.Translate(StringTable.GetCachedString450()), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Catch ex As Exception
                 MessageBox.Show(ex.Message, Translation.Translate(StringTable.GetCachedString450()), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -144,7 +144,7 @@ Partial Public Class MainForm
         If _cancelRequested Then
             ClearResults() : SetTextProvider(Function() String.Empty)
         ElseIf result IsNot Nothing Then
-            Dim subtitle = If(state.IsSaving, StringTable.GetCachedString619(), If(state.IsExporting, StringTable.GetCachedString197(), If(state.IsPreview, StringTable.GetCachedString195(), StringTable.GetCachedString297())))
+            Dim subtitle = If(state.IsMax, StringTable.GetCachedString619(), If(state.IsCompact, StringTable.GetCachedString197(), If(state.IsPreview, StringTable.GetCachedString195(), StringTable.GetCachedString297())))
 
             _resultKerf = state.Offset
             _resultBarLength = state.TotalCount

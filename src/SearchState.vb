@@ -6,8 +6,8 @@ Imports App.Text
 ''' </summary>
 Friend NotInheritable Class SearchState
     Public Property IsPreview As Boolean
-    Public Property IsExporting As Boolean
-    Public Property IsSaving As Boolean
+    Public Property IsCompact As Boolean
+    Public Property IsMax As Boolean
     Public Property SelectedIds As List(Of Integer)
     Public Property Offset As Integer
     Public Property TotalCount As Integer
@@ -20,7 +20,7 @@ Friend NotInheritable Class SearchState
     ''' same order of modes as the button text.
     ''' </summary>
     Public Function GetStatusMessage() As String
-        Dim mode = If(IsSaving, StringTable.GetCachedString619(), If(IsExporting, StringTable.GetCachedString197(), If(IsPreview, StringTable.GetCachedString195(), StringTable.GetCachedString297())))
+        Dim mode = If(IsMax, StringTable.GetCachedString619(), If(IsCompact, StringTable.GetCachedString197(), If(IsPreview, StringTable.GetCachedString195(), StringTable.GetCachedString297())))
         Return Translation.Translate(StringTable.GetOptimisationRunningText()) & StringTable.GetCachedString21() & Translation.Translate(mode)
     End Function
 

@@ -88,7 +88,7 @@ Public Class LibraryTests
         NewList("second", 2500, 3100)
         WindowPlacement.ChooseList(PlaylistStore.LoadAll().Single(Function(p) p.Title = "second"))
 
-        ' The look-up RunOptimisationAsync makes to fill ProcessingRequest.Items.
+        ' The look-up RunOptimisationAsync makes to fill ProcessingRequest.Stock.
         Assert.True(File.Exists(RegistrySettings.ChosenListPath))
         Dim chosen = PlaylistStore.LoadAll().FirstOrDefault(Function(entry) entry.FilePath = RegistrySettings.ChosenListPath)
         Assert.Equal({2500, 3100}, chosen.Items.Select(Function(i) i.Length))

@@ -4,11 +4,11 @@ Public Class OptimisationTests
     ' The state as RunOptimisationAsync builds it: one entry per piece, kerf, bar length, end trim.
     Private Shared Function NewRequest(level As Integer, skipped As Integer) As App.ProcessingRequest
         Dim state As New App.SearchState With {.SelectedIds = New List(Of Integer), .Offset = 6, .TotalCount = 6000, .SkippedCount = skipped,
-            .CancelSource = New CancellationTokenSource, .IsPreview = level = 1, .IsExporting = level = 2, .IsSaving = level = 3}
+            .CancelSource = New CancellationTokenSource, .IsPreview = level = 1, .IsCompact = level = 2, .IsMax = level = 3}
         For Each entry In {(2000, 3), (1500, 4), (700, 6)}
             state.SelectedIds.AddRange(Enumerable.Repeat(entry.Item1, entry.Item2))
         Next
-        Return New App.ProcessingRequest With {.State = state, .Items = New List(Of App.StockItem), .Level = level}
+        Return New App.ProcessingRequest With {.State = state, .Stock = New List(Of App.StockItem), .Mode = level}
     End Function
 
     Private Shared Function Placed(result As App.Node) As List(Of Integer)
@@ -36,7 +36,7 @@ Public Class OptimisationTests
     Public Sub LeftoverStockIsCutFirstAndMarkedActive()
         For Each level In {0, 3}
             Dim request = NewRequest(level, 0)
-            request.Items.Add(New App.StockItem With {.Length = 4100, .Quantity = 1})
+            request.Stock.Add(New App.StockItem With {.Length = 4100, .Quantity = 1})
             Dim result = request.Build()
             Dim stock = result.GetBars().Where(Function(bar) bar.IsRemnant()).ToList()
             Assert.Single(stock)
