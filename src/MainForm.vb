@@ -145,7 +145,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Shared ReadOnly ReleaseVersion As String = StringTable.GetCachedString4121()
     ''' <summary>
-    ''' ReadOnly fixes only the array reference. Assigning an element changes the headers for every
+    ''' ReadOnly fixes only the array reference. Assigning an element changes the notes for every
     ''' MainForm instance. Order follows GetColumnHeader1 through GetColumnHeader7.
     ''' </summary>
     Private Shared ReadOnly ReleaseNotes() As String = {StringTable.GetColumnHeader1(), StringTable.GetColumnHeader2(), StringTable.GetColumnHeader3(), StringTable.GetColumnHeader4(), StringTable.GetColumnHeader5(), StringTable.GetColumnHeader6(), StringTable.GetColumnHeader7()}
