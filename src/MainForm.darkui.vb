@@ -360,15 +360,15 @@ Partial Public Class MainForm
         End Sub
 
         Protected Overrides Sub OnRenderToolStripBackground(e As ToolStripRenderEventArgs)
-            Dim itemHeight As Int32
+            Dim captionHeight As Int32
             Using backBrush As New SolidBrush(ActiveBackColor)
                 e.Graphics.FillRectangle(backBrush, e.AffectedBounds)
             End Using
-            itemHeight = Me._owner.GetBottomPadding()
-            ' Captions sit in a strip of itemHeight at the bottom of the toolbar, with the
-            ' separator line on the row just above it. Example: Height 70 and itemHeight 18 put
+            captionHeight = Me._owner.GetBottomPadding()
+            ' Captions sit in a strip of captionHeight at the bottom of the toolbar, with the
+            ' separator line on the row just above it. Example: Height 70 and captionHeight 18 put
             ' the line at y = 51 and the text in rows 52 to 69.
-            Dim textTop As Int32 = e.ToolStrip.Height - itemHeight - 1
+            Dim textTop As Int32 = e.ToolStrip.Height - captionHeight - 1
             Using captionFont As Font = Me._owner.CreateToolbarFont()
                 Using separatorPen As New Pen(BorderColor)
                     ' Every group that gets a caption must hold at least one item, because Min and
@@ -382,7 +382,7 @@ Partial Public Class MainForm
                             Dim left As Int32 = itemGroup.Min(Function(x) x.Bounds.Left)
                             Dim right As Int32 = itemGroup.Max(Function(x) x.Bounds.Right)
                             e.Graphics.DrawLine(separatorPen, left + Me._owner.ScaleValue(4), textTop, right - Me._owner.ScaleValue(4), textTop)
-                            Dim textBounds As New Rectangle(left, textTop + 1, right - left, itemHeight)
+                            Dim textBounds As New Rectangle(left, textTop + 1, right - left, captionHeight)
                             ' NoPrefix shows an ampersand literally, and EndEllipsis cuts the
                             ' caption to the group's width.
                             TextRenderer.DrawText(e.Graphics, text, captionFont, textBounds, MutedTextColor, TextFormatFlags.HorizontalCenter Or
