@@ -289,27 +289,27 @@ Partial Public Class MainForm
 
         Dim allocation As AllocationResult = BuildOffcutAllocation()
         Dim entry As New RecordEntry()
-        entry.Name = TxtOrderNumber.Text.Trim()
-        entry.Title = TxtName.Text.Trim()
-        entry.Label = TxtColor.Text.Trim()
+        entry.OrderNumber = TxtOrderNumber.Text.Trim()
+        entry.OrderName = TxtName.Text.Trim()
+        entry.OrderColor = TxtColor.Text.Trim()
         entry.Date = Date.Today
-        entry.Count = GetBarLength()
-        entry.Index = GetKerf()
-        entry.Level = _resultReservedLength
-        entry.Code = If(_resultEndTrim > 0, FormatEndTrimText(), StringTable.EmptyValue())
-        entry.Total = RegistrySettings.MinimumRemnant
-        entry.Items = rows
-        entry.Ratio = ParseDouble(LblYield.Text)
-        entry.Size = ParseLong(LblWaste.Text)
-        entry.Step = _minimumBarCount
-        entry.Pairs = GetUsedRemnants()
-        entry.Options = allocation
-        entry.Summary = GetKeptOffcutsTitle(allocation)
-        entry.Note = GetOffcutNote(allocation)
-        entry.Path = _stockListName
-        entry.Ranges = counts.ToList()
+        entry.BarLength = GetBarLength()
+        entry.Kerf = GetKerf()
+        entry.ReservedLength = _resultReservedLength
+        entry.EndTrimText = If(_resultEndTrim > 0, FormatEndTrimText(), StringTable.EmptyValue())
+        entry.MinimumRemnant = RegistrySettings.MinimumRemnant
+        entry.Bars = rows
+        entry.Yield = ParseDouble(LblYield.Text)
+        entry.Waste = ParseLong(LblWaste.Text)
+        entry.MinimumBarCount = _minimumBarCount
+        entry.UsedRemnants = GetUsedRemnants()
+        entry.Offcuts = allocation
+        entry.KeptOffcutsTitle = GetKeptOffcutsTitle(allocation)
+        entry.OffcutNote = GetOffcutNote(allocation)
+        entry.StockListName = _stockListName
+        entry.PieceTotals = counts.ToList()
         entry.Active = _hasResults
-        entry.Tag = FormatTotalSummary()
+        entry.TotalSummary = FormatTotalSummary()
 
         WorkbookBuilder.SaveWorkbook(filePath, entry)
     End Sub

@@ -123,9 +123,9 @@ Friend Module WorkbookBuilder
 
     Private Function BuildSummarySheet(ByVal entry As RecordEntry, ByVal styles As StyleSheet) As SheetBuilder
         Dim sheet As New SheetBuilder(SanitizeSheetName(Localize(StringTable.SummarySheetKey())))
-        sheet.FooterText = entry.Name
+        sheet.FooterText = entry.OrderNumber
 
-        Dim records As List(Of Record) = entry.Items
+        Dim records As List(Of Record) = entry.Bars
         Dim minimumPieceColumns As Integer = 1
         ' Enumerable.Max throws on an empty list, so an empty record list counts as width 1.
         Dim mostPieces As Integer = If(records.Count = 0, 1, records.Max(Function(rec) rec.GetPieces().Count))
@@ -158,15 +158,15 @@ Friend Module WorkbookBuilder
         sheet.SetStyleRange(3, 2, lastColumn, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, StringTable.GetCachedString1028(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
 
         Dim infoRows() As (String, String) = {
-            (Localize(StringTable.NameCaptionKey()), entry.Name),
-            (Localize(StringTable.TitleCaptionKey()), entry.Title),
-            (Localize(StringTable.LabelCaptionKey()), entry.Label)
+            (Localize(StringTable.NameCaptionKey()), entry.OrderNumber),
+            (Localize(StringTable.TitleCaptionKey()), entry.OrderName),
+            (Localize(StringTable.LabelCaptionKey()), entry.OrderColor)
         }
 
         Dim figureRows() As (String, String) = {
-            (Localize(StringTable.CountCaptionKey()), FormatAmount(entry.Count)),
-            (Localize(StringTable.IndexCaptionKey()), FormatAmount(entry.Index)),
-            (Localize(StringTable.TotalCaptionKey()), StringTable.GetCachedString1029() & FormatAmount(entry.Total))
+            (Localize(StringTable.CountCaptionKey()), FormatAmount(entry.BarLength)),
+            (Localize(StringTable.IndexCaptionKey()), FormatAmount(entry.Kerf)),
+            (Localize(StringTable.TotalCaptionKey()), StringTable.GetCachedString1029() & FormatAmount(entry.MinimumRemnant))
         }
 
         ' Rows 5 to 7 pair an info line on the left with a figure on the right. With 18
@@ -185,11 +185,11 @@ Friend Module WorkbookBuilder
             sheet.SetText(row, 2, Localize(StringTable.ActiveNoticeKey()), styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1030(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
         End If
 
-        If entry.Path <> StringTable.EmptyText() Then
+        If entry.StockListName <> StringTable.EmptyText() Then
             ' The path moves down to row 9 only when the active notice takes row 8.
             Dim pathRow As Integer = If(entry.Active, 9, 8)
             sheet.SetText(pathRow, 2, Localize(StringTable.PathCaptionKey()), captionStyle)
-            sheet.SetText(pathRow, 4, entry.Path, styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, True, StringTable.GetCachedString1023()))
+            sheet.SetText(pathRow, 4, entry.StockListName, styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, True, StringTable.GetCachedString1023()))
             sheet.AddMergeRange(pathRow, 4, pathRow, lastColumn - 5)
         End If
 
@@ -198,9 +198,9 @@ Friend Module WorkbookBuilder
         Dim cards As New List(Of (String, String, Boolean)) From {
             (Localize(StringTable.OpenSumCaptionKey()), newBarCount.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.UnitKey()), True),
             (Localize(StringTable.ActiveSumCaptionKey()), remnantBarCount.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.UnitKey()), False),
-            (Localize(StringTable.RatioCaptionKey()), entry.Ratio.ToString(StringTable.GetCachedString1031(), CultureInfo.CurrentCulture) & StringTable.RatioSuffix(), False),
-            (Localize(StringTable.SizeCaptionKey()), FormatAmount(entry.Size), False),
-            (Localize(StringTable.StepCaptionKey()), If(entry.Step <= 0, StringTable.GetCachedString1032(), entry.Step.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.UnitKey())), False)
+            (Localize(StringTable.RatioCaptionKey()), entry.Yield.ToString(StringTable.GetCachedString1031(), CultureInfo.CurrentCulture) & StringTable.RatioSuffix(), False),
+            (Localize(StringTable.SizeCaptionKey()), FormatAmount(entry.Waste), False),
+            (Localize(StringTable.StepCaptionKey()), If(entry.MinimumBarCount <= 0, StringTable.GetCachedString1032(), entry.MinimumBarCount.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.UnitKey())), False)
         }
 
         Dim cardRow As Integer = 10
@@ -261,8 +261,8 @@ Friend Module WorkbookBuilder
             Dim amountStyle As Integer = styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, stripe, cellBorder, StringTable.GetCachedString1038(), 3, False, StringTable.GetCachedString1023())
             sheet.SetDecimal(row, 2, index + 1, cellStyle)
             sheet.SetDecimal(row, 3, current.GetCount(), styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
-            ' Records without a length show entry.Count, the same fallback the chart uses.
-            sheet.SetDecimal(row, 4, If(current.GetLength() > 0, current.GetLength(), entry.Count), amountStyle)
+            ' Records without a length show entry.BarLength, the same fallback the chart uses.
+            sheet.SetDecimal(row, 4, If(current.GetLength() > 0, current.GetLength(), entry.BarLength), amountStyle)
 
             If current.IsRemnant() Then
                 sheet.SetText(row, 5, Localize(StringTable.GetCachedString814()), styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1024(), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
@@ -271,10 +271,10 @@ Friend Module WorkbookBuilder
             End If
 
             ' The colour test uses the remainder clamped at zero, while the cell shows
-            ' GetLeftover unchanged. The chart uses the same comparison with entry.Total for
-            ' its remainder kind and caption colour.
+            ' GetLeftover unchanged. The chart uses the same comparison with entry.MinimumRemnant
+            ' for its remainder kind and caption colour.
             Dim remainder As Integer = Math.Max(0, current.GetLeftover())
-            sheet.SetDecimal(row, 6, current.GetLeftover(), styles.GetStyleIndex(10.0, False, If(remainder > entry.Total, StringTable.GetCachedString1024(), StringTable.GetCachedString1021()), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
+            sheet.SetDecimal(row, 6, current.GetLeftover(), styles.GetStyleIndex(10.0, False, If(remainder > entry.MinimumRemnant, StringTable.GetCachedString1024(), StringTable.GetCachedString1021()), False, stripe, cellBorder, StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
 
             For column As Integer = 7 To totalColumn - 1
                 Dim pieceIndex As Integer = column - 7
@@ -297,8 +297,8 @@ Friend Module WorkbookBuilder
         sheet.SetStyleRange(row, 2, lastColumn, totalStyle)
         sheet.SetText(row, 2, Localize(StringTable.GetCachedString794()), totalStyle)
         sheet.SetDecimal(row, 3, records.Sum(Function(rec) rec.GetCount()), styles.GetStyleIndex(11.0, True, StringTable.GetCachedString1025(), False, StringTable.GetCachedString1037(), StringTable.EmptyText(), StringTable.GetCachedString1038(), 0, False, StringTable.GetCachedString1023()))
-        Dim requiredTotal As Integer = entry.Ranges.Sum(Function(range) range.Value)
-        sheet.SetText(row, 7, requiredTotal.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.GetCachedString808()) & StringTable.GetCachedString1042() & entry.Tag, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1021(), False, StringTable.GetCachedString1037(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
+        Dim requiredTotal As Integer = entry.PieceTotals.Sum(Function(range) range.Value)
+        sheet.SetText(row, 7, requiredTotal.ToString(Invariant) & StringTable.SpaceText() & Localize(StringTable.GetCachedString808()) & StringTable.GetCachedString1042() & entry.TotalSummary, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1021(), False, StringTable.GetCachedString1037(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
         sheet.SetRowHeight(row, 18.0)
         ' Two blank rows come before the tables heading. The row just above it goes into
         ' RowBreaks, which ToWorksheetXml writes as a break entry.
@@ -307,9 +307,9 @@ Friend Module WorkbookBuilder
         sheet.SetText(row, 2, Localize(StringTable.GetCachedString786()), styles.GetStyleIndex(13.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
         row += 1
         Dim tables() As (String, List(Of KeyValuePair(Of Integer, Integer)), Boolean) = {
-            (Localize(StringTable.PairsHeadingKey()), entry.Pairs, True),
-            (entry.Summary, entry.Options.GetPrimaryPairs(), True),
-            (Localize(StringTable.SecondaryPairsHeadingKey()), entry.Options.GetSecondaryPairs(), False)
+            (Localize(StringTable.PairsHeadingKey()), entry.UsedRemnants, True),
+            (entry.KeptOffcutsTitle, entry.Offcuts.GetPrimaryPairs(), True),
+            (Localize(StringTable.SecondaryPairsHeadingKey()), entry.Offcuts.GetSecondaryPairs(), False)
         }
 
         ' The three tables sit side by side, each five columns wide with one gap column
@@ -383,7 +383,7 @@ Friend Module WorkbookBuilder
         Next
 
         ' Keys are listed largest first. A key that no record produces counts as 0 covered.
-        For Each range As KeyValuePair(Of Integer, Integer) In entry.Ranges.OrderByDescending(Function(pair) pair.Key)
+        For Each range As KeyValuePair(Of Integer, Integer) In entry.PieceTotals.OrderByDescending(Function(pair) pair.Key)
             row += 1
             Dim covered As Integer = 0
             produced.TryGetValue(range.Key, covered)
@@ -408,12 +408,12 @@ Friend Module WorkbookBuilder
         Dim remarks As New List(Of String)
 
         ' The format receives Step as argument 0 and newBarCount as argument 1.
-        If entry.Step > 0 Then
-            remarks.Add(String.Format(Localize(StringTable.GetCachedString711()), entry.Step, newBarCount))
+        If entry.MinimumBarCount > 0 Then
+            remarks.Add(String.Format(Localize(StringTable.GetCachedString711()), entry.MinimumBarCount, newBarCount))
         End If
 
-        If entry.Note <> StringTable.EmptyText() Then
-            remarks.Add(entry.Note)
+        If entry.OffcutNote <> StringTable.EmptyText() Then
+            remarks.Add(entry.OffcutNote)
         End If
 
         remarks.Add(Localize(StringTable.FooterNoteKey()))
@@ -423,8 +423,8 @@ Friend Module WorkbookBuilder
             row += 1
         Next
 
-        If entry.Code <> StringTable.EmptyText() Then
-            sheet.SetText(row, 2, StringTable.GetCachedString1047() & entry.Code, styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
+        If entry.EndTrimText <> StringTable.EmptyText() Then
+            sheet.SetText(row, 2, StringTable.GetCachedString1047() & entry.EndTrimText, styles.GetStyleIndex(10.0, True, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
             row += 1
         End If
 
@@ -438,9 +438,9 @@ Friend Module WorkbookBuilder
     End Function
     Private Function BuildChartSheet(ByVal entry As RecordEntry, ByVal styles As StyleSheet) As SheetBuilder
         Dim sheet As New SheetBuilder(SanitizeSheetName(Localize(StringTable.GetCachedString788())))
-        sheet.FooterText = entry.Name
+        sheet.FooterText = entry.OrderNumber
 
-        Dim records As List(Of Record) = entry.Items
+        Dim records As List(Of Record) = entry.Bars
         Dim firstBarColumn As Integer = 3
         ' There are 100 bar columns, each 1.4 wide, followed by one narrow gap column and then
         ' the caption column.
@@ -458,7 +458,7 @@ Friend Module WorkbookBuilder
         sheet.ColumnWidths(labelColumn) = 10.0
         sheet.SetRowHeight(2, 28.0)
         sheet.SetText(2, 2, StringTable.ReportTitle(), styles.GetStyleIndex(16.0, True, StringTable.GetCachedString1024(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
-        sheet.SetText(2, 14, Localize(StringTable.GetCachedString777()) & StringTable.GetCachedString1042() & entry.Name & StringTable.GetCachedString1042() & Localize(StringTable.TotalCountCaptionKey()) & StringTable.SpaceText() & FormatAmount(entry.Count), styles.GetStyleIndex(11.0, False, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
+        sheet.SetText(2, 14, Localize(StringTable.GetCachedString777()) & StringTable.GetCachedString1042() & entry.OrderNumber & StringTable.GetCachedString1042() & Localize(StringTable.TotalCountCaptionKey()) & StringTable.SpaceText() & FormatAmount(entry.BarLength), styles.GetStyleIndex(11.0, False, StringTable.GetCachedString1025(), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
         sheet.SetRowHeight(3, 2.0)
         sheet.SetStyleRange(3, 2, lastColumn, styles.GetStyleIndex(10.0, False, StringTable.GetCachedString1025(), False, StringTable.GetCachedString1028(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
 
@@ -472,10 +472,10 @@ Friend Module WorkbookBuilder
             Return sheet
         End If
 
-        ' The longest length maps to 100 columns. Records without a length use entry.Count, the
+        ' The longest length maps to 100 columns. Records without a length use entry.BarLength, the
         ' same fallback as the bar loop and the summary table. Example: a longest length of
         ' 6000 gives scale 60, so a 3000 bar gets 50 columns.
-        Dim scale As Double = records.Max(Function(rec) If(rec.GetLength() > 0, rec.GetLength(), entry.Count)) / BarColumns
+        Dim scale As Double = records.Max(Function(rec) If(rec.GetLength() > 0, rec.GetLength(), entry.BarLength)) / BarColumns
         ' Colours follow the distinct piece lengths sorted largest first, so a value has the
         ' same colour on every bar. After 12 values the palette repeats, and the 13th value
         ' shares the first colour.
@@ -490,7 +490,7 @@ Friend Module WorkbookBuilder
         Dim row As Integer = 6
 
         For Each current As Record In records
-            Dim length As Integer = If(current.GetLength() > 0, current.GetLength(), entry.Count)
+            Dim length As Integer = If(current.GetLength() > 0, current.GetLength(), entry.BarLength)
             ' CInt rounds to nearest with ties to even. Clamping to 1..100 gives every record
             ' a visible bar that stays within the bar columns.
             Dim barWidth As Integer = Math.Min(BarColumns, Math.Max(1, CInt(length / scale)))
@@ -500,22 +500,22 @@ Friend Module WorkbookBuilder
             Dim labels As New List(Of String)
             Dim kinds As New List(Of String)
 
-            ' The leading entry.Level segment is added only for records that are not remnants,
-            ' and only when Level is positive.
-            If Not current.IsRemnant() AndAlso entry.Level > 0 Then
-                weights.Add(entry.Level)
+            ' The leading entry.ReservedLength segment is added only for records that are not
+            ' remnants, and only when ReservedLength is positive.
+            If Not current.IsRemnant() AndAlso entry.ReservedLength > 0 Then
+                weights.Add(entry.ReservedLength)
                 minimums.Add(0)
                 labels.Add(StringTable.EmptyText())
                 kinds.Add(StringTable.GetCachedString1051())
             End If
 
             For pieceIndex As Integer = 0 To current.GetPieces().Count - 1
-                ' entry.Index is added to each piece's weight except the last, and to the
+                ' entry.Kerf is added to each piece's weight except the last, and to the
                 ' last as well when a remainder segment follows. This puts the gap between
                 ' neighbouring segments. Example: pieces 1000 and 1000 with Index 3 and
                 ' remainder 500 weigh 1003, 1003 and 500.
                 Dim withGap As Boolean = pieceIndex < current.GetPieces().Count - 1 OrElse remainder > 0
-                weights.Add(current.GetPieces()(pieceIndex) + If(withGap, entry.Index, 0))
+                weights.Add(current.GetPieces()(pieceIndex) + If(withGap, entry.Kerf, 0))
                 ' The minimum is the label length plus one column, so 1250 asks for 5 columns.
                 minimums.Add(current.GetPieces()(pieceIndex).ToString(Invariant).Length + 1)
                 labels.Add(current.GetPieces()(pieceIndex).ToString(Invariant))
@@ -574,7 +574,7 @@ Friend Module WorkbookBuilder
                 weights.Add(remainder)
                 minimums.Add(0)
                 labels.Add(StringTable.EmptyText())
-                kinds.Add(If(remainder > entry.Total, StringTable.GetCachedString1055(), StringTable.GetCachedString1054()))
+                kinds.Add(If(remainder > entry.MinimumRemnant, StringTable.GetCachedString1055(), StringTable.GetCachedString1054()))
             End If
 
             ' widths has one entry per kind, in the same order, so widths(segment) and
@@ -636,7 +636,7 @@ Friend Module WorkbookBuilder
                 caption &= StringTable.GetCachedString1042() & Localize(StringTable.GetCachedString816())
             End If
 
-            sheet.SetText(row, labelColumn, caption, styles.GetStyleIndex(9.0, False, If(remainder > entry.Total, StringTable.GetCachedString1024(), StringTable.GetCachedString1021()), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
+            sheet.SetText(row, labelColumn, caption, styles.GetStyleIndex(9.0, False, If(remainder > entry.MinimumRemnant, StringTable.GetCachedString1024(), StringTable.GetCachedString1021()), False, StringTable.EmptyText(), StringTable.EmptyText(), StringTable.GetCachedString1022(), 0, False, StringTable.GetCachedString1023()))
             ' Bars are two rows apart, which leaves a blank row between them.
             row += 2
         Next

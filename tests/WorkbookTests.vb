@@ -19,12 +19,12 @@ Public Class WorkbookTests
     ' leaving 1580, one usable offcut of 1580, ordered 4 x 2000, 4 x 1500, 2 x 700.
     Private Shared Function WritePlan() As Dictionary(Of String, XDocument)
         Dim entry As New App.RecordEntry With {
-            .Name = "A-17 & 'B'", .Count = 6000, .Index = 3, .Total = 500,
-            .Items = New List(Of App.Record) From {Bar(2, 480, 2000, 2000, 1500), Bar(1, 1580, 1500, 1500, 700, 700)},
-            .Pairs = New List(Of KeyValuePair(Of Integer, Integer)) From {New KeyValuePair(Of Integer, Integer)(1580, 1)},
-            .Ranges = New List(Of KeyValuePair(Of Integer, Integer)) From {
+            .OrderNumber = "A-17 & 'B'", .BarLength = 6000, .Kerf = 3, .MinimumRemnant = 500,
+            .Bars = New List(Of App.Record) From {Bar(2, 480, 2000, 2000, 1500), Bar(1, 1580, 1500, 1500, 700, 700)},
+            .UsedRemnants = New List(Of KeyValuePair(Of Integer, Integer)) From {New KeyValuePair(Of Integer, Integer)(1580, 1)},
+            .PieceTotals = New List(Of KeyValuePair(Of Integer, Integer)) From {
                 New KeyValuePair(Of Integer, Integer)(2000, 4), New KeyValuePair(Of Integer, Integer)(1500, 4), New KeyValuePair(Of Integer, Integer)(700, 2)},
-            .Options = App.AllocationResult.Allocate(New List(Of App.Options)(), False)}
+            .Offcuts = App.AllocationResult.Allocate(New List(Of App.Options)(), False)}
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "wbtest" & Guid.NewGuid().ToString("N") & ".xlsx")
         App.WorkbookBuilder.SaveWorkbook(path, entry)
         Try
