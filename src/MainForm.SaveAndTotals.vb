@@ -364,8 +364,8 @@ Partial Public Class MainForm
         Dim startedMetres As Long = 0
 
         For Each bar As Record In ReadRows()
-            ' A row's own depth is used if positive, otherwise the bar length. Negative ordinals
-            ' count as 0. For example, depth 0, bar length 6000, ordinal 1200, rank 3 gives used
+            ' A row's own length is used if positive, otherwise the bar length. Negative leftovers
+            ' count as 0. For example, length 0, bar length 6000, leftover 1200, count 3 gives used
             ' 4800, usedLength += 14400 and startedMetres += ceil(4.8)·3 = 15.
             Dim used As Long = If(bar.GetLength() > 0, bar.GetLength(), barLength) - Math.Max(0, bar.GetLeftover())
             ' Rows with nothing used add to neither total.
