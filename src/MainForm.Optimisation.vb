@@ -156,13 +156,13 @@ Partial Public Class MainForm
             ' Capacity is worked out in Long. With TotalCount 6000, SkippedCount 20 and Offset 5
             ' it is 5985, and a weighted total of 12000 gives Ceiling(2.005) = 3. It is 0 when
             ' capacity is not positive or the total is zero, which avoids dividing by zero.
-            Dim weightedTotal = result.GetBars().Where(Function(record) Not record.IsRemnant()).Sum(Function(record) state.ComputeWeightedTotal(record))
+            Dim weightedTotal = result.GetBars().Where(Function(record) Not record.IsRemnant()).Sum(Function(record) state.ComputeUsedUnits(record))
             Dim capacity = CLng(state.TotalCount - state.SkippedCount) + state.Offset
             _minimumBarCount = If(capacity <= 0 OrElse weightedTotal = 0, 0, CInt(Math.Ceiling(weightedTotal / capacity)))
 
             If state.SkippedCount > 0 Then
                 Dim selectedTotal = state.SelectedIds.Sum(Function(id) CLng(id))
-                Dim valueTotal = result.GetBars().Sum(Function(record) state.ComputeValue(record))
+                Dim valueTotal = result.GetBars().Sum(Function(record) state.ComputeStockLength(record))
                 ' This is a percentage. A selected total of 9000 against a value total of 12000
                 ' gives 75.0, and a zero value total gives 0.
                 result.SetYield(If(valueTotal = 0, 0.0, 100.0 * selectedTotal / valueTotal))

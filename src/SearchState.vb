@@ -28,7 +28,7 @@ Friend NotInheritable Class SearchState
     ''' The units a bar's pieces take, each piece with one kerf, times the bar's count: 2000 and
     ''' 1500 with kerf 5 on 2 bars give 7010.
     ''' </summary>
-    Public Function ComputeWeightedTotal(ByVal record As Record) As Long
+    Public Function ComputeUsedUnits(ByVal record As Record) As Long
         Return record.GetPieces().Sum(Function(piece) CLng(piece) + Offset) * record.GetCount()
     End Function
 
@@ -36,7 +36,7 @@ Friend NotInheritable Class SearchState
     ''' The stock length a bar takes, times its count: a leftover bar its own length, a standard
     ''' bar the whole bar length with its end trim.
     ''' </summary>
-    Public Function ComputeValue(ByVal record As Record) As Long
+    Public Function ComputeStockLength(ByVal record As Record) As Long
         Return CLng(If(record.IsRemnant(), record.GetLength(), TotalCount)) * record.GetCount()
     End Function
 End Class

@@ -55,16 +55,16 @@ Public Class OptimisationTests
     End Sub
 
     <Fact>
-    Public Sub WeightedTotalAndValueOfAKnownResult()
+    Public Sub UsedUnitsAndStockLengthOfAKnownResult()
         Dim state As New App.SearchState With {.Offset = 5, .TotalCount = 6000, .SkippedCount = 20}
         Dim bars As New App.Record()
         bars.SetCount(2) : bars.SetPieces(New List(Of Integer) From {2000, 2000, 1500})
         Dim remnant As New App.Record()
         remnant.SetCount(1) : remnant.SetLength(4000) : remnant.SetRemnant(True) : remnant.SetPieces(New List(Of Integer) From {1500, 1500})
         ' Pieces with one kerf each, times the count of bars.
-        Assert.Equal(11030L, state.ComputeWeightedTotal(bars))
+        Assert.Equal(11030L, state.ComputeUsedUnits(bars))
         ' Stock taken: a standard bar its whole length with the trim, a leftover bar its own.
-        Assert.Equal(12000L, state.ComputeValue(bars))
-        Assert.Equal(4000L, state.ComputeValue(remnant))
+        Assert.Equal(12000L, state.ComputeStockLength(bars))
+        Assert.Equal(4000L, state.ComputeStockLength(remnant))
     End Sub
 End Class
