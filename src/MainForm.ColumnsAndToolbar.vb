@@ -77,7 +77,7 @@ Partial Public Class MainForm
         Dim lineBaseY As Single = lineTop
         Dim maxY As Single = lineTop
 
-        Dim measureWidth As Func(Of String, Single) = Function(text As String) Math.Max(190, canvas.MeasureString(text, textFont).Width)
+        Dim measureWidth As Func(Of String, Single) = Function(text As String) Math.Max(SectionBoxWidth, canvas.MeasureString(text, textFont).Width)
         Dim onOverflow As Action =
             Sub()
                 pageNumber += 1

@@ -172,16 +172,16 @@ Partial Public Class MainForm
     ''' Forgets a result kept for writing back to a stock list.
     ''' </summary>
     Private Sub ClearKeptResult()
-        _currentDocument = Nothing
-        _filterText = Nothing
-        _inputRowCount = 0
-        _pageEnd = 0
+        _keptResult = Nothing
+        _keptStockListPath = Nothing
+        _keptKerf = 0
+        _keptBarLength = 0
         UpdateSaveEnabled()
     End Sub
 
     Private Sub UpdateSaveEnabled()
         ' The button and its menu twin do not exist yet when the constructor first clears.
-        Dim enabled As Boolean = _currentDocument IsNot Nothing
+        Dim enabled As Boolean = _keptResult IsNot Nothing
         If _saveToStockButton IsNot Nothing Then _saveToStockButton.Enabled = enabled
         If _saveToStockMenuItem IsNot Nothing Then _saveToStockMenuItem.Enabled = enabled
     End Sub

@@ -8,7 +8,7 @@ Partial Public Class MainForm
     Private ReadOnly _highlightFrames As New List(Of HighlightFrame)()
     Private ReadOnly _groupCaptionKeys As New Dictionary(Of ToolStripItem, String)()
     Private ReadOnly _itemIconKeys As New Dictionary(Of ToolStripItem, String)()
-    Private _filterText As String = StringTable.DefaultValue()
+    Private _keptStockListPath As String = StringTable.DefaultValue()
     Private _stockListName As String = StringTable.DefaultValue()
     Private _lastColor As String = StringTable.DefaultValue()
     Private _statusText As String = StringTable.DefaultValue()

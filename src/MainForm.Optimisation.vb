@@ -184,7 +184,7 @@ Partial Public Class MainForm
 
             ' The result is kept for saving only when it is not live, came from a named source and
             ' has bars.
-            If Not isLive AndAlso Not String.IsNullOrEmpty(sourceKey) AndAlso result.GetBars().Count > 0 Then _currentDocument = result : _filterText = sourceKey : _inputRowCount = state.Offset : _pageEnd = state.TotalCount : UpdateSaveEnabled()
+            If Not isLive AndAlso Not String.IsNullOrEmpty(sourceKey) AndAlso result.GetBars().Count > 0 Then _keptResult = result : _keptStockListPath = sourceKey : _keptKerf = state.Offset : _keptBarLength = state.TotalCount : UpdateSaveEnabled()
         End If
 
     End Function

@@ -481,11 +481,11 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' A report is plain only when it is not saved, no result flag is set, and no filter text is
-    ''' present.
+    ''' A report is plain only when it is not saved, no result flag is set, and no result is kept
+    ''' from a stock list.
     ''' </summary>
     Private Function IsPlainReport(result As AllocationResult) As Boolean
-        Return Not result.IsSaved AndAlso Not _hasResults AndAlso String.IsNullOrEmpty(_filterText)
+        Return Not result.IsSaved AndAlso Not _hasResults AndAlso String.IsNullOrEmpty(_keptStockListPath)
     End Function
 
     Private Function GetOffcutNote(result As AllocationResult) As String

@@ -22,9 +22,9 @@ Partial Public Class MainForm
     ''' written twice, and the reports show the offcuts as written (_writtenRequests).
     ''' </summary>
     Private Sub SaveToStockList(ByVal sender As Object, ByVal e As EventArgs)
-        If _currentDocument Is Nothing Then Return
-        Dim requests As List(Of Options) = StockPlanner.BuildRequests(_currentDocument, _inputRowCount, _pageEnd, RegistrySettings.MinimumRemnant, TxtOrderNumber.Text.Trim())
-        Dim used As List(Of KeyValuePair(Of Integer, Integer)) = GetUsedRemnants(_currentDocument)
+        If _keptResult Is Nothing Then Return
+        Dim requests As List(Of Options) = StockPlanner.BuildRequests(_keptResult, _keptKerf, _keptBarLength, RegistrySettings.MinimumRemnant, TxtOrderNumber.Text.Trim())
+        Dim used As List(Of KeyValuePair(Of Integer, Integer)) = GetUsedRemnants(_keptResult)
         Dim stock As Playlist = PlaylistStore.LoadAll().FirstOrDefault(AddressOf IsResultSourceList)
         Dim message As String
         Dim icon As MessageBoxIcon = MessageBoxIcon.Warning

@@ -23,7 +23,7 @@ Partial Public Class MainForm
     Private Function IsResultSourceList(item As Playlist) As Boolean
         ' This is an exact ordinal match of the full path, ignoring case. Relative and absolute
         ' spellings of the same file do not match, and a Nothing path matches a Nothing filter.
-        Return String.Equals(item.FilePath, _filterText, StringComparison.OrdinalIgnoreCase)
+        Return String.Equals(item.FilePath, _keptStockListPath, StringComparison.OrdinalIgnoreCase)
     End Function
 
 #Region "Custom DarkUI Dialog Form"

@@ -84,9 +84,9 @@ Partial Public Class MainForm
     Private _chartButton As ToolStripButton
     Private _chartMenuItem As ToolStripMenuItem
     Private _saveToStockMenuItem As ToolStripMenuItem
-    Private _currentDocument As Node
-    Private _inputRowCount As Integer
-    Private _pageEnd As Integer
+    Private _keptResult As Node
+    Private _keptKerf As Integer
+    Private _keptBarLength As Integer
     Private _writtenRequests As List(Of Options)
     Private _resultKerf As Integer
     Private _resultBarLength As Integer

@@ -221,12 +221,12 @@ Public Class MainWindowTests
         Using form = Create()
             Dim button = DirectCast(Field(form, "_saveToStockButton"), ToolStripButton)
             Dim menuItem = DirectCast(Field(form, "_saveToStockMenuItem"), ToolStripMenuItem)
-            SetField(form, "_currentDocument", New App.Node())
+            SetField(form, "_keptResult", New App.Node())
             [Call](form, "UpdateSaveEnabled")
             Assert.True(button.Enabled AndAlso menuItem.Enabled)
 
             [Call](form, "ClearAll")
-            Assert.Null(Field(form, "_currentDocument"))
+            Assert.Null(Field(form, "_keptResult"))
             Assert.False(button.Enabled OrElse menuItem.Enabled)
         End Using
     End Sub
